@@ -1,0 +1,22 @@
+#!/usr/bin/env bash
+# Builds every part of the suite and runs all tests (see README.md).
+set -eo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+if [ -d stubs/winapi ]; then make -s -C stubs/winapi; fi
+dotnet build POS.slnx -c Release -nologo -v q
+runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)
+dlls=$(ls tests/*/bin/Release/net48/*Tests.dll)
+set +e
+xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner/xunit.console.exe" $dlls -noshadow -parallel none -xml results.xml
+code=$?
+set -e
+python3 - <<'PY'
+import xml.etree.ElementTree as ET
+r = ET.parse("results.xml").getroot()
+p = sum(int(a.get("passed", 0)) for a in r.iter("assembly"))
+f = sum(int(a.get("failed", 0)) for a in r.iter("assembly"))
+s = sum(int(a.get("skipped", 0)) for a in r.iter("assembly"))
+print(f"{p} passed, {f} failed" + (f", {s} skipped" if s else ""))
+PY
+exit $code
