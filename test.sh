@@ -3,7 +3,7 @@
 set -eo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-if [ -d stubs/winapi ]; then make -s -C stubs/winapi; fi
+if compgen -G "stubs/winapi/*.c" >/dev/null; then make -s -C stubs/winapi; fi
 dotnet build POS.slnx -c Release -nologo -v q
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)
 dlls=$(ls tests/*/bin/Release/net48/*Tests.dll)
