@@ -121,7 +121,7 @@ Public Class PrintClass
         PrintJournal("Denomination" & Space(8) & "QTY" & Space(6) & "Amount")
         PrintJournal("-----------------------------------")
     End Sub
-    Public Sub PrintEndRepFE(ByVal cash As com.glory.fcc.service.CashType)
+    Public Sub PrintEndRepFE(ByVal cash As WebReference1.CashType)
         PrintJournal("-----------------------------------")
         ' The returned total is not used here; only the lines are printed.
         GetDenominationTotal(cash.Denomination)
@@ -135,14 +135,14 @@ Public Class PrintClass
         PrintJournal("Denomination" & Space(8) & "QTY" & Space(6) & "Amount")
         PrintJournal("-----------------------------------")
     End Sub
-    Public Sub PrintEndRepFC(ByVal cash As com.glory.fcc.service.CashType)
+    Public Sub PrintEndRepFC(ByVal cash As WebReference1.CashType)
         PrintJournal("-----------------------------------")
         GetDenominationTotal(cash.Denomination)
         PrintJournal("===================================")
     End Sub
 
-    Function GetDenominationTotal(ByVal denomination() As com.glory.fcc.service.DenominationType) As Integer
-        Dim piece As com.glory.fcc.service.DenominationType
+    Function GetDenominationTotal(ByVal denomination() As WebReference1.DenominationType) As Integer
+        Dim piece As WebReference1.DenominationType
         Dim total As Integer
         Dim sPiece As String
         Dim sValue As String
@@ -168,7 +168,7 @@ Public Class PrintClass
         GetDenominationTotal = total
     End Function
 
-    Public Sub PrintCancelCashin(ByVal cash() As com.glory.fcc.service.CashType)
+    Public Sub PrintCancelCashin(ByVal cash() As WebReference1.CashType)
         ' Three slots, but only entries 0 and 1 are compared. If cash has only one entry, the
         ' whole first total is reported as owed.
         Dim total(2) As Integer

@@ -238,8 +238,6 @@ Partial Public Class frmMain
     End Sub
 
 #Region "Eventhandler for RecoveryScreen"
-    Delegate Sub ShowRecoveryScreenCallback(ByVal LantaFen As String, ByVal classname As String)
-
     ''' <summary>
     ''' Can be called from any thread. Invoke is synchronous, so the calling thread waits until the
     ''' page has been shown.

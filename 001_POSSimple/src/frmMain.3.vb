@@ -1,4 +1,4 @@
-Imports POSSimple.com.glory.fcc.service
+Imports POSSimple.WebReference1
 Imports System.IO
 Imports System.Security.Cryptography
 Imports System.Runtime.InteropServices
@@ -64,7 +64,7 @@ Partial Public Class frmMain
     ''' it waits one second and polls again. Thread.Sleep blocks whichever thread raised this event
     ''' for that second.
     ''' </summary>
-    Private Sub clsLantaFenService_GetStatusCompleted(ByVal sender As Object, ByVal e As POSSimple.com.glory.fcc.service.GetStatusCompletedEventArgs) Handles clsLantaFenService.GetStatusCompleted
+    Private Sub clsLantaFenService_GetStatusCompleted(ByVal sender As Object, ByVal e As POSSimple.WebReference1.GetStatusCompletedEventArgs) Handles clsLantaFenService.GetStatusCompleted
         appTrace1.TraceEvent(CType(SourceLevels.Information, TraceEventType), 1, "GetStatus-End")
         If Not IsNothing(e.Error) Then
             txtGuidance.Text = "Device controller cannot be reached. Retrying..."
@@ -129,8 +129,6 @@ Partial Public Class frmMain
             GetStatusAsync()
         End If
     End Sub
-
-    Delegate Sub SetGuidanceCallback(ByVal [text] As String)
 
     ''' <summary>
     ''' Calls from other threads are re-sent through Invoke, so txtGuidance is only written on its
@@ -272,7 +270,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub clsLantaFenService_RegisterEventOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.com.glory.fcc.service.RegisterEventOperationCompletedEventArgs) Handles clsLantaFenService.RegisterEventOperationCompleted
+    Private Sub clsLantaFenService_RegisterEventOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.WebReference1.RegisterEventOperationCompletedEventArgs) Handles clsLantaFenService.RegisterEventOperationCompleted
         appTrace1.TraceEvent(CType(SourceLevels.Information, TraceEventType), 1, "RegisterEvent-End")
 
         Try
@@ -499,7 +497,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub clsLantaFenService2_InventoryOperationCompleted(ByVal sender As Object, ByVal e As com.glory.fcc.service.InventoryOperationCompletedEventArgs) Handles clsLantaFenService2.InventoryOperationCompleted
+    Private Sub clsLantaFenService2_InventoryOperationCompleted(ByVal sender As Object, ByVal e As WebReference1.InventoryOperationCompletedEventArgs) Handles clsLantaFenService2.InventoryOperationCompleted
         appTrace2.TraceEvent(CType(SourceLevels.Information, TraceEventType), 1, "GetInventory-End")
 
         ' initial_state -1 means no inventory reply has arrived yet. The form is cleared on the

@@ -1,6 +1,6 @@
 Imports VB = Microsoft.VisualBasic
 Imports System
-Imports POSSimple.com.glory.fcc.service
+Imports POSSimple.WebReference1
 Imports System.Threading
 
 Partial Public Class frmMain
@@ -27,7 +27,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub clsLantaFenService_StartCashinOperationCompleted(ByVal sender As Object, ByVal e As com.glory.fcc.service.StartCashinOperationCompletedEventArgs) Handles clsLantaFenService.StartCashinOperationCompleted
+    Private Sub clsLantaFenService_StartCashinOperationCompleted(ByVal sender As Object, ByVal e As WebReference1.StartCashinOperationCompletedEventArgs) Handles clsLantaFenService.StartCashinOperationCompleted
         'It end the cashin.
         appTrace1.TraceEvent(TraceEventType.Information, 1, "Cashin-End")
         ' Clearing the manual total and details at cash-in start keeps the previous sale's manual
@@ -88,7 +88,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub clsLantaFenService_ChangeOperationCompleted(ByVal sender As Object, ByVal e As com.glory.fcc.service.ChangeOperationCompletedEventArgs) Handles clsLantaFenService.ChangeOperationCompleted
+    Private Sub clsLantaFenService_ChangeOperationCompleted(ByVal sender As Object, ByVal e As WebReference1.ChangeOperationCompletedEventArgs) Handles clsLantaFenService.ChangeOperationCompleted
         'It, the change is.
         appTrace1.TraceEvent(TraceEventType.Information, 1, "Change-End")
 
@@ -233,7 +233,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub clsLantaFenService_CashinCancelOperationCompleted(ByVal sender As Object, ByVal e As com.glory.fcc.service.CashinCancelOperationCompletedEventArgs) Handles clsLantaFenService.CashinCancelOperationCompleted
+    Private Sub clsLantaFenService_CashinCancelOperationCompleted(ByVal sender As Object, ByVal e As WebReference1.CashinCancelOperationCompletedEventArgs) Handles clsLantaFenService.CashinCancelOperationCompleted
         appTrace1.TraceEvent(TraceEventType.Information, 1, "CancelCashIn-End")
         If Not IsNothing(e.Error) Then
             Console.WriteLine("Communication Error. " + e.Error.ToString)
@@ -401,7 +401,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub clsLantaFenService2_UpdateManualDepositTotalOperationCompleted(ByVal sender As Object, ByVal e As com.glory.fcc.service.UpdateManualDepositTotalOperationCompletedEventArgs) Handles clsLantaFenService2.UpdateManualDepositTotalOperationCompleted
+    Private Sub clsLantaFenService2_UpdateManualDepositTotalOperationCompleted(ByVal sender As Object, ByVal e As WebReference1.UpdateManualDepositTotalOperationCompletedEventArgs) Handles clsLantaFenService2.UpdateManualDepositTotalOperationCompleted
         appTrace2.TraceEvent(TraceEventType.Information, 1, "UpdateManualDepositTotalRequest-End")
 
         If Not IsNothing(e.Error) Then
@@ -643,7 +643,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub clsLantaFenService_UnlockUnitOperationCompleted(ByVal sender As Object, ByVal e As com.glory.fcc.service.UnLockUnitOperationCompletedEventArgs) Handles clsLantaFenService.UnLockUnitOperationCompleted
+    Private Sub clsLantaFenService_UnlockUnitOperationCompleted(ByVal sender As Object, ByVal e As WebReference1.UnLockUnitOperationCompletedEventArgs) Handles clsLantaFenService.UnLockUnitOperationCompleted
         appTrace1.TraceEvent(TraceEventType.Information, 1, "UnlockUnit-End")
         If Not IsNothing(e.Error) Then
             repFC_state = False

@@ -4,8 +4,8 @@ Partial Public Class frmMain
 
     'for Replenishment from cash unit
     Private Sub IFREndToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IFREndToolStripMenuItem.Click
-        Dim eRepleCashReq As New com.glory.fcc.service.EndReplenishmentFromCassetteRequestType
-        Dim eRepleCashRes As New com.glory.fcc.service.EndReplenishmentFromCassetteResponseType
+        Dim eRepleCashReq As New WebReference1.EndReplenishmentFromCassetteRequestType
+        Dim eRepleCashRes As New WebReference1.EndReplenishmentFromCassetteResponseType
         Dim printText As String
         Dim cnt As Integer
         printText = ""
@@ -60,12 +60,12 @@ Partial Public Class frmMain
 
     'for Replenishment from cash unit
     Private Sub IFRCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IFRCancelToolStripMenuItem.Click
-        Dim eReqRCW As New com.glory.fcc.service.LockUnitRequestType
-        Dim eResRCW As New com.glory.fcc.service.LockUnitResponseType
+        Dim eReqRCW As New WebReference1.LockUnitRequestType
+        Dim eResRCW As New WebReference1.LockUnitResponseType
 
         eReqRCW.Id = 1
         eReqRCW.SeqNo = GetSequenceNumber()
-        eReqRCW.Option = New com.glory.fcc.service.LockUnitOptionType()
+        eReqRCW.Option = New WebReference1.LockUnitOptionType()
         ' The option type holds the device id, so cancelling locks the DEVID_RBW100 unit, as
         ' LockUnit does.
         eReqRCW.Option.type = DEVID_RBW100
@@ -83,7 +83,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub clsLantaFenService_LockUnitOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.com.glory.fcc.service.LockUnitOperationCompletedEventArgs) Handles clsLantaFenService.LockUnitOperationCompleted
+    Private Sub clsLantaFenService_LockUnitOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.WebReference1.LockUnitOperationCompletedEventArgs) Handles clsLantaFenService.LockUnitOperationCompleted
         appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, "LockUnit-End") 'LOGGING
         ' Communication errors go only to the console, and the input is not cleared.
         If Not IsNothing(e.Error) Then
@@ -110,19 +110,19 @@ Partial Public Class frmMain
 
     'for Rcw of all
     Private Sub CollectAll(ByVal opt As Integer)
-        Dim eReq As New com.glory.fcc.service.CollectRequestType
+        Dim eReq As New WebReference1.CollectRequestType
         Dim fv() As String = {"1", "2", "5", "10", "20", "50", "100", "200", "500", "1000", "2000"}
         Dim i As Integer
-        Dim cashWork As com.glory.fcc.service.CashType
-        Dim d(11) As com.glory.fcc.service.DenominationType
+        Dim cashWork As WebReference1.CashType
+        Dim d(11) As WebReference1.DenominationType
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
-        eReq.Option = New com.glory.fcc.service.CollectOptionType()
+        eReq.Option = New WebReference1.CollectOptionType()
         eReq.Option.type = opt
 
-        eReq.Mix = New com.glory.fcc.service.CollectOptionType()
+        eReq.Mix = New WebReference1.CollectOptionType()
         eReq.Mix.type = FCC_REQ_COLLECTION_MIX_ON
-        eReq.Cash = New com.glory.fcc.service.CashType()
+        eReq.Cash = New WebReference1.CashType()
         eReq.Cash.type = FCC_REQ_COLLECTION_CASH_INFO
         eReq.Cash.Denomination = d
 
@@ -131,7 +131,7 @@ Partial Public Class frmMain
         cashWork = eReq.Cash
 
         For i = 0 To fv.GetLength(0) - 1
-            cashWork.Denomination(i) = New com.glory.fcc.service.DenominationType()
+            cashWork.Denomination(i) = New WebReference1.DenominationType()
             ' Values of 500 and above go to DEVID_RBW100 and smaller ones to DEVID_RCW100; for
             ' example "500" goes to DEVID_RBW100 and "200" to DEVID_RCW100.
             If (500 <= Integer.Parse(fv(i))) Then
@@ -171,25 +171,25 @@ Partial Public Class frmMain
 
     'for Rcw of surplus
     Private Sub CollectSurplus(ByVal opt As Integer)
-        Dim eReq As New com.glory.fcc.service.CollectRequestType
+        Dim eReq As New WebReference1.CollectRequestType
         Dim collectClasses() As CollectClass
-        Dim denoList As New List(Of com.glory.fcc.service.DenominationType)
+        Dim denoList As New List(Of WebReference1.DenominationType)
         Dim objStream As FileStream
         Dim fv() As String = {"1", "2", "5", "10", "20", "50", "100", "200", "500", "1000", "2000"}
-        Dim denom As com.glory.fcc.service.DenominationType
+        Dim denom As WebReference1.DenominationType
         Dim i As Integer
         Dim j As Integer
         Dim x As System.Xml.Serialization.XmlSerializer
 
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
-        eReq.Option = New com.glory.fcc.service.CollectOptionType()
+        eReq.Option = New WebReference1.CollectOptionType()
         eReq.Option.type = opt 'FCC_REQ_COLLECTION_TO_EXIT or FCC_REQ_COLLECTION_TO_CST
 
-        eReq.Partial = New com.glory.fcc.service.CollectPartialType()
+        eReq.Partial = New WebReference1.CollectPartialType()
         eReq.Partial.type = COLLECT_PRTL_TYPE_CASH
 
-        eReq.Cash = New com.glory.fcc.service.CashType()
+        eReq.Cash = New WebReference1.CashType()
         eReq.Cash.type = FCC_REQ_COLLECTION_CASH_INFO
 
         'read CollectClass from XML file.
@@ -199,7 +199,7 @@ Partial Public Class frmMain
         objStream.Close()
 
         For i = 0 To fv.GetLength(0) - 1
-            denom = New com.glory.fcc.service.DenominationType
+            denom = New WebReference1.DenominationType
             denom.cc = "EUR"
             denom.fv = fv(i)
             If (500 <= Integer.Parse(fv(i))) Then
@@ -239,15 +239,15 @@ Partial Public Class frmMain
 
     'for Confirm Verification
     Private Sub CollectVerificationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CollectVerificationToolStripMenuItem.Click
-        Dim eReq As New com.glory.fcc.service.CollectRequestType
+        Dim eReq As New WebReference1.CollectRequestType
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
-        eReq.Option = New com.glory.fcc.service.CollectOptionType()
+        eReq.Option = New WebReference1.CollectOptionType()
         eReq.Option.type = FCC_REQ_COLLECTION_TO_CST
-        eReq.RequireVerification = New com.glory.fcc.service.RequireVerificationType()
+        eReq.RequireVerification = New WebReference1.RequireVerificationType()
         ' Cash carries only its type and no denomination list, unlike the other collect requests.
         eReq.RequireVerification.type = 1
-        eReq.Cash = New com.glory.fcc.service.CashType()
+        eReq.Cash = New WebReference1.CashType()
         eReq.Cash.type = FCC_REQ_COLLECTION_CASH_INFO
 
         appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, "CollectVerification-Start") 'LOGGING
@@ -259,7 +259,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub clsLantaFenService_CollectOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.com.glory.fcc.service.CollectOperationCompletedEventArgs) Handles clsLantaFenService.CollectOperationCompleted
+    Private Sub clsLantaFenService_CollectOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.WebReference1.CollectOperationCompletedEventArgs) Handles clsLantaFenService.CollectOperationCompleted
         appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, "Collect-End") 'LOGGING
         ' Communication errors go only to the console, with no dialog, and the input is not
         ' cleared.
@@ -278,8 +278,8 @@ Partial Public Class frmMain
 
     'for cancel IFR and cancel replenishment
     Private Sub ResetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripMenuItem.Click
-        Dim eReset As New com.glory.fcc.service.ResetRequestType
-        Dim eResReset As New com.glory.fcc.service.ResetResponseType
+        Dim eReset As New WebReference1.ResetRequestType
+        Dim eResReset As New WebReference1.ResetResponseType
 
         With eReset
             .Id = Now
@@ -306,7 +306,7 @@ Partial Public Class frmMain
         ClearInput()
     End Sub
 
-    Private Sub clsLantaFenService_ResetOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.com.glory.fcc.service.ResetOperationCompletedEventArgs) Handles clsLantaFenService.ResetOperationCompleted
+    Private Sub clsLantaFenService_ResetOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.WebReference1.ResetOperationCompletedEventArgs) Handles clsLantaFenService.ResetOperationCompleted
         appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, "Reset-End") 'LOGGING
         If Not IsNothing(e.Error) Then
             Console.WriteLine("Communication Error. " & e.Error.ToString)
@@ -325,7 +325,7 @@ Partial Public Class frmMain
     ''' This handles the second service instance and only logs to appTrace2, without checking the
     ''' result.
     ''' </summary>
-    Private Sub clsLantaFenService2_ResetOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.com.glory.fcc.service.ResetOperationCompletedEventArgs) Handles clsLantaFenService2.ResetOperationCompleted
+    Private Sub clsLantaFenService2_ResetOperationCompleted(ByVal sender As Object, ByVal e As POSSimple.WebReference1.ResetOperationCompletedEventArgs) Handles clsLantaFenService2.ResetOperationCompleted
         appTrace2.TraceEvent(Diagnostics.TraceEventType.Information, 1, "Reset-End") 'LOGGING
     End Sub
 
@@ -342,11 +342,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub PowerControlOperation(ByVal type As Integer, ByVal message As String)
-        Dim eReq As New com.glory.fcc.service.PowerControlRequestType
-        Dim eRes As New com.glory.fcc.service.PowerControlResponseType
+        Dim eReq As New WebReference1.PowerControlRequestType
+        Dim eRes As New WebReference1.PowerControlResponseType
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
-        eReq.Option = New com.glory.fcc.service.PowerControlOptionType()
+        eReq.Option = New WebReference1.PowerControlOptionType()
         eReq.Option.type = type
 
         appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, message) 'LOGGING
@@ -380,11 +380,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub UnlockUnit(ByVal device As Integer)
-        Dim eReq As New com.glory.fcc.service.UnLockUnitRequestType
-        Dim eRes As New com.glory.fcc.service.UnLockUnitResponseType
+        Dim eReq As New WebReference1.UnLockUnitRequestType
+        Dim eRes As New WebReference1.UnLockUnitResponseType
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
-        eReq.Option = New com.glory.fcc.service.UnLockUnitOptionType()
+        eReq.Option = New WebReference1.UnLockUnitOptionType()
         eReq.Option.type = device
 
         appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, "UnlockUnit-Start") 'LOGGING
@@ -411,11 +411,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub LockUnit(ByVal device As Integer)
-        Dim eReq As New com.glory.fcc.service.LockUnitRequestType
-        Dim eRes As New com.glory.fcc.service.LockUnitResponseType
+        Dim eReq As New WebReference1.LockUnitRequestType
+        Dim eRes As New WebReference1.LockUnitResponseType
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
-        eReq.Option = New com.glory.fcc.service.LockUnitOptionType()
+        eReq.Option = New WebReference1.LockUnitOptionType()
         eReq.Option.type = device
 
         appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, "LockUnit-Start") 'LOGGING
@@ -470,8 +470,8 @@ Partial Public Class frmMain
             Dim d As New StartReplenishmentFromCassetteCallback(AddressOf StartReplenishmentFromCassette)
             Me.Invoke(d)
         Else
-            Dim sReqRepleCash As New com.glory.fcc.service.StartReplenishmentFromCassetteRequestType
-            Dim sResRepleCash As New com.glory.fcc.service.StartReplenishmentFromCassetteResponseType
+            Dim sReqRepleCash As New WebReference1.StartReplenishmentFromCassetteRequestType
+            Dim sResRepleCash As New WebReference1.StartReplenishmentFromCassetteResponseType
             Dim ExclusiveErrorCount As Integer = 0
 
             sReqRepleCash.Id = 1

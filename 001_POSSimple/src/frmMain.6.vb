@@ -1,5 +1,5 @@
 Imports System.Xml
-Imports POSSimple.com.glory.fcc.service
+Imports POSSimple.WebReference1
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -189,7 +189,7 @@ Partial Public Class frmMain
                 cash = New CashType
                 ' A missing attribute makes Item return Nothing, and reading InnerText then
                 ' throws.
-                cash.type = xnodeCash.Attributes.Item("type").InnerText
+                cash.type = xnodeCash.Attributes.ItemOf("type").InnerText
 
                 'Cashの中のdenominationを取得
                 denoNodeList = xnodeCash.SelectNodes("./Denomination")
@@ -203,10 +203,10 @@ Partial Public Class frmMain
 
                     'denominationオブジェクトを生成
                     deno = New DenominationType
-                    deno.cc = denoNode.Attributes.Item("cc").InnerText
-                    deno.fv = denoNode.Attributes.Item("fv").InnerText
-                    deno.rev = denoNode.Attributes.Item("rev").InnerText
-                    deno.devid = denoNode.Attributes.Item("devid").InnerText
+                    deno.cc = denoNode.Attributes.ItemOf("cc").InnerText
+                    deno.fv = denoNode.Attributes.ItemOf("fv").InnerText
+                    deno.rev = denoNode.Attributes.ItemOf("rev").InnerText
+                    deno.devid = denoNode.Attributes.ItemOf("devid").InnerText
                     deno.Piece = denoNode.SelectSingleNode("./Piece").InnerText
                     deno.Status = denoNode.SelectSingleNode("./Status").InnerText
 
@@ -232,7 +232,7 @@ Partial Public Class frmMain
             For Each xnodeCashUnits In xnodeCashUnitsList
 
                 cashUnits = New CashUnitsType
-                cashUnits.devid = xnodeCashUnits.Attributes.Item("devid").InnerText
+                cashUnits.devid = xnodeCashUnits.Attributes.ItemOf("devid").InnerText
 
                 'CashUnitsの中のCashUnitを取得
                 xnodeCashUnitList = xnodeCashUnits.SelectNodes("./CashUnit")
@@ -244,11 +244,11 @@ Partial Public Class frmMain
 
                     'CashUnitオブジェクトを生成
                     cashUnit = New CashUnitType
-                    cashUnit.unitno = xnodeCashUnit.Attributes.Item("unitno").InnerText
-                    cashUnit.st = xnodeCashUnit.Attributes.Item("st").InnerText
-                    cashUnit.nf = xnodeCashUnit.Attributes.Item("nf").InnerText
-                    cashUnit.ne = xnodeCashUnit.Attributes.Item("ne").InnerText
-                    cashUnit.max = xnodeCashUnit.Attributes.Item("max").InnerText
+                    cashUnit.unitno = xnodeCashUnit.Attributes.ItemOf("unitno").InnerText
+                    cashUnit.st = xnodeCashUnit.Attributes.ItemOf("st").InnerText
+                    cashUnit.nf = xnodeCashUnit.Attributes.ItemOf("nf").InnerText
+                    cashUnit.ne = xnodeCashUnit.Attributes.ItemOf("ne").InnerText
+                    cashUnit.max = xnodeCashUnit.Attributes.ItemOf("max").InnerText
                     ' y restarts for each CashUnit, so every unit gets its own array from index 0.
                     Dim y As Integer = 0
                     denoUnitNodeList = xnodeCashUnit.SelectNodes("./Denomination")
@@ -259,10 +259,10 @@ Partial Public Class frmMain
 
                         'denoUnitオブジェクトを生成
                         unitDeno = New DenominationType
-                        unitDeno.cc = denoUnitNode.Attributes.Item("cc").InnerText
-                        unitDeno.fv = denoUnitNode.Attributes.Item("fv").InnerText
-                        unitDeno.rev = denoUnitNode.Attributes.Item("rev").InnerText
-                        unitDeno.devid = denoUnitNode.Attributes.Item("devid").InnerText
+                        unitDeno.cc = denoUnitNode.Attributes.ItemOf("cc").InnerText
+                        unitDeno.fv = denoUnitNode.Attributes.ItemOf("fv").InnerText
+                        unitDeno.rev = denoUnitNode.Attributes.ItemOf("rev").InnerText
+                        unitDeno.devid = denoUnitNode.Attributes.ItemOf("devid").InnerText
                         unitDeno.Piece = denoUnitNode.SelectSingleNode("./Piece").InnerText
                         unitDeno.Status = denoUnitNode.SelectSingleNode("./Status").InnerText
 

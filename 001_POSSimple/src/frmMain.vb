@@ -68,13 +68,13 @@ Partial Public Class frmMain
     'Declare new object for Webservice 
     'External reference also added
 
-    Public WithEvents clsLantaFenService As com.glory.fcc.service.LantaFenService = New com.glory.fcc.service.LantaFenService
+    Public WithEvents clsLantaFenService As WebReference1.LantaFenService = New WebReference1.LantaFenService
     ''' <summary>
     ''' This is a second, independent proxy instance with its own settings and in-flight calls.
     ''' Because it is WithEvents, assigning a new object moves every Handles-bound event handler
     ''' from the old instance to the new one.
     ''' </summary>
-    Public WithEvents clsLantaFenService2 As com.glory.fcc.service.LantaFenService = New com.glory.fcc.service.LantaFenService
+    Public WithEvents clsLantaFenService2 As WebReference1.LantaFenService = New WebReference1.LantaFenService
 
     'seqNumber declared to store the sequnece Number
     Dim seqNumber As Int32
@@ -118,10 +118,7 @@ Partial Public Class frmMain
     Dim currencyManualDetailList As ArrayList = New ArrayList
 
     ''Variable to hold the VERIFY responses for COF
-    Dim gobjVerify As com.glory.fcc.service.RequireVerifyInfosType
+    Dim gobjVerify As WebReference1.RequireVerifyInfosType
 
-    'Imports the system function that reads the config file.
-
-    Public Declare Function GetPrivateProfileString Lib "KERNEL32.DLL" Alias "GetPrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
 
 End Class

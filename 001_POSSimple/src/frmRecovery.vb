@@ -4,7 +4,7 @@ Public Class frmRecovery
         ' Hidden before sending; the Try only catches errors raised while starting the
         ' asynchronous call.
         Me.Hide()
-        Dim resetParam As New com.glory.fcc.service.ResetRequestType
+        Dim resetParam As New WebReference1.ResetRequestType
         With resetParam
             .Id = "Error Recovery"
             .SeqNo = "00000000"

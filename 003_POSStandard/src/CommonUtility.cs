@@ -521,7 +521,7 @@ namespace POSStandard
                     nom[i] = denominationList[i].Fv;
                 }
 
-                CalcLCV.getSubstituteCnt(nom, ref stock);
+                CalcLCV.getSubstituteCnt(nom, out stock);
 
                 for (int j = 0; j < stock.Length; j++)
                 {

@@ -8,10 +8,10 @@ namespace POSStandard
     public class DeviceStatus
     {
         /// <summary>情報</summary>
-        private static glory.StatusType mStatus;
+        private static glory::StatusType mStatus;
 
         /// <summary>情報</summary>
-        public static glory.StatusType Status
+        public static glory::StatusType Status
         {
             // This is write-only, so the getters below read the last status set here, and every
             // caller shares that one value.

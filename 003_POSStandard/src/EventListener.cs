@@ -9,7 +9,7 @@ using System.Collections.Generic;
 
 namespace POSStandard
 {
-	public class EventListener
+	public partial class EventListener
 	{
 		/// <summary>インスタンスを格納する変数</summary>
 		private static EventListener clsEventListener = new EventListener();

@@ -40,6 +40,13 @@ namespace POSStandard
             Cashout = 6,
             Report = 7,
             Exchange = 8,
+            // A sale is started from the Process screen, so Start is that state. The other three
+            // double as the menu slot numbers that enableMenuControls takes: manual cash-in
+            // (slot 1), the Charge screen's START (slot 1) and Back during an exchange (slot 8).
+            Start = 0,
+            CashIn = 1,
+            ChargeStart = 1,
+            ExStart = 8,
         }
 
         /// <summary>

@@ -2,8 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.Drawing;
 using System.Windows.Forms;
-using LcvLib.Hardware;
-using LcvLib.Software;
 using System.Threading;
 using POSStandard.glory.lantafen;
 

@@ -296,7 +296,7 @@ Friend Class Form1
             strNextLine = FILE_READER.ReadToEnd()
 
             ' Each array element is passed to PrintNormal as one print line.
-            strPrintData = strNextLine.ToString.Split(vbCrLf)
+            strPrintData = strNextLine.ToString.Split({vbCrLf}, 0)
 
             'ファイルストリームのクローズ
             FILE_READER.Close()
