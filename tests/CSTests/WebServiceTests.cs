@@ -1,6 +1,4 @@
 using System;
-using System.Configuration;
-using System.Reflection;
 using System.Threading.Tasks;
 using POSStandard;
 using Xunit;
@@ -15,11 +13,7 @@ namespace CSTests
         {
             mStub = stub;
             // The proxies take their Url from the app's settings when WebService creates them.
-            var settings = (ApplicationSettingsBase)typeof(WebService).Assembly
-                .GetType("POSStandard.Properties.Settings")
-                .GetProperty("Default", BindingFlags.Public | BindingFlags.NonPublic | BindingFlags.Static)
-                .GetValue(null, null);
-            settings["POSStandard_WebReference_LantaFenService"] = stub.Url;
+            new PosStandardWindow(stub).Dispose();
         }
 
         [Fact]
