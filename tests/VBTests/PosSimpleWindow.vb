@@ -11,12 +11,16 @@ Public Class PosSimpleWindow
     Public ReadOnly Form As POSSimple.frmMain
     ''' <summary>Every text txtGuidance showed, in order.</summary>
     Public ReadOnly Guidance As New List(Of String)
+    ''' <summary>The text of every message box the program showed, in order; each one is answered with OK.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    Private WithEvents messageBoxes As New Timer With {.Interval = 50}
 
     Private ReadOnly standIn As LantaFenStandIn
     Private ReadOnly previousContext As Threading.SynchronizationContext
     Private ReadOnly previousDirectory As String
 
-    Public Sub New(standIn As LantaFenStandIn)
+    ''' <param name="statusUrl">Where clsLantaFenService (GetStatus, sales) calls instead of the stand-in.</param>
+    Public Sub New(standIn As LantaFenStandIn, Optional statusUrl As String = Nothing)
         Me.standIn = standIn
         previousDirectory = Environment.CurrentDirectory
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
@@ -24,11 +28,20 @@ Public Class PosSimpleWindow
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
 
         Form = DefaultInstance()
-        Form.clsLantaFenService.Url = standIn.Url
+        Form.clsLantaFenService.Url = If(statusUrl, standIn.Url)
         Form.clsLantaFenService2.Url = standIn.Url
         Dim guidanceBox As Control = Find("txtGuidance")
         AddHandler guidanceBox.TextChanged, Sub(sender, e) Guidance.Add(guidanceBox.Text)
         Form.Show()
+        messageBoxes.Start()
+    End Sub
+
+    ''' <summary>Answers the message box a MsgBox call holds open (Mono's MessageBoxForm keeps its text in msgbox_text).</summary>
+    Private Sub messageBoxes_Tick(sender As Object, e As EventArgs) Handles messageBoxes.Tick
+        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+            Messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)))
+            box.DialogResult = DialogResult.OK
+        Next
     End Sub
 
     ''' <summary>My.Forms.frmMain of the program (My.Forms is not public, so through reflection).</summary>
@@ -72,6 +85,7 @@ Public Class PosSimpleWindow
         For Each window As Form In Application.OpenForms.Cast(Of Form)().ToList()
             window.Close()
         Next
+        messageBoxes.Dispose()
         Form.frmRecovery2.Dispose()
         Form.Dispose()
         Application.DoEvents()
