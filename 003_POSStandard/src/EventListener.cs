@@ -303,7 +303,10 @@ namespace POSStandard
 								{
 									StatusChangeEvent.Amount = CommonUtility.getDoubleTextValue(statusChangeElem.InnerText);
 									mFrmProcess.setDepositStatusChange();
-									mFrmExchange.setDepositStatusChange();
+									if (null != mFrmExchange)
+									{
+										mFrmExchange.setDepositStatusChange();
+									}
 								}
 
 								continue;

@@ -24,7 +24,7 @@ namespace POSStandard
             // Each transaction line has seven comma-separated fields: user, date, time, operation,
             // total, deposit, dispense. createTransactionReport reads them back by position (0 to
             // 6), so the order here must not change.
-            String buf = String.Format("{0},{1},{2},{3},{4:N2},{5:N2},{6:N2}",
+            String buf = String.Format("{0},{1},{2},{3},{4:F2},{5:F2},{6:F2}",
                                     inUser,
                                     DateTime.Now.ToString("yyyy/MM/dd"),    //yyyy/MM/dd
                                     DateTime.Now.ToString("HH:mm:ss"),      //hh:mm:ss

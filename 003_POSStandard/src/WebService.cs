@@ -980,8 +980,8 @@ namespace POSStandard
                             Int32 UnitNum = e.Result.CashUnits[i].CashUnit.GetLength(0);
                             InventoryInformation.ClsCashUnits.initialize(UnitNum);
                             CashUnits clsCashUnits = new CashUnits();
-                            clsCashUnits.Devid = Int32.Parse(e.Result.CashUnits[i].devid);
                             clsCashUnits.initialize(UnitNum);
+                            clsCashUnits.Devid = Int32.Parse(e.Result.CashUnits[i].devid);
                             for (Int32 j = 0; j < UnitNum; j++)
                             {
                                 Int32 UnitNo = Int32.Parse(e.Result.CashUnits[i].CashUnit[j].unitno);

@@ -286,6 +286,7 @@ namespace POSStandard
         {
             // Every start must be paired with stopTimer. A second subscription without a removal
             // would run timer_Event_Tick twice on each tick and double the count.
+            this.timer.Tick -= new System.EventHandler(this.timer_Event_Tick);
             this.timer.Tick += new System.EventHandler(this.timer_Event_Tick);
             this.timer.Start();
         }

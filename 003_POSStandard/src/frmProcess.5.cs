@@ -967,6 +967,7 @@ namespace POSStandard
                         // The counter is left above zero, so the finally block skips the reset.
                         if (5 <= mRetryCount)
                         {
+                            WebService.Instance.CompleteCashout -= new EventHandler(clsWebService_CompleteCashout);
                             String mErrMsg = Properties.Resources.ERROR_CASHOUT + "(" + mResult + ")\r\n\r\n";
                             frmMessage lfrmMessage = new frmMessage { Message = mErrMsg };
                             lfrmMessage.ShowDialog();

@@ -53,7 +53,7 @@ namespace POSStandard
                     String tDir = System.IO.Directory.GetCurrentDirectory();
 
                     //保存するファイルパス
-                    String tFileName = tDir + "\\recovery.gif";
+                    String tFileName = Path.Combine(tDir, "recovery.gif");
 
                     //Webクラスの作成
                     WebClient tWC = new System.Net.WebClient();

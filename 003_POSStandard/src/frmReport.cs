@@ -58,6 +58,7 @@ namespace POSStandard
             {
                 string logMngFile = CommonUtility.getTranLogDir() + "TranLogManager.txt";
                 mLogFileName = "TransactionLog";
+                ReportLog.getLogFile(mLogFileName);
                 addComboBox(logMngFile, mLogFileName);
                 // The list must hold at least one entry, or the index is -1 and this throws. On a
                 // DropDownList, setting Text selects the matching item, so SelectedItem is
@@ -69,6 +70,7 @@ namespace POSStandard
             {
                 string logMngFile = CommonUtility.getCollectChargeLogDir() + "CollectChargeManagerFile.txt";
                 mLogFileName = "CollectChargeLog";
+                ReportLog.getLogFile(mLogFileName);
                 addComboBox(logMngFile, mLogFileName);
                 cmbDate.Text = cmbDate.Items[cmbDate.Items.Count - 1].ToString();
                 setFilePath();

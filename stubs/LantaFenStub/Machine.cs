@@ -424,7 +424,7 @@ namespace LantaFenStub
                     case "StartReplenishmentFromCassette":
                         if ((r.Result = Busy()) != 0) break;
                         sess = op == "StartCashin" ? "cashin" : op.EndsWith("Entrance") ? "entrance" : "cassette";
-                        Code(sess == "cashin" ? 3 : 16);
+                        Code(sess == "cassette" ? 16 : 3);   // cash put in the entrance is counted like a deposit: Status 3/4 carry its Amount
                         break;
                     case "UpdateManualDepositTotal":
                         if (sess != "cashin") { r.Result = code == 13 ? 100 : 11; break; }
@@ -625,7 +625,7 @@ namespace LantaFenStub
                     return;
                 }
                 foreach (var kv in add) Add(counted, kv.Key.Item1, kv.Key.Item2, kv.Value);
-                bool repl = sess != "cashin";
+                bool repl = sess == "cassette";
                 Code(repl ? 17 : 4);
                 foreach (int d in add.Keys.Select(k => k.Item1).Distinct())
                     Push(DevEvent(d, "<eventDepositCountChange>" + string.Concat(counted.Where(kv => kv.Key.Item1 == d).OrderBy(kv => kv.Key.Item2)

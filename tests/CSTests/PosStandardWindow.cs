@@ -44,6 +44,8 @@ namespace CSTests
             Settings.Reload();
             Settings["POSStandard_WebReference_LantaFenService"] = stub.Url;
             Settings["RegisterEventPort"] = FreePort();
+            // Each receipt starts OPOSPrinter (a process); only the receipt tests turn printing on.
+            Settings["PrintReceipt"] = false;
             // WebService.Instance reads the URL once, when it is first made: start from a new one.
             Program.GetType("POSStandard.WebService").GetField("_instance", BindingFlags.NonPublic | BindingFlags.Static).SetValue(null, null);
             // The menus, the logo and the item images are read relative to the working folder, as
@@ -143,6 +145,13 @@ namespace CSTests
             {
                 // Calls still on their way land before the window goes.
                 WaitUntil(() => false, 500);
+                // Closing (not only disposing) unhooks the window from the program's shared
+                // singletons (MenuBtnManager, ReceiptPrintThread), as the program does at its end.
+                // Its event thread is told to stop too (as PowerControl does), else it outlives
+                // the window and keeps re-listening on the next window's port once its
+                // stand-in goes.
+                typeof(frmProcess).GetField("mIsStopListeningThread", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(Form, true);
+                Form.Close();
                 Form.Dispose();
             }
             Directory.SetCurrentDirectory(mFolder);

@@ -17,7 +17,7 @@ namespace CSTests
         }
 
         [Fact]
-        public async Task OpenThenGetStatusReportsAnIdleMachine()
+        public void OpenThenGetStatusReportsAnIdleMachine()
         {
             UserInformation.ID = "";
             UserInformation.User = "pos";
@@ -31,7 +31,9 @@ namespace CSTests
             var done = new TaskCompletionSource<bool>();
             service.CompleteGetStatus += (s, e) => done.TrySetResult(true);
             service.GetStatusOperation();
-            Assert.Same(done.Task, await Task.WhenAny(done.Task, Task.Delay(15000)));
+            // Waiting in the message loop keeps the test on its thread (an await would move the
+            // later tests off the thread the windows of earlier tests were made on).
+            Assert.True(PosStandardWindow.WaitUntil(() => done.Task.IsCompleted, 15000));
 
             Assert.Equal("0", service.clsGetStatusResInfo.response.result);
             Assert.Equal(1, DeviceStatus.getStatusCode());
