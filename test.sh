@@ -8,7 +8,11 @@ dotnet build POS.slnx -c Release -nologo -v q
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)
 dlls=$(ls tests/*/bin/Release/net48/*Tests.dll)
 set +e
-xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner/xunit.console.exe" $dlls -noshadow -parallel none -xml results.xml
+run=(xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner/xunit.console.exe" $dlls -noshadow -parallel none -xml results.xml)
+# In a network namespace of its own where allowed: POSSimple's fixed event port 55561 then clashes
+# with no program running on the machine.
+if unshare -n ip link set lo up 2>/dev/null; then run=(unshare -n sh -c 'ip link set lo up && exec "$@"' sh "${run[@]}"); fi
+"${run[@]}"
 code=$?
 set -e
 python3 - <<'PY'

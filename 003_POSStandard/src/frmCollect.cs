@@ -59,16 +59,7 @@ namespace POSStandard
             btnOK.BackColor = Const.ButtonColors.CashoutCollect.OTHER;
             btnCancel.BackColor = Const.ButtonColors.CashoutCollect.OTHER;
 
-            mDenomiList = InventoryInformation.getInventoryType4Denomi(Properties.Settings.Default.MainCurrency);
-            mDenomiList.Sort(new MultiKeyComp<Denomination>(
-                (x, y) => x.Cc.CompareTo(y.Cc),
-                (x, y) => y.Fv.CompareTo(x.Fv),
-                (x, y) => x.Devid.CompareTo(y.Devid)));
-            for (int i = 0; i < mDenomiList.Count; i++)
-            {
-                dgvDenomi.Rows.Add(String.Format(CultureResources.Culture, "{0:N2} {1}", mDenomiList[i].Fv / 100d, mDenomiList[i].Cc),
-                    mDenomiList[i].Piece.ToString(), "0");
-            }
+            mDenomiList = DenomiGrid.fill(dgvDenomi);
 
             lblAmount.Visible = mIsCollectAmount;
             tbAmount.Visible = mIsCollectAmount;
@@ -88,7 +79,7 @@ namespace POSStandard
         private void btnOK_Click(object sender, EventArgs e)
         {
             dgvDenomi.EndEdit();
-            List<Denomination> collect = mIsCollectAmount ? getAmountDenomi() : getNumberDenomi();
+            List<Denomination> collect = mIsCollectAmount ? getAmountDenomi() : DenomiGrid.getNumberDenomi(dgvDenomi, clmQuantity.Index, mDenomiList);
             if (null == collect)
             {
                 return;
@@ -125,40 +116,6 @@ namespace POSStandard
         }
 
         /// <summary>
-        /// 枚数指定：入力された枚数を在高と照合して回収金種を作る
-        /// </summary>
-        /// <returns>回収金種、入力エラーの場合null</returns>
-        private List<Denomination> getNumberDenomi()
-        {
-            List<Denomination> collect = new List<Denomination>();
-            for (int i = 0; i < mDenomiList.Count; i++)
-            {
-                int piece;
-                string text = Convert.ToString(dgvDenomi.Rows[i].Cells[clmQuantity.Index].Value);
-                if (!int.TryParse(text, out piece) || piece < 0)
-                {
-                    showMessage(Properties.Resources.ALERT_INPUT_NUMBER);
-                    return null;
-                }
-                if (piece > mDenomiList[i].Piece)
-                {
-                    showMessage(Properties.Resources.ALERT_OVER_NUMBER);
-                    return null;
-                }
-                if (0 < piece)
-                {
-                    collect.Add(newDenomi(mDenomiList[i], piece));
-                }
-            }
-            if (0 == collect.Count)
-            {
-                showMessage(Properties.Resources.ALERT_INPUT_NUMBER);
-                return null;
-            }
-            return collect;
-        }
-
-        /// <summary>
         /// 金額指定：金額をcalcLCVで金種に割り当て、結果を画面に表示する
         /// </summary>
         /// <returns>回収金種、入力エラーまたは割当不可の場合null</returns>
@@ -171,39 +128,11 @@ namespace POSStandard
                 return null;
             }
 
-            List<Denomination> result = new List<Denomination>();
-            long rest = CommonUtility.calcLCV(Properties.Settings.Default.MainCurrency, (long)Math.Round(amount * 100d),
-                new List<Denomination>(mDenomiList), ref result);
-            if (0 != rest)
+            List<Denomination> denomi = DenomiGrid.getAmountDenomi(dgvDenomi, clmQuantity.Index, mDenomiList, amount);
+            if (null == denomi)
             {
                 showMessage(Properties.Resources.ALERT_OVER_AMOUNT);
-                return null;
             }
-
-            List<Denomination> collect = new List<Denomination>();
-            for (int i = 0; i < mDenomiList.Count; i++)
-            {
-                int piece = 0;
-                for (int j = 0; j < result.Count; j++)
-                {
-                    if (result[j].Fv == mDenomiList[i].Fv && result[j].Devid == mDenomiList[i].Devid)
-                    {
-                        piece = result[j].Piece;
-                    }
-                }
-                dgvDenomi.Rows[i].Cells[clmQuantity.Index].Value = piece.ToString();
-                if (0 < piece)
-                {
-                    collect.Add(newDenomi(mDenomiList[i], piece));
-                }
-            }
-            return collect;
-        }
-
-        private Denomination newDenomi(Denomination inStock, int inPiece)
-        {
-            Denomination denomi = new Denomination();
-            denomi.putData(inStock.Cc, inStock.Fv, inStock.Revision, inPiece, inStock.Devid);
             return denomi;
         }
 
