@@ -124,7 +124,9 @@ Public Class POSSimpleAdminTests
 
         Assert.True(window.WaitUntil(Function() Item("StartToolStripMenuItem").Enabled))
         Assert.True(Said(collected))
-        Assert.True(window.WaitUntil(Function() Stock("Note", "CST") = cst AndAlso Stock("Coin", "COFB") = cofb))
+        ' The panels change when the stand-in's inventory arrives; the boxes alone may already match.
+        window.WaitUntil(Function() Stock("Note", "20.00") = "19")
+        Assert.Equal({cst, cofb}, {Stock("Note", "CST"), Stock("Coin", "COFB")})
         Assert.Equal({"19", "28", "28", "25", "35", "30", "50"},
                      {Stock("Note", "20.00"), Stock("Note", "10.00"), Stock("Note", "5.00"), Stock("Coin", "2.00"), Stock("Coin", "1.00"), Stock("Coin", "0.50"), Stock("Coin", "0.20")})
     End Sub
