@@ -54,6 +54,24 @@ namespace POSStandard
             }
 
             Application.Run(new frmProcess { POS_IP_Address = Settings.Default.RegisterEventIP, UserID = UserInformation.ID });
+            closeSession();
+        }
+
+        /// <summary>
+        /// 処理画面の終了後：イベント登録（frmProcessと同じアドレスとポート）を解除し、セッションを閉じる。
+        /// The machine may already be off (reboot, shutdown): the failure is only logged.
+        /// </summary>
+        static void closeSession()
+        {
+            try
+            {
+                WebService.Instance.UnRegisterEventOperation(Settings.Default.RegisterEventIP, Settings.Default.RegisterEventPort.ToString());
+                WebService.Instance.CloseOperation();
+            }
+            catch (Exception e)
+            {
+                LogWriter.writeDebugLog(e.ToString());
+            }
         }
     }
 }

@@ -20,8 +20,6 @@ namespace POSStandard
             this.clmDenomi = new System.Windows.Forms.DataGridViewTextBoxColumn();
             this.clmStock = new System.Windows.Forms.DataGridViewTextBoxColumn();
             this.clmQuantity = new System.Windows.Forms.DataGridViewTextBoxColumn();
-            this.lblAmount = new System.Windows.Forms.Label();
-            this.tbAmount = new System.Windows.Forms.TextBox();
             this.lblCoinCollectTo = new System.Windows.Forms.Label();
             this.rbnCOFB = new System.Windows.Forms.RadioButton();
             this.rbnExit = new System.Windows.Forms.RadioButton();
@@ -77,25 +75,6 @@ namespace POSStandard
             this.clmQuantity.HeaderText = "Quantity";
             this.clmQuantity.Name = "clmQuantity";
             this.clmQuantity.Width = 150;
-            // 
-            // lblAmount
-            // 
-            this.lblAmount.Font = new System.Drawing.Font("Arial", 13.5F);
-            this.lblAmount.Location = new System.Drawing.Point(40, 352);
-            this.lblAmount.Name = "lblAmount";
-            this.lblAmount.Size = new System.Drawing.Size(180, 28);
-            this.lblAmount.TabIndex = 2;
-            this.lblAmount.Text = "Amount";
-            this.lblAmount.TextAlign = System.Drawing.ContentAlignment.MiddleLeft;
-            // 
-            // tbAmount
-            // 
-            this.tbAmount.Font = new System.Drawing.Font("Arial", 13.5F);
-            this.tbAmount.Location = new System.Drawing.Point(230, 352);
-            this.tbAmount.Name = "tbAmount";
-            this.tbAmount.Size = new System.Drawing.Size(200, 28);
-            this.tbAmount.TabIndex = 3;
-            this.tbAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
             // 
             // lblCoinCollectTo
             // 
@@ -162,8 +141,6 @@ namespace POSStandard
             this.Controls.Add(this.rbnExit);
             this.Controls.Add(this.rbnCOFB);
             this.Controls.Add(this.lblCoinCollectTo);
-            this.Controls.Add(this.tbAmount);
-            this.Controls.Add(this.lblAmount);
             this.Controls.Add(this.dgvDenomi);
             this.Controls.Add(this.lblTitle);
             this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None;
@@ -182,8 +159,6 @@ namespace POSStandard
         private System.Windows.Forms.DataGridViewTextBoxColumn clmDenomi;
         private System.Windows.Forms.DataGridViewTextBoxColumn clmStock;
         private System.Windows.Forms.DataGridViewTextBoxColumn clmQuantity;
-        private System.Windows.Forms.Label lblAmount;
-        private System.Windows.Forms.TextBox tbAmount;
         private System.Windows.Forms.Label lblCoinCollectTo;
         private System.Windows.Forms.RadioButton rbnCOFB;
         private System.Windows.Forms.RadioButton rbnExit;

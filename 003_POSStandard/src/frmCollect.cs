@@ -5,7 +5,7 @@ using System.Windows.Forms;
 namespace POSStandard
 {
     /// <summary>
-    /// 回収画面。金種ごとの枚数、または金額（CommonUtility.calcLCVで金種に割当）を部分回収する。
+    /// 回収画面。金種ごとの枚数を部分回収する。
     /// 結果はfrmProcessのCollect完了処理がジャーナルに記帳する。
     /// </summary>
     public partial class frmCollect : Form
@@ -50,7 +50,6 @@ namespace POSStandard
             EventListener.GetInstance().FrmCollect = this;
 
             lblTitle.Text = Properties.Resources.COLLECT;
-            lblAmount.Text = Properties.Resources.AMOUNT;
             lblCoinCollectTo.Text = Properties.Resources.COIN_COLLECT_TO;
             clmDenomi.HeaderText = Properties.Resources.CURRENCY;
             clmQuantity.HeaderText = Properties.Resources.QUANTITY;
@@ -61,9 +60,6 @@ namespace POSStandard
 
             mDenomiList = DenomiGrid.fill(dgvDenomi);
 
-            lblAmount.Visible = mIsCollectAmount;
-            tbAmount.Visible = mIsCollectAmount;
-            clmQuantity.ReadOnly = mIsCollectAmount;
             clmQuantity.MaxInputLength = Const.CashoutMax.NUMBER_MAX_LENGTH;
 
             lblCoinCollectTo.Visible = mIsCOFBVisible;
@@ -79,7 +75,7 @@ namespace POSStandard
         private void btnOK_Click(object sender, EventArgs e)
         {
             dgvDenomi.EndEdit();
-            List<Denomination> collect = mIsCollectAmount ? getAmountDenomi() : DenomiGrid.getNumberDenomi(dgvDenomi, clmQuantity.Index, mDenomiList);
+            List<Denomination> collect = DenomiGrid.getNumberDenomi(dgvDenomi, clmQuantity.Index, mDenomiList);
             if (null == collect)
             {
                 return;
@@ -113,34 +109,6 @@ namespace POSStandard
         {
             this.DialogResult = DialogResult.Cancel;
             this.Close();
-        }
-
-        /// <summary>
-        /// 金額指定：金額をcalcLCVで金種に割り当て、結果を画面に表示する
-        /// </summary>
-        /// <returns>回収金種、入力エラーまたは割当不可の場合null</returns>
-        private List<Denomination> getAmountDenomi()
-        {
-            double amount = CommonUtility.getDoubleTextValue(tbAmount.Text);
-            if (0 >= amount)
-            {
-                showMessage(Properties.Resources.ALERT_INPUT_NUMBER);
-                return null;
-            }
-
-            List<Denomination> denomi = DenomiGrid.getAmountDenomi(dgvDenomi, clmQuantity.Index, mDenomiList, amount);
-            if (null == denomi)
-            {
-                showMessage(Properties.Resources.ALERT_OVER_AMOUNT);
-            }
-            return denomi;
-        }
-
-        private void showMessage(string inMessage)
-        {
-            frmMessage dlg = new frmMessage();
-            dlg.Message = inMessage;
-            dlg.ShowDialog();
         }
     }
 }

@@ -479,7 +479,7 @@ namespace POSStandard
                     result = 8;
                     break;
 
-                case 4164:
+                case 4084:
                     result = 9;
                     break;
 

@@ -30,24 +30,15 @@ namespace LantaFenStub
         static int Main(string[] args)
         {
             int port = 9090;
-            string stock = null;
             for (int i = 0; i + 1 < args.Length; i++)
             {
                 if (args[i] == "--port") port = int.Parse(args[++i]);
-                else if (args[i] == "--stock") stock = args[++i];
             }
-            stock = stock ?? FindStock();
-            if (stock == null || !File.Exists(stock))
+            string stock = FindStock();
+            if (stock == null)
             {
-                Console.Error.WriteLine("stock file not found: " + (stock ?? "stock.txt"));
+                Console.Error.WriteLine("stock file not found: stock.txt");
                 return 2;
-            }
-            if (port == 0)
-            {
-                var probe = new TcpListener(IPAddress.Loopback, 0);
-                probe.Start();
-                port = ((IPEndPoint)probe.LocalEndpoint).Port;
-                probe.Stop();
             }
             var machine = new Machine(stock) { Port = port };
             machine.Ev = new Events();

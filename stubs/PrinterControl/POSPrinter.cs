@@ -3,7 +3,6 @@ namespace SMJOPOSPOSPrinterControlObjectLib
 {
   using System;
   using System.Collections.Generic;
-  using System.Configuration;
   using System.IO;
   using System.Runtime.InteropServices;
   using System.Text;
@@ -11,11 +10,11 @@ namespace SMJOPOSPOSPrinterControlObjectLib
 
   /// <summary>
   /// A receipt printer with cover and paper sensors. Where the output goes and the device's condition
-  /// come from environment variables, or else from the host program's appSettings:
-  /// PRINTER_OUTPUT / PrinterOutput: file each printed transaction is appended to (UTF-8); none: standard output.
+  /// come from environment variables:
+  /// PRINTER_OUTPUT: file each printed transaction is appended to (UTF-8); none: standard output.
   /// CharacterSet takes 932 (Shift_JIS), 997 (Unicode), 998 (ASCII) or 999 (ANSI).
-  /// PRINTER_FAULT / PrinterFault: off (powered off: enabling fails), cover-open or paper-empty (printing fails).
-  /// PRINTER_NO_IDLE / PrinterNoIdle: any value but 0: the device never reports that it is idle.
+  /// PRINTER_FAULT: off (powered off: enabling fails), cover-open or paper-empty (printing fails).
+  /// PRINTER_NO_IDLE: any value but 0: the device never reports that it is idle.
   /// Events reach the sinks on the thread that created the object, as a COM control's do.
   /// </summary>
   [Guid("8F697AEF-6FF2-47A5-B80B-5355E151414E")]
@@ -57,11 +56,6 @@ namespace SMJOPOSPOSPrinterControlObjectLib
     public int Advise(_DPOSPrinterEvents sink)
     {
       lock (sinks) { sinks.Add(nextCookie, sink); return nextCookie++; }
-    }
-
-    public void Unadvise(int cookie)
-    {
-      lock (sinks) sinks.Remove(cookie);
     }
 
     public int Open(string DeviceName)
@@ -174,7 +168,7 @@ namespace SMJOPOSPOSPrinterControlObjectLib
       {
         if (!opened) { Result(OPOS_E_CLOSED); return; }
         if (!claimed) { Result(OPOS_E_NOTCLAIMED); return; }
-        if (value && Setting("PRINTER_FAULT", "PrinterFault") == "off") { Result(OPOS_E_NOHARDWARE); return; }
+        if (value && Setting("PRINTER_FAULT") == "off") { Result(OPOS_E_NOHARDWARE); return; }
         enabled = value;
         Result(OPOS_SUCCESS);
       }
@@ -197,7 +191,7 @@ namespace SMJOPOSPOSPrinterControlObjectLib
       {
         if (!Settable()) return;
         flagWhenIdle = value;
-        string noIdle = Setting("PRINTER_NO_IDLE", "PrinterNoIdle");
+        string noIdle = Setting("PRINTER_NO_IDLE");
         if (value && enabled && (noIdle == "" || noIdle == "0"))
         {
           flagWhenIdle = false;
@@ -226,7 +220,7 @@ namespace SMJOPOSPOSPrinterControlObjectLib
       if (!claimed) return Result(OPOS_E_NOTCLAIMED);
       if (!enabled) return Result(OPOS_E_DISABLED);
       if (station != PTR_S_RECEIPT) return Result(OPOS_E_ILLEGAL);
-      string fault = Setting("PRINTER_FAULT", "PrinterFault");
+      string fault = Setting("PRINTER_FAULT");
       if (fault == "cover-open") return Result(OPOS_E_EXTENDED, OPOS_EPTR_COVER_OPEN);
       if (fault == "paper-empty") return Result(OPOS_E_EXTENDED, OPOS_EPTR_REC_EMPTY);
       return OPOS_SUCCESS;
@@ -272,7 +266,7 @@ namespace SMJOPOSPOSPrinterControlObjectLib
 
     void Output(string text)
     {
-      string path = Setting("PRINTER_OUTPUT", "PrinterOutput");
+      string path = Setting("PRINTER_OUTPUT");
       if (path != "")
       {
         File.AppendAllText(path, text, new UTF8Encoding(false));
@@ -293,9 +287,9 @@ namespace SMJOPOSPOSPrinterControlObjectLib
       else deliver(null);
     }
 
-    static string Setting(string variable, string key)
+    static string Setting(string variable)
     {
-      return Environment.GetEnvironmentVariable(variable) ?? ConfigurationManager.AppSettings[key] ?? "";
+      return Environment.GetEnvironmentVariable(variable) ?? "";
     }
   }
 }

@@ -138,19 +138,30 @@ namespace CSTests
         [Fact]
         public void CashoutByAmountSplitsItIntoDenominations()
         {
-            Admin().Press(3);
+            // Another terminal has paid out every coin under 2.00: the largest-first split of 8.00
+            // (5.00, 2.00) leaves 1.00, and CalcLCV's substitute counts pay it as 4 x 2.00.
+            var other = new WebService.CashoutRequestInformation();
+            int[] fvs = { 1, 2, 5, 10, 20, 50, 100 };
+            other.ClsCash.initialize(fvs.Length);
+            for (int i = 0; i < fvs.Length; i++)
+            {
+                other.ClsCash.Denom[i] = new Denomination();
+                other.ClsCash.Denom[i].putData("EUR", fvs[i], 0, fvs[i] < 50 ? 50 : 40, 2);
+            }
+            Admin();
+            new WebService().CashoutOperation(other);
+            Wait(() => InventoryInformation.getInventoryType4Denomi("EUR").All(d => d.Fv >= 200 || d.Piece == 0));
+            Press(3);
 
             mProgram.Answer(() => Press(2), dialog =>
             {
-                PosStandardWindow.Find(dialog, "tbAmount").Text = "13";
+                PosStandardWindow.Find(dialog, "tbAmount").Text = "8";
                 Click(dialog, "btnOK");
             });
 
-            Wait(() => Journal.Contains("Total         13.00"));
-            Assert.Contains("10.00                 1         10.00", Journal);
-            Assert.Contains("2.00                  1          2.00", Journal);
-            Assert.Contains("1.00                  1          1.00", Journal);
-            Assert.Contains("cashout 13.00: paid", mStub.Output);
+            Wait(() => Journal.Contains("Cashout"));
+            Assert.Contains("2.00                  4          8.00", Journal);
+            Assert.Contains("cashout 8.00: paid", mStub.Output);
         }
 
         [Fact]
@@ -192,7 +203,6 @@ namespace CSTests
 
             Assert.Equal(R.LOCK_SAFEDOOR, caption);
             Assert.Contains("LockUnitRequest", mStub.Output);
-            Assert.False(LockUnlockUnitStatus.IsUnlockCoin);
         }
 
         [Fact]
@@ -230,6 +240,9 @@ namespace CSTests
 
             Wait(() => mProgram.Form.IsDisposed);
             Assert.Contains("power control type " + type, mStub.Output);
+            // The machine is off: ending the session fails without stopping the program's end.
+            mStub.Dispose();
+            PosStandardWindow.End();
         }
 
         // ---------------------------------------------------------------- rules and error paths

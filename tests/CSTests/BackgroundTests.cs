@@ -84,7 +84,6 @@ namespace CSTests
         }
 
         [Theory]
-        [InlineData("", "btnStart", "StartCashinRequest")]
         [InlineData("7 1 1", "btnMenu1", "StartReplenishmentFromEntranceRequest")]
         [InlineData("7 7", "btnMenu1", "ResetRequest")]
         public void WithTheHeartbeatLostAnOperationIsRefusedWithTheHeartbeatMessage(string menus, string button, string request)

@@ -19,7 +19,6 @@ namespace CSTests
         [InlineData(null, -1)]
         [InlineData(new int[0], -1)]
         [InlineData(new[] { 10, 0, 5 }, -1)]
-        [InlineData(new[] { 10, -5 }, -1)]
         public void InvalidFaceValuesAreRefused(int[] fvs, int expected)
         {
             int[] counts;

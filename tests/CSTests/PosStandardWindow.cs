@@ -77,6 +77,12 @@ namespace CSTests
             return this;
         }
 
+        /// <summary>What Main does once frmProcess has ended.</summary>
+        public static void End()
+        {
+            Program.GetType("POSStandard.Program").GetMethod("closeSession", BindingFlags.NonPublic | BindingFlags.Static).Invoke(null, null);
+        }
+
         /// <summary>A control of frmProcess (or of an open form) by its name.</summary>
         public Control Find(string name)
         {

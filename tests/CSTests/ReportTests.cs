@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Text.RegularExpressions;
@@ -61,6 +62,7 @@ namespace CSTests
             string[] row = Rows(report).Last();
             Assert.Equal(new[] { DateTime.Now.ToString("yyyy/MM/dd"), "Change", "1,234.50", "1,240.00", "5.50", "" },
                 new[] { row[0], row[2], row[3], row[4], row[5], row[6] });
+            AssertNoMarkers(report);
         }
 
         [Theory]
@@ -82,21 +84,31 @@ namespace CSTests
         }
 
         [Fact]
-        public void TheTransactionLogLineIsReadBackIntoTheReportRow()
+        public void AfterCollectAllTheInventoryReportShowsTheStandInsCollectionBoxes()
         {
-            string report = TempFile();
+            // On a stand-in of its own: the collect empties the stock the sale test pays change from.
+            using (var stub = new StubFixture())
+            using (var program = new PosStandardWindow(stub).Open())
+            {
+                foreach (int menu in new[] { 7, 1, 2 })
+                {
+                    program.Click("btnMenu" + menu);
+                }
+                program.Answer(() => program.Click("btnMenu1"), dialog => ((Button)PosStandardWindow.Find(dialog, "btnOK")).PerformClick());
+                Assert.True(PosStandardWindow.WaitUntil(() => program.Find("tbJournal").Text.Contains("Total") && program.Find("btnMenu7").Enabled));
 
-            ReportLog.writeTranLog("0002", 12345.6, 12400, 54.4, "Change");
-            ReportLog.createTransactionReport(report, ReportLog.getLogFile("TransactionLog"));
+                List<string> text = Rows(OpenReport(2, false, program)).Select(r => string.Join("|", r)).ToList();
 
-            // Seven comma-separated fields, the amounts without thousands separators.
-            string line = File.ReadAllLines(ReportLog.getLogFile("TransactionLog")).Last();
-            Assert.Equal(new[] { "0002", "Change", "12345.60", "12400.00", "54.40" },
-                line.Split(',').Where((field, i) => i == 0 || i > 2));
-            string[] row = Rows(report).Last();
-            Assert.Equal(new[] { "Change", "12,345.60", "12,400.00", "54.40", "0002" }, row.Skip(2));
-            Assert.Equal(line.Split(',')[2], row[1]);
-            AssertNoMarkers(report);
+                stub.Send("status");
+                Assert.True(stub.WaitForOutput("sales total", 10000));
+                Match stock = Regex.Match(stub.Output, @"notes ([\d.]+), coins ([\d.]+), doors");
+                decimal notes = decimal.Parse(stock.Groups[1].Value, CultureInfo.InvariantCulture);
+                decimal coins = decimal.Parse(stock.Groups[2].Value, CultureInfo.InvariantCulture);
+                // Coins first, then notes: the stackers are empty, each collection box holds its stock.
+                Assert.Equal(new[] { "0.00", Money(coins), "0.00", Money(notes) },
+                    text.Where(r => r.StartsWith("The amount of cash in")).Select(r => r.Split('|')[1]));
+                Assert.Equal("Overall condition cash|" + Money(notes + coins), text.Last());
+            }
         }
 
         [Fact]
@@ -176,15 +188,16 @@ namespace CSTests
         /// Function, Admin, Report, then the report's button: frmReport opens; the report is
         /// written (to Excel or printed) with OK. Returns the report file it names.
         /// </summary>
-        private string OpenReport(int slot, bool printer)
+        private string OpenReport(int slot, bool printer, PosStandardWindow program = null)
         {
+            program = program ?? mProgram;
             foreach (int menu in new[] { 7, 1, 7 })
             {
-                mProgram.Click("btnMenu" + menu);
+                program.Click("btnMenu" + menu);
             }
             string report = null;
-            mProgram.Messages.Clear();
-            mProgram.Answer(() => mProgram.Click("btnMenu" + slot), form =>
+            program.Messages.Clear();
+            program.Answer(() => program.Click("btnMenu" + slot), form =>
             {
                 report = PosStandardWindow.Find(form, "lblFilePathContent").Text;
                 ((RadioButton)PosStandardWindow.Find(form, printer ? "rbnPrinter" : "rbnExcel")).Checked = true;
@@ -211,6 +224,11 @@ namespace CSTests
             return doc.SelectNodes("//ss:Row", ns).Cast<XmlNode>()
                 .Select(row => row.SelectNodes("ss:Cell", ns).Cast<XmlNode>().Select(cell => cell.InnerText.Trim()).ToArray())
                 .ToList();
+        }
+
+        private static string Money(decimal amount)
+        {
+            return amount.ToString("N2", CultureInfo.InvariantCulture);
         }
 
         private static void AssertNoMarkers(string report)

@@ -254,6 +254,11 @@ namespace CSTests
 
             mProgram.Answer(() => Click("btnMenu8"), confirm => ((Button)PosStandardWindow.Find(confirm, "btnOK")).PerformClick());
             Assert.True(mProgram.Form.IsDisposed);
+
+            PosStandardWindow.End();
+            // The listener frmProcess registered, at the same address and port, then the session.
+            Assert.Matches("CALL UnRegisterEventRequest .*127\\.0\\.0\\.1.*>" + PosStandardWindow.Settings["RegisterEventPort"] + "<", mStub.Output);
+            Assert.Contains("CALL CloseRequest", mStub.Output);
         }
 
         [Theory]

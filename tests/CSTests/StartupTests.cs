@@ -38,6 +38,9 @@ namespace CSTests
             // stock was read.
             Assert.Contains("RegisterEventRequest", mStub.Output);
             Assert.Contains("InventoryRequest", mStub.Output);
+            Assert.Equal(1, DeviceStatus.getStatusCode());
+            Assert.Equal("1000", DeviceStatus.getRBWStatus());
+            Assert.Equal("1000", DeviceStatus.getRCWStatus());
         }
 
         [Theory]

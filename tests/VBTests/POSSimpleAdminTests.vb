@@ -182,7 +182,9 @@ Public Class POSSimpleAdminTests
         Assert.Contains("doors " & devid & " unlocked", MachineStatus())
 
         Click(lockItem)
-        Assert.DoesNotContain(devid & " unlocked", MachineStatus())
+        Dim status As String = MachineStatus()
+        Assert.NotNull(status)
+        Assert.DoesNotContain(devid & " unlocked", status)
         Assert.Empty(window.Messages)
         Assert.False(window.Form.repFC_state)
     End Sub

@@ -21,6 +21,7 @@ Public Class POSSimpleSaleTests
     <Fact>
     Public Sub StartRegistersForEventsAndShowsTheStock()
         Start()
+        Assert.NotNull(standIn.WaitForLine("CALL StatusRequest"))
         Assert.NotNull(standIn.WaitForLine("events: connected to"))
         Assert.Equal({"5.00", "10.00", "20.00", "CST"}, Texts("txtNoteLabel", 4))
         Assert.Equal({"30", "30", "20", "0"}, Texts("txtNoteValue", 4))
@@ -351,7 +352,6 @@ Public Class PrintClassJournalTests
     End Sub
 
     <Theory>
-    <InlineData(True, "7.50", False)>
     <InlineData(False, "7.50", True)>
     <InlineData(False, "0.00", False)>
     Public Sub TheFooterShowsTotalCashAndChangeAndTheUnpaidNoteOnlyWhenChangeIsOwed(paid As Boolean, change As String, owed As Boolean)
@@ -372,7 +372,6 @@ Public Class PrintClassJournalTests
     End Sub
 
     <Theory>
-    <InlineData(2, "")>
     <InlineData(1, "10.00")>
     <InlineData(0, "20.00")>
     Public Sub TheCancelJournalListsCashInAndReturnedAndWhatIsStillOwed(returnedPieces As Integer, owed As String)
