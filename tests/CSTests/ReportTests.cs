@@ -62,6 +62,7 @@ namespace CSTests
             string[] row = Rows(report).Last();
             Assert.Equal(new[] { DateTime.Now.ToString("yyyy/MM/dd"), "Change", "1,234.50", "1,240.00", "5.50", "" },
                 new[] { row[0], row[2], row[3], row[4], row[5], row[6] });
+            Assert.Equal(File.ReadAllLines(ReportLog.getLogFile("TransactionLog")).Last().Split(',')[2], row[1]);
             AssertNoMarkers(report);
         }
 
