@@ -681,9 +681,7 @@ namespace POSStandard
                             writer.WriteLine("<Row ss:AutoFitHeight=\"0\">");
                             writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"7\" ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", denom_value));
                             writer.WriteLine(String.Format("<Cell ss:MergeAcross=\"2\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0}</Data></Cell>", denom_quantity));
-                            // This amount is written without CultureResources.Culture or N2,
-                            // unlike the matching note row.
-                            writer.WriteLine(String.Format("<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0}</Data></Cell>", total_value));
+                            writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_value));
                             writer.WriteLine("</Row>");
                             strRows++;
                         }

@@ -109,6 +109,11 @@ namespace CSTests
                 Assert.Equal(new[] { "0.00", Money(coins), "0.00", Money(notes) },
                     text.Where(r => r.StartsWith("The amount of cash in")).Select(r => r.Split('|')[1]));
                 Assert.Equal("Overall condition cash|" + Money(notes + coins), text.Last());
+                // Each coin collection box row: Value|Number|Sum, the Sum with two decimals.
+                List<string[]> cofb = text.SkipWhile(r => r != "CollectionCassette").Skip(2)
+                    .TakeWhile(r => !r.StartsWith("The amount of cash in")).Select(r => r.Split('|')).ToList();
+                Assert.NotEmpty(cofb);
+                Assert.All(cofb, r => Assert.Equal(Money(decimal.Parse(r[0], CultureInfo.InvariantCulture) * int.Parse(r[1])), r[2]));
             }
         }
 
@@ -152,7 +157,7 @@ namespace CSTests
             Assert.Equal(new[]
             {
                 "Coins", "Cassette No|Value|Number|Sum", "1|0.10|5|0.50", "2|0.20|1|0.20", "The amount of cash in cassettes|0.70",
-                "CollectionCassette", "Value|Number|Sum", "2.00|3|6", "1.00|2|2", "The amount of cash in the Collection|8.00",
+                "CollectionCassette", "Value|Number|Sum", "2.00|3|6.00", "1.00|2|2.00", "The amount of cash in the Collection|8.00",
                 "Overall condition cash|8.70",
                 "Notes", "Cassette No|Value|Number|Sum", "1|5.00|4|20.00", "The amount of cash in cassettes|20.00",
                 "CollectionCassette", "Value|Number|Sum", "10.00|2|20.00", "20.00|1|20.00", "The amount of cash in the Collection|40.00",
