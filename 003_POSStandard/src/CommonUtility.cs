@@ -531,7 +531,7 @@ namespace POSStandard
                 bool over = true;
                 for (i = denominationList.Count - 1; i >= 0; i--)
                 {
-                    if (0 < denominationList[i].Fv)
+                    if (0 < denominationList[i].Fv && inCc == denominationList[i].Cc)
                     {
                         break;
                     }
@@ -551,7 +551,7 @@ namespace POSStandard
                         int current = denominationList[index].Fv;
                         int piece = denominationList[index].Piece;
 
-                        if ((0 != current) && (current < rem))
+                        if ((0 != current) && (current < rem) && (inCc == denominationList[index].Cc))
                         {
                             coin[index] = (int)(rem / current);
                             if (piece < coin[index])
@@ -572,7 +572,10 @@ namespace POSStandard
                             tmpres = 0;
                             for (int j = index + 1; j < denominationList.Count; j++)
                             {
-                                tmpres += denominationList[j].Fv * denominationList[j].Piece;
+                                if (inCc == denominationList[j].Cc)
+                                {
+                                    tmpres += denominationList[j].Fv * denominationList[j].Piece;
+                                }
                             }
 
                             if (index + 1 < denominationList.Count && tmpres < rem)
@@ -666,7 +669,17 @@ namespace POSStandard
                 {
                     for (int j = 0; j < cashoutDenomiList.Count; j++)
                     {
-                        cashoutDenomiList[j].Piece = coin[j];
+                        for (int k = 0; k < denominationList.Count; k++)
+                        {
+                            if (cashoutDenomiList[j].Cc == denominationList[k].Cc
+                                && cashoutDenomiList[j].Fv == denominationList[k].Fv
+                                && cashoutDenomiList[j].Devid == denominationList[k].Devid
+                                && cashoutDenomiList[j].Revision == denominationList[k].Revision)
+                            {
+                                cashoutDenomiList[j].Piece = coin[k];
+                                break;
+                            }
+                        }
                     }
                 }
                 else
