@@ -423,7 +423,7 @@ namespace POSStandard
             {
                 tmpItem += getJournalBorder('!');
                 tmpItem += "Please goto customer desk with this";
-                tmpItem += string.Format(CultureResources.Culture, "ticket and get cash. {0:N2}", (total[0] - total[1]) / 100d);
+                tmpItem += string.Format(CultureResources.Culture, "ticket and get cash. {0:N2}", (total[0] - total[1]));
                 tmpItem += getJournalBorder('!');
             }
             tmpItem += getJournalBorder('=');
@@ -583,6 +583,7 @@ namespace POSStandard
                 }
             }
             tmp += tmpItem;
+            refTotal = refTotal + mainTotal + subTotal;
 
             // The "Nothing" line is added when no main-currency denomination was found, including
             // when the array is null.
@@ -880,6 +881,8 @@ namespace POSStandard
                     }
                 }
             }
+
+            refTotal = refTotal + mainTotal + subTotal;
 
             // The main total line is always printed, even when there are no main-currency lines.
             tmpItem += getJournalBorder('-');
