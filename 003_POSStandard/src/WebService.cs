@@ -173,7 +173,8 @@ namespace POSStandard
                 //Host名を比較して：originalHostがproxyHostUrlの部分文字列なら
                 string originalHost = wr.RequestUri.Host;
                 string proxyHostUrl = Properties.Settings.Default.POSStandard_WebReference_LantaFenService;
-                if (proxyHostUrl.IndexOf(originalHost) > 0)
+                if (proxyHostUrl.IndexOf(originalHost) > 0 &&
+                    sslPolicyErrors == SslPolicyErrors.RemoteCertificateNameMismatch)
                 {
                     //Host名が一致する証明書のみ受け入れる
                     return true; //信頼する
