@@ -11,6 +11,11 @@ namespace POSStandard
         /// </summary>
         private string mMessage = null;
 
+        /// <summary>
+        /// True while the constructor is showing its own initialization error form.
+        /// </summary>
+        private static bool mShowingInitError = false;
+
         public frmMessage()
         {
             try
@@ -21,9 +26,20 @@ namespace POSStandard
             {
                 LogWriter.writeDebugLog(ex.ToString());
                 string strErrorMessage = "Error Initialize" + "\r\n\r\n" + Properties.Resources.EXCEPTION_MSG;
-                frmMessage objFormMessage = new frmMessage();
-                objFormMessage.Message = strErrorMessage;
-                objFormMessage.ShowDialog();
+                if (!mShowingInitError)
+                {
+                    mShowingInitError = true;
+                    try
+                    {
+                        frmMessage objFormMessage = new frmMessage();
+                        objFormMessage.Message = strErrorMessage;
+                        objFormMessage.ShowDialog();
+                    }
+                    finally
+                    {
+                        mShowingInitError = false;
+                    }
+                }
             }
         }
 
