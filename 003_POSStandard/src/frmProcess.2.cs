@@ -376,6 +376,7 @@ namespace POSStandard
 
             MenuBtnManager.GetUniqueInstance().ManualInputEvent -= new EventHandler(clsMenuBtnManager_ManualInputEvent);
             MenuBtnManager.GetUniqueInstance().CancelCashinEvent -= new EventHandler(clsMenuBtnManager_CancelCashinEvent);
+            MenuBtnManager.GetUniqueInstance().EndCashinEvent -= new EventHandler(clsMenuBtnManager_EndCashinEvent);
             MenuBtnManager.GetUniqueInstance().StartReplenishmentFromEntranceEvent -= new EventHandler(clsMenuBtnManager_StartReplenishmentFromEntranceEvent);
             MenuBtnManager.GetUniqueInstance().CancelReplenishmentFromEntranceEvent -= new EventHandler(clsMenuBtnManager_CancelReplenishmentFromEntranceEvent);
             MenuBtnManager.GetUniqueInstance().EndReplenishmentFromEntranceEvent -= new EventHandler(clsMenuBtnManager_EndReplenishmentFromEntranceEvent);
@@ -383,6 +384,7 @@ namespace POSStandard
             MenuBtnManager.GetUniqueInstance().CollectEvent -= new EventHandler(clsMenuBtnManager_CollectEvent);
             MenuBtnManager.GetUniqueInstance().ResetEvent -= new EventHandler(clsMenuBtnManager_ResetEvent);
             MenuBtnManager.GetUniqueInstance().PowerControlEvent -= new EventHandler(clsMenuBtnManager_PowerControlEvent);
+            MenuBtnManager.GetUniqueInstance().ProcessImgChangeEvent -= new EventHandler(clsMenuBtnManager_ProcessImgChangeEvent);
             MenuBtnManager.GetUniqueInstance().RefillEvent -= new EventHandler(clsMenuBtnManager_RefillEvent);
             MenuBtnManager.GetUniqueInstance().EndRefillEvent -= new EventHandler(clsMenuBtnManager_EndRefillEvent);
             MenuBtnManager.GetUniqueInstance().UnlockSafedoorEvent -= new EventHandler(clsMenuBtnManager_UnlockSafedoorEvent);
