@@ -24,7 +24,7 @@ namespace POSStandard
                 mChange = double.Parse((string)dgvr.Cells["clmPrice"].Value);
 
                 //Quantity setting
-                mNumber = int.Parse(tbNumber.Text);
+                int.TryParse(tbNumber.Text, out mNumber);
 
                 // A zero quantity is rejected before the total changes, so nothing reaches the
                 // journal or the machine.
@@ -1328,11 +1328,16 @@ namespace POSStandard
             xmlDoc.XmlResolver = null;
             xmlDoc.Load(Filepath);
 
-            // Walks every sibling after the first "Source" element, including comments or other
-            // element names, and reads "cc" and "amount" from each one. A sibling without those
-            // attributes throws a NullReferenceException here, and this method does not catch it.
+            // Walks every sibling after the first "Source" element, including other element
+            // names, and reads "cc" and "amount" from each element. Comments and other non-element
+            // nodes are skipped. An element without those attributes throws a
+            // NullReferenceException here, and this method does not catch it.
             for (System.Xml.XmlNode nodeSource = xmlDoc["Exchange"]["Source"]; nodeSource != null; nodeSource = nodeSource.NextSibling)
             {
+                if (nodeSource.NodeType != System.Xml.XmlNodeType.Element)
+                {
+                    continue;
+                }
                 ExchangePatternData exchangePatternData = new ExchangePatternData();
                 exchangePatternData.Cc = nodeSource.Attributes["cc"].Value;
                 exchangePatternData.Amount = CommonUtility.getDoubleTextValue(nodeSource.Attributes["amount"].Value);
