@@ -450,7 +450,7 @@ namespace POSStandard
                 // are hidden.
                 if (noteTypeList.Count > i)
                 {
-                    noteLabels[i].Text = string.Format("{0}", noteTypeList[i].Fv / INVENTORY_HEIGHT_COIN_ONLY).Trim();
+                    noteLabels[i].Text = string.Format("{0}", noteTypeList[i].Fv / 100).Trim();
                     noteTextBoxs[i].Text = string.Format("{0}", noteTypeList[i].Piece);
                     // Status is used as an index into inventoryBackColor, so every status the
                     // device reports needs an entry there.
