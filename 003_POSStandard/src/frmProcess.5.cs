@@ -910,6 +910,7 @@ namespace POSStandard
 
         private void clsWebService_CompleteCashout(object sender, EventArgs e)
         {
+            bool lRetryPending = false;
             try
             {
                 mEndProcess = true;
@@ -964,7 +965,7 @@ namespace POSStandard
                     else if ("11" == mResult)
                     {
                         // After five retries of "11" the payout gives up with an error message.
-                        // The counter is left above zero, so the finally block skips the reset.
+                        // No retry is pending, so the finally block resets the screen.
                         if (5 <= mRetryCount)
                         {
                             WebService.Instance.CompleteCashout -= new EventHandler(clsWebService_CompleteCashout);
@@ -983,8 +984,8 @@ namespace POSStandard
                         }
                         else
                         {
-                            // The counter stays above zero through the retry, so the finally block
-                            // below skips unsubscribing and resetting the screen.
+                            // Once the retry is sent, the finally block below skips
+                            // unsubscribing and resetting the screen.
                             mRetryCount++;
 
                             //1秒待機
@@ -993,6 +994,7 @@ namespace POSStandard
                             // each reply is handled once, not once per retry.
                             WebService.Instance.CompleteCashout -= new EventHandler(clsWebService_CompleteCashout);
                             doExchangeCashout();
+                            lRetryPending = true;
                         }
                     }
                     else
@@ -1041,9 +1043,8 @@ namespace POSStandard
             }
             finally
             {
-                // Cleanup runs only when no retry is pending: either success, which set the
-                // counter to 0, or a path where the counter was already 0.
-                if (0 >= mRetryCount)
+                // Cleanup runs on every outcome except when a retry has been sent.
+                if (!lRetryPending)
                 {
                     WebService.Instance.CompleteCashout -= new EventHandler(clsWebService_CompleteCashout);
                     mIsExchanging = false;

@@ -383,8 +383,7 @@ namespace CSTests
             Assert.Equal(6, Since().Split('\n').Count(l => l.Contains("cashout 10.00: result 11")));
             Assert.StartsWith(Res("ERROR_CASHOUT") + "(11)", mProgram.Messages.Single());
 
-            // The next exchange pays out once and its reply is handled once.
-            Click("btnMenu8");
+            // Giving up resets the screen; the next exchange pays out once and its reply is handled once.
             Assert.True(PosStandardWindow.WaitUntil(() => Find("btnStart").Enabled));
             int handled = PayoutsLogged();
             StartExchange();
