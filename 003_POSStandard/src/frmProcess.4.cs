@@ -1078,8 +1078,9 @@ namespace POSStandard
                 this.startTimer();
 
                 this.changeImage(true);
-                // The completion handler is added on every reset, so each reset adds one more
-                // subscription unless the handler removes itself.
+                // A reset that never answered left its handler subscribed, so it is removed before
+                // it is added again and each reset is handled once.
+                WebService.Instance.CompleteReset -= new EventHandler(this.clsWebService_CompleteReset);
                 WebService.Instance.CompleteReset += new EventHandler(this.clsWebService_CompleteReset);
                 WebService.Instance.ResetOperation();
             }

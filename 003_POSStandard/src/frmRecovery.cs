@@ -122,6 +122,8 @@ namespace POSStandard
             {
                 mIsReset = false;
                 pbRecovery.Enabled = false;
+                // A reset that never answered leaves its handler on the singleton; it goes with the form.
+                WebService.Instance.CompleteReset -= new EventHandler(clsWebService_CompleteReset);
                 Close();
             }
             catch (Exception ex)
