@@ -116,9 +116,12 @@ namespace CSTests
             Assert.EndsWith(",Collect", LastLine("CollectChargeLog"));
         }
 
-        [Fact]
-        public void CashoutByNumberPaysThePiecesWithTheReason()
+        [Theory]
+        [InlineData(false)]
+        [InlineData(true)]
+        public void CashoutByNumberPaysThePiecesWithTheReason(bool subCurrency)
         {
+            PosStandardWindow.Settings["IsEnableSubCurrency"] = subCurrency;
             Admin().Press(3);
 
             mProgram.Answer(() => Press(1), dialog =>

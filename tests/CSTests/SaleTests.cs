@@ -87,6 +87,24 @@ namespace CSTests
         }
 
         [Fact]
+        public void AnItemPickedWhileTheQuantityBoxShowsTheBalanceIsRefusedAsQuantityZero()
+        {
+            mProgram.Open();
+            StartSale();
+            Click("btnMode");
+            Click("btnMenu1");
+            Insert("1000x1", 10);
+            Assert.True(Find("dgvItemList").Visible);
+            Assert.Equal(N2(10), Text("tbNumber"));
+
+            mProgram.Answer(() => DoubleClickItem("Tea"));
+
+            Assert.Equal(new[] { Res("ALERT_QUANTITY_ZERO") }, mProgram.Messages);
+            Assert.Equal(N2(0), Text("tbTotal"));
+            CancelSale();
+        }
+
+        [Fact]
         public void ManualCashInAddsTheTypedAmountToTheDeposit()
         {
             mProgram.Open();
@@ -173,9 +191,12 @@ namespace CSTests
             Assert.Single(JournalFiles("CashinCancel").Except(before));
         }
 
-        [Fact]
-        public void ExchangePatternPaysOutTheChosenCashForTheDeposit()
+        [Theory]
+        [InlineData(false)]
+        [InlineData(true)]
+        public void ExchangePatternPaysOutTheChosenCashForTheDeposit(bool subCurrency)
         {
+            PosStandardWindow.Settings["IsEnableSubCurrency"] = subCurrency;
             mProgram.Open();
             StartExchange();
             var tabs = (TabControl)Find("tcExchange");
