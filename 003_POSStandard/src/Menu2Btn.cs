@@ -5,7 +5,6 @@ namespace POSStandard
 {
 	/// <summary>
 	/// メニュー2ボタンクラス。
-	/// 【PM_FBX対応】
 	/// </summary>
 
 	class Menu2Btn : MenuBtnBase

@@ -773,7 +773,7 @@ namespace POSStandard
                 CompleteEndReplenishmentFromEntrance(this, e);
         }
 
-        public class CashoutRequestInformation         //ent_COT-01-004
+        public class CashoutRequestInformation
         {
             private int mDelayType;
             public int DelayType
@@ -1933,7 +1933,6 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]AdjustTimeOperationCompleted End");
         }
 
-        //ent_OPT-01-002
         public event EventHandler CompleteAdjustTimeOperation;
         protected virtual void OnCompleteAdjustTimeOperation(EventArgs e)
         {

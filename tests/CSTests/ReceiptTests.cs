@@ -7,7 +7,7 @@ using Xunit;
 namespace CSTests
 {
     /// <summary>
-    /// POSStandard's receipts (issue 9): with PrintReceipt on, a finished sale's journal file goes
+    /// POSStandard's receipts: with PrintReceipt on, a finished sale's journal file goes
     /// through OPOSPrinter (setting OposPrinterExe) to the printer stand-in, whose output file is
     /// named by PRINTER_OUTPUT; a print that fails shows ERROR_PRINT_RECEIPT.
     /// </summary>

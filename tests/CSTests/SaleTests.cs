@@ -11,7 +11,7 @@ using Xunit;
 namespace CSTests
 {
     /// <summary>
-    /// The sale screen of POSStandard (issue 8, jobs 1-8) driven through frmProcess's own buttons
+    /// The sale screen of POSStandard driven through frmProcess's own buttons
     /// against the stand-in: a sale from Start to Final or Cancel in its three input modes, the
     /// manual cash-in, the exchange with and without patterns and the exit.
     /// </summary>
