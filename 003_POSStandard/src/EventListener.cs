@@ -45,7 +45,7 @@ namespace POSStandard
 			mTimerCount = 0;
 			timer.Interval = 1000;
 			mIsTimeout = false;
-			mTimeOutValue = 60;
+			mTimeOutValue = Const.Timer.HEARTBEAT_TIMEOUT;
 		}
 		/// <summary>
 		/// タイマの開始、登録

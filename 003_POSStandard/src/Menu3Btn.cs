@@ -29,13 +29,13 @@ namespace POSStandard
 
                 // 終了中状態遷移画面
                 case MenuBtnManager.MenuState.Maintenance:
-                    MenuBtnManager.GetUniqueInstance().powerControl(1);
+                    MenuBtnManager.GetUniqueInstance().powerControl(Const.PowerControl.TYPE_REBOOT);
                     break;
 
                 // 回収遷移画面
                 case MenuBtnManager.MenuState.Collect:
                     // Same flow as Menu4Btn's collect path, but with a different message and
-                    // collect(2).
+                    // Const.CollectFlag.AMOUNT.
                     frmConfirmCollect objFrm = new frmConfirmCollect();
                     objFrm.setCOFBVisible(LockUnlockUnitStatus.IsVisibleCOFB);
                     objFrm.Message = Properties.Resources.COLLECTAMOUNTMSG;
@@ -51,7 +51,7 @@ namespace POSStandard
                         CollectInformation.IFCassetteType = objFrm.getIFCassetteCollect();
 
                         // 回収金額参照処理を行う
-                        MenuBtnManager.GetUniqueInstance().collect(2);
+                        MenuBtnManager.GetUniqueInstance().collect(Const.CollectFlag.AMOUNT);
                     }
                     break;
 

@@ -56,14 +56,14 @@ namespace POSStandard
 
                 //停止遷移画面
                 case MenuBtnManager.MenuState.Maintenance:
-                    // Menu3Btn passes 1 to powerControl in the same menu state.
-                    MenuBtnManager.GetUniqueInstance().powerControl(0);
+                    // Menu3Btn reboots in the same menu state.
+                    MenuBtnManager.GetUniqueInstance().powerControl(Const.PowerControl.TYPE_SHUTDOWN);
                     break;
 
                 //回収遷移画面
                 case MenuBtnManager.MenuState.Collect:
                     // Only OK leads to collection. The destination and IF cassette choices are
-                    // stored in CollectInformation before collect(3) is called, as in Menu3Btn.
+                    // stored in CollectInformation before collect is called, as in Menu3Btn.
                     frmConfirmCollect objFrm = new frmConfirmCollect();
                     objFrm.setCOFBVisible(LockUnlockUnitStatus.IsVisibleCOFB);
                     objFrm.Message = Properties.Resources.COLLECTRESTMSG;
@@ -79,7 +79,7 @@ namespace POSStandard
                         CollectInformation.IFCassetteType = objFrm.getIFCassetteCollect();
 
                         // 回収参照処理を行う
-                        MenuBtnManager.GetUniqueInstance().collect(3);
+                        MenuBtnManager.GetUniqueInstance().collect(Const.CollectFlag.REST);
                     }
                     break;
             }

@@ -391,8 +391,8 @@ namespace POSStandard
 
                             enableChangeControls(true);
 
-                            // Only mode 0 enables the subtotal button here.
-                            if (mChangeMode == 0)
+                            // Only NORMAL mode enables the subtotal button here.
+                            if (mChangeMode == NORMAL)
                             {
                                 //固定釣りモードの場合
                                 enableSubTotalButton(true);
@@ -1058,9 +1058,9 @@ namespace POSStandard
         private void doExchangeCashout()
         {
             WebService.CashoutRequestInformation info = new WebService.CashoutRequestInformation();
-            // Type 2 is passed to the payout request as it stands. The denominations come from
-            // mExchangeDenomiList, which must be filled before this call.
-            info.ClsCash.Type = 2;
+            // The denominations come from mExchangeDenomiList, which must be filled before this
+            // call.
+            info.ClsCash.Type = Const.CashType.CASH_OUT;
             info.ClsCash.initialize(mExchangeDenomiList.Count);
 
             for (int i = 0; i < mExchangeDenomiList.Count; i++)

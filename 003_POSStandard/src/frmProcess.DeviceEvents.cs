@@ -328,9 +328,9 @@ namespace POSStandard
                 lstEnableMenuID.Add(5);
                 enableMenuControls(lstEnableMenuID, true);
                 enableStartButton(false);
-                // The subtotal button is re-enabled only in change mode 0. The change controls and
-                // menu 5 are re-enabled and the start button disabled on every path.
-                if (0 == mChangeMode)
+                // The subtotal button is re-enabled only in NORMAL change mode. The change controls
+                // and menu 5 are re-enabled and the start button disabled on every path.
+                if (NORMAL == mChangeMode)
                 {
                     enableSubTotalButton(true);
                 }
@@ -831,11 +831,11 @@ namespace POSStandard
             {
                 if (0 < mDeposit)
                 {
-                    // Only change modes 0 and 3 show the running difference. It goes negative
-                    // while the deposit is short: a deposit of 10.00 against a total of 12.50
-                    // shows -2.50.
-                    if (0 == mChangeMode
-                        || 3 == mChangeMode)
+                    // Only the NORMAL and MANUAL_INPUT change modes show the running difference.
+                    // It goes negative while the deposit is short: a deposit of 10.00 against a
+                    // total of 12.50 shows -2.50.
+                    if (NORMAL == mChangeMode
+                        || MANUAL_INPUT == mChangeMode)
                     {
                         tbNumber.Text = string.Format(CultureResources.Culture, "{0:N2}", (mDeposit - mTotal));
                     }

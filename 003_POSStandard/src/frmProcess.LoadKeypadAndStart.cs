@@ -51,7 +51,7 @@ namespace POSStandard
         /// <summary>
         /// Height of the inventory panel in pixels.
         /// </summary>
-        private int mInventoryHeight = 170;
+        private int mInventoryHeight = INVENTORY_HEIGHT_BOTH;
         private CultureInfo mCi = CultureInfo.CurrentCulture;
 
 

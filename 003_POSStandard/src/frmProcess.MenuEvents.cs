@@ -277,7 +277,7 @@ namespace POSStandard
             // is abandoned on the fifth tick that sees the Error status, because the check is
             // strictly greater than. This count is not reset by normal ticks within the same job.
             this.mMachineErrorCount = 0;
-            this.mMachineErrorTimeOut = 3;
+            this.mMachineErrorTimeOut = Const.Timer.MACHINE_ERROR_TIMEOUT;
         }
 
         /// <summary> タイマー開始 </summary>
@@ -631,9 +631,9 @@ namespace POSStandard
                 this.enableMenuControls(inDisableIndexs, true);
             }
 
-            // Mode 3 puts the subtotal key and keypad into manual amount entry, with the decimal
-            // point shown.
-            this.mChangeMode = 3;
+            // MANUAL_INPUT puts the subtotal key and keypad into manual amount entry, with the
+            // decimal point shown.
+            this.mChangeMode = MANUAL_INPUT;
             this.enableSubTotalButton(true);
             this.btnSubTotal.Text = POSStandard.Properties.Resources.SETMANUAL;
             this.btnKeyDecimalPoint.Visible = true;
@@ -1157,7 +1157,7 @@ namespace POSStandard
                     // The mix stacker is included only in a full collection when it is in use.
                     if (MixStackerStatus.IsUsedMix)
                     {
-                        CollectInformation.MixType = 1;
+                        CollectInformation.MixType = Const.Collect.MIX_TYPE_ON;
                     }
                     denoms = InventoryInformation.getInventoryType4Denomi(POSStandard.Properties.Settings.Default.MainCurrency);
                     for (int i = 0; i < denoms.Count; i++)

@@ -115,7 +115,7 @@ namespace POSStandard
         /// <param name="e"></param>
         private void tbNumber_KeyDown(object sender, KeyEventArgs e)
         {
-            if (2 == mChangeMode)
+            if (BARCODE == mChangeMode)
             {
                 //Check the pressed key
                 switch (e.KeyCode)
@@ -230,7 +230,7 @@ namespace POSStandard
         /// <param name="e"></param>
         private void tbNumber_Enter(object sender, EventArgs e)
         {
-            if (2 == mChangeMode)
+            if (BARCODE == mChangeMode)
             {
                 mBarcodeModeActiveTextBox = tbNumber;
             }
@@ -275,9 +275,9 @@ namespace POSStandard
         {
             if (mIsHeartBeatReceived)
             {
-                // Mode 0 means manual amount entry, mode 3 means manual cash-in, and modes 1 and 2
-                // do nothing on this button.
-                if (0 == mChangeMode)
+                // NORMAL means manual amount entry, MANUAL_INPUT means manual cash-in, and ITEM
+                // and BARCODE do nothing on this button.
+                if (NORMAL == mChangeMode)
                 {
                     //Acquisition of manually entered values
                     mChange = CommonUtility.getDoubleTextValue(tbChange.Text);
@@ -316,15 +316,15 @@ namespace POSStandard
 
                     return;
                 }
-                else if (1 == mChangeMode)
+                else if (ITEM == mChangeMode)
                 {
                     return;
                 }
-                else if (2 == mChangeMode)
+                else if (BARCODE == mChangeMode)
                 {
                     return;
                 }
-                else if (3 == mChangeMode)
+                else if (MANUAL_INPUT == mChangeMode)
                 {
                     //Operation Mode of manual cash-in
 
