@@ -88,7 +88,7 @@ Public Class PrintClass
         PrintJournal("-----------------------------------")
     End Sub
 
-    Public Sub PrintFooter(ByVal paied As Boolean, ByVal paiedAmount As Integer)
+    Public Sub PrintFooter(ByVal paied As Boolean, ByVal unpaidAmount As Integer)
         PrintJournal("-----------------------------------")
 
         ' Amounts are right-aligned in a 9-character field after 20 spaces, so each text box
@@ -97,9 +97,9 @@ Public Class PrintClass
         PrintJournal(Space(20) & "Cash  " & Space(9 - pFrm.txtDeposit.Text.Length) & pFrm.txtDeposit.Text)
 
         PrintJournal(Space(20) & "Change" & Space(9 - pFrm.txtChange.Text.Length) & pFrm.txtChange.Text & vbCrLf & vbCrLf)
-        ' paiedAmount is in cents: 1250 prints as "12.50". txtChange must hold numeric text.
+        ' unpaidAmount is in cents: 1250 prints as "12.50". txtChange must hold numeric text.
         If Not paied And CDbl(pFrm.txtChange.Text) > 0 Then
-            PrintJournal("Non Paied Amount is " & Format((paiedAmount / 100), "##0.#0") & "Euro")
+            PrintJournal("Non Paied Amount is " & Format((unpaidAmount / 100), "##0.#0") & "Euro")
             PrintJournal("!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!")
             PrintJournal("The Change is not paied. ")
             PrintJournal("Please goto customer desk with this")

@@ -60,15 +60,15 @@ Partial Public Class frmMain
 
     'for Replenishment from cash unit
     Private Sub IFRCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IFRCancelToolStripMenuItem.Click
-        Dim eReqRCW As New WebReference1.LockUnitRequestType
-        Dim eResRCW As New WebReference1.LockUnitResponseType
+        Dim eReq As New WebReference1.LockUnitRequestType
+        Dim eRes As New WebReference1.LockUnitResponseType
 
-        eReqRCW.Id = 1
-        eReqRCW.SeqNo = GetSequenceNumber()
-        eReqRCW.Option = New WebReference1.LockUnitOptionType()
+        eReq.Id = 1
+        eReq.SeqNo = GetSequenceNumber()
+        eReq.Option = New WebReference1.LockUnitOptionType()
         ' The option type holds the device id, so cancelling locks the DEVID_RBW100 unit, as
         ' LockUnit does.
-        eReqRCW.Option.type = DEVID_RBW100
+        eReq.Option.type = DEVID_RBW100
 
         Try
             appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, "LockUnit-Start") 'LOGGING
@@ -76,7 +76,7 @@ Partial Public Class frmMain
             ' later fails.
             repFC_state = False
             ' The result arrives in clsLantaFenService_LockUnitOperationCompleted.
-            Me.clsLantaFenService.LockUnitOperationAsync(eReqRCW)
+            Me.clsLantaFenService.LockUnitOperationAsync(eReq)
 
         Catch ex As Exception
             MsgBox(ex.Message)

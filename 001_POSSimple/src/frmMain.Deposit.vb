@@ -288,7 +288,7 @@ Partial Public Class frmMain
         Dim clsUpdateManualDepositTotalRequestType As New UpdateManualDepositTotalRequestType         'Definition of authentication phase argument
         Dim wkAmount As Long
         Dim IntAmount As Integer
-        Dim RBWAmount As Double
+        Dim otherAmount As Double
         Dim IX As Integer
 
         Dim InType As CurrencyType = Nothing
@@ -302,7 +302,7 @@ Partial Public Class frmMain
                     Exit For
                 End If
             Else
-                If Not Double.TryParse(txtManual(IX).Text, RBWAmount) Then
+                If Not Double.TryParse(txtManual(IX).Text, otherAmount) Then
                     Exit For
                 End If
             End If

@@ -15,7 +15,7 @@ Partial Public Class frmMain
     Public Delegate Sub SetGuidanceCallback(ByVal text As String)
     Public Delegate Sub SetStatusCallback(ByVal i As Integer, ByVal text As String)
     Public Delegate Sub SetWarningLabelCallback(ByVal flg As Integer, ByVal devid As String, ByVal fv As String)
-    Public Delegate Sub ShowRecoveryScreenCallback(ByVal text As String, ByVal text2 As String)
+    Public Delegate Sub ShowRecoveryScreenCallback(ByVal errorCode As String, ByVal recoveryUrl As String)
     Public Delegate Sub StartReplenishmentFromCassetteCallback()
 
 #End Region
@@ -169,14 +169,14 @@ Partial Public Class frmMain
             Dim denoUnitArray() As DenominationType
             Dim idx As Integer
 
-            Dim CashUnitsRes As InventoryResponseType
-            CashUnitsRes = New InventoryResponseType
+            Dim inventoryRes As InventoryResponseType
+            inventoryRes = New InventoryResponseType
 
             ' SelectSingleNode returns Nothing when the element is missing, so a missing Id, SeqNo
             ' or User throws NullReferenceException here.
-            CashUnitsRes.Id = node.SelectSingleNode("./Id").InnerText
-            CashUnitsRes.SeqNo = node.SelectSingleNode("./SeqNo").InnerText
-            CashUnitsRes.User = node.SelectSingleNode("./User").InnerText
+            inventoryRes.Id = node.SelectSingleNode("./Id").InnerText
+            inventoryRes.SeqNo = node.SelectSingleNode("./SeqNo").InnerText
+            inventoryRes.User = node.SelectSingleNode("./User").InnerText
             xnodeCashList = node.SelectNodes("./Cash")
             idx = 0
 
@@ -220,7 +220,7 @@ Partial Public Class frmMain
                 idx = idx + 1
             Next
             'cashタイプ配列をinventoryRTにセット
-            CashUnitsRes.Cash = cashArray
+            inventoryRes.Cash = cashArray
 
             ' CashUnits are parsed the same way: each unit carries its own Denomination list, and
             ' each list is read like the Cash denominations above.
@@ -283,11 +283,11 @@ Partial Public Class frmMain
                 idx = idx + 1
             Next
             'cashUnits型の配列をinventoryRTにセット
-            CashUnitsRes.CashUnits = cashUnitsArray
+            inventoryRes.CashUnits = cashUnitsArray
 
             ' SetInventory receives one fully built response only after every element has parsed.
             ' Any exception above means it is not called.
-            SetInventory(CashUnitsRes)
+            SetInventory(inventoryRes)
 
         End If
     End Sub

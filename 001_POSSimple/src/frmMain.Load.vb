@@ -242,12 +242,12 @@ Partial Public Class frmMain
     ''' Can be called from any thread. Invoke is synchronous, so the calling thread waits until the
     ''' page has been shown.
     ''' </summary>
-    Public Sub ShowRecoveryScreen(ByVal text As String, ByVal text2 As String)
+    Public Sub ShowRecoveryScreen(ByVal errorCode As String, ByVal recoveryUrl As String)
         If frmRecovery2.WebBrowser1.InvokeRequired Then
             Dim d As New ShowRecoveryScreenCallback(AddressOf ShowRecoveryScreen)
-            Me.Invoke(d, New Object() {text, text2})
+            Me.Invoke(d, New Object() {errorCode, recoveryUrl})
         Else
-            printer.PrintJournal("Error Code:                    " & text)
+            printer.PrintJournal("Error Code:                    " & errorCode)
             ' A disabled Begin Deposit button means a transaction is in progress. That transaction
             ' is journaled as aborted and its input is cleared.
             If Not btnBeginDeposit.Enabled Then
@@ -258,10 +258,10 @@ Partial Public Class frmMain
             ' Stays disabled, so no new transaction can start until something re-enables the
             ' button.
             btnBeginDeposit.Enabled = False
-            frmRecovery2.lblErrorCode.Text = text
-            ' text2 must be an absolute URI, otherwise the Uri constructor throws
+            frmRecovery2.lblErrorCode.Text = errorCode
+            ' recoveryUrl must be an absolute URI, otherwise the Uri constructor throws
             ' UriFormatException.
-            frmRecovery2.WebBrowser1.Navigate(New Uri(text2))
+            frmRecovery2.WebBrowser1.Navigate(New Uri(recoveryUrl))
 
             frmRecovery2.Show()
         End If

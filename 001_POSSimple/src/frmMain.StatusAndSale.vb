@@ -165,7 +165,7 @@ Partial Public Class frmMain
         Dim strDevID As String
         Dim strVal As String
         Dim strFV As String
-        Dim objVefiyContainerInfos As RequireVerifyCollectionContainerType()
+        Dim objVerifyContainerInfos As RequireVerifyCollectionContainerType()
         Dim objMixContainerInfos As RequireVerifyMixStackerType()
         ' Each verification list is optional, and a list that is Nothing is skipped.
         If Not IsNothing(objVerifyDenomination) Then
@@ -186,11 +186,11 @@ Partial Public Class frmMain
             Next
         End If
 
-        objVefiyContainerInfos = objVerify.RequireVerifyCollectionContainerInfos
-        If Not IsNothing(objVefiyContainerInfos) Then
-            For i = 0 To objVefiyContainerInfos.GetLength(0) - 1
-                strDevID = objVefiyContainerInfos(i).devid
-                strVal = objVefiyContainerInfos(i).val
+        objVerifyContainerInfos = objVerify.RequireVerifyCollectionContainerInfos
+        If Not IsNothing(objVerifyContainerInfos) Then
+            For i = 0 To objVerifyContainerInfos.GetLength(0) - 1
+                strDevID = objVerifyContainerInfos(i).devid
+                strVal = objVerifyContainerInfos(i).val
 
                 If strVal = FCC_RES_GETST_VERIFY_ON Then
                     SetWarningLabel(2, strDevID, "")
@@ -228,7 +228,7 @@ Partial Public Class frmMain
         Dim reqRegister As New RegisterEventRequestType()
         Dim addrs As IPAddress()
 
-        Dim stringbuilderAppMode As String
+        Dim appMode As String
         Dim currentDir As String
 
         Dim strHostName As String
@@ -241,16 +241,16 @@ Partial Public Class frmMain
         currentDir = Directory.GetCurrentDirectory()
         ' The API writes into this preallocated string. Its length is passed as nSize, so the
         ' value can be at most 254 characters plus the terminator.
-        stringbuilderAppMode = Space(255)
-        GetPrivateProfileString("ApplicationMode", "JIKKI", "0", stringbuilderAppMode, Len(stringbuilderAppMode), currentDir + "\POSSimple.ini")
+        appMode = Space(255)
+        GetPrivateProfileString("ApplicationMode", "JIKKI", "0", appMode, Len(appMode), currentDir + "\POSSimple.ini")
 
         ' The API ends the value with Chr(0) inside the 255-space buffer, and everything from
         ' there on is cut off. For example, "1" + Chr(0) + spaces gives an InStr of 2, and
         ' Left(..., 1) returns "1".
-        stringbuilderAppMode = Microsoft.VisualBasic.Left(stringbuilderAppMode, InStr(stringbuilderAppMode, Chr(0)) - 1)
+        appMode = Microsoft.VisualBasic.Left(appMode, InStr(appMode, Chr(0)) - 1)
         ' The first local address replaces the fixed default only when JIKKI is "1" and the host
         ' has at least one address. And evaluates both sides.
-        If addrs.Length > 0 And stringbuilderAppMode = "1" Then
+        If addrs.Length > 0 And appMode = "1" Then
             strIPAddr = addrs(0).ToString()
         End If
 
@@ -531,7 +531,7 @@ Partial Public Class frmMain
         Dim objDenomination As DenominationType()
         Dim objCashUnit As CashUnitType()
         Dim objCashUnits As CashUnitsType()
-        Dim i As Integer, j As Integer, intPiece As Integer, intNotePiece As Integer, intTakeoutPiece As Integer
+        Dim i As Integer, j As Integer, intPiece As Integer, intNotePiece As Integer, intDenomIndex As Integer
         Dim intUnitno As Integer
         Dim itemCntCoin As Integer = 0
         Dim itemCntNote As Integer = 0
@@ -592,8 +592,8 @@ Partial Public Class frmMain
                             intUnitno = UNITNO_RBW_CTGY4A Or _
                             intUnitno = UNITNO_RBW_CTGY4B Then
                             objDenomination = objCashUnit(j).Denomination
-                            For intTakeoutPiece = 0 To objDenomination.GetLength(0) - 1
-                                intNotePiece = intNotePiece + objDenomination(intTakeoutPiece).Piece
+                            For intDenomIndex = 0 To objDenomination.GetLength(0) - 1
+                                intNotePiece = intNotePiece + objDenomination(intDenomIndex).Piece
                             Next
                         End If
                     Next
@@ -608,8 +608,8 @@ Partial Public Class frmMain
                         If intUnitno = UNITNO_RCW_OVF Then
                             objDenomination = objCashUnit(j).Denomination
                             If Not IsNothing(objDenomination) Then
-                                For intTakeoutPiece = 0 To objDenomination.GetLength(0) - 1
-                                    intPiece = intPiece + objDenomination(intTakeoutPiece).Piece
+                                For intDenomIndex = 0 To objDenomination.GetLength(0) - 1
+                                    intPiece = intPiece + objDenomination(intDenomIndex).Piece
                                 Next
                             End If
                         End If
@@ -629,8 +629,8 @@ Partial Public Class frmMain
                             If intUnitno = UNITNO_RCW_MIX Then
                                 objDenomination = objCashUnit(j).Denomination
                                 If Not IsNothing(objDenomination) Then
-                                    For intTakeoutPiece = 0 To objDenomination.GetLength(0) - 1
-                                        intPiece = intPiece + objDenomination(intTakeoutPiece).Piece
+                                    For intDenomIndex = 0 To objDenomination.GetLength(0) - 1
+                                        intPiece = intPiece + objDenomination(intDenomIndex).Piece
                                     Next
                                 End If
                             End If
