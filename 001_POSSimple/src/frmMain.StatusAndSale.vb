@@ -291,7 +291,7 @@ Partial Public Class frmMain
             End If
 
         Catch ex As Exception
-            Console.WriteLine("Communication Error " + ex.Message.ToString())
+            Console.WriteLine("Communication Error " + ex.Message)
             Console.WriteLine("Inner Exception:" + ex.InnerException.Message)
         End Try
     End Sub
@@ -454,7 +454,7 @@ Partial Public Class frmMain
                     txtAmount.Focus()
                 Else
                     lblName.Text = items.itemName
-                    txtAmount.Text = Format(CDbl(items.itemAmount), "#,##0.00")
+                    txtAmount.Text = Format(items.itemAmount, "#,##0.00")
                     txtCount.Focus()
                 End If
             End If

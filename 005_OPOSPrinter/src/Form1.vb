@@ -620,7 +620,7 @@ Friend Class Form1
             ' Closes the device and exits the process directly from the event with 10000 plus the
             ' code, without waiting for the worker's result.
             ClosePrinter()
-            System.Environment.Exit(10000 + CInt(mintOposPrnErrorCode))
+            System.Environment.Exit(10000 + mintOposPrnErrorCode)
         End If
 
     End Sub
