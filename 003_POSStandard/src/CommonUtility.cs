@@ -19,17 +19,17 @@ namespace POSStandard
         public static double getDoubleTextValue(string inTextBoxValue)
         {
             string zero = String.Format(CultureResources.Culture, "{0:N2}", 0);
-            char Separator0 = char.Parse(zero.Trim('0'));
+            char decimalSeparator = char.Parse(zero.Trim('0'));
 
             string thousand = String.Format(CultureResources.Culture, "{0:N2}", 1000);
-            char Separator = char.Parse(thousand.Trim('1', '0', Separator0));
+            char groupSeparator = char.Parse(thousand.Trim('1', '0', decimalSeparator));
 
             double result = 0;
             try
             {
-                while (-1 != inTextBoxValue.IndexOf(Separator))
+                while (-1 != inTextBoxValue.IndexOf(groupSeparator))
                 {
-                    inTextBoxValue = inTextBoxValue.Remove(inTextBoxValue.IndexOf(Separator), 1);
+                    inTextBoxValue = inTextBoxValue.Remove(inTextBoxValue.IndexOf(groupSeparator), 1);
                 }
                 result = double.Parse(inTextBoxValue);
             }
@@ -42,17 +42,17 @@ namespace POSStandard
 
         public static string encryptString(string inStr, string inKey)
         {
-            byte[] byKey = System.Text.Encoding.UTF8.GetBytes(inStr);
+            byte[] plainBytes = System.Text.Encoding.UTF8.GetBytes(inStr);
             DESCryptoServiceProvider des = new DESCryptoServiceProvider();
-            byte[] inputBytes = System.Text.Encoding.UTF8.GetBytes(inKey);
+            byte[] keyBytes = System.Text.Encoding.UTF8.GetBytes(inKey);
 
-            des.Key = resizeBytesArray(inputBytes, des.Key.Length);
-            des.IV = resizeBytesArray(inputBytes, des.IV.Length);
+            des.Key = resizeBytesArray(keyBytes, des.Key.Length);
+            des.IV = resizeBytesArray(keyBytes, des.IV.Length);
 
             MemoryStream ms = new MemoryStream();
             ICryptoTransform encrypt = des.CreateEncryptor();
             CryptoStream cryStream = new CryptoStream(ms, encrypt, CryptoStreamMode.Write);
-            cryStream.Write(byKey, 0, byKey.Length);
+            cryStream.Write(plainBytes, 0, plainBytes.Length);
             cryStream.FlushFinalBlock();
             byte[] retByte = ms.ToArray();
             cryStream.Close();
@@ -66,10 +66,10 @@ namespace POSStandard
             if (inStr != null && string.Empty != inStr)
             {
                 DESCryptoServiceProvider des = new DESCryptoServiceProvider();
-                byte[] inputBytes = System.Text.Encoding.UTF8.GetBytes(inKey);
+                byte[] keyBytes = System.Text.Encoding.UTF8.GetBytes(inKey);
 
-                des.Key = resizeBytesArray(inputBytes, des.Key.Length);
-                des.IV = resizeBytesArray(inputBytes, des.IV.Length);
+                des.Key = resizeBytesArray(keyBytes, des.Key.Length);
+                des.IV = resizeBytesArray(keyBytes, des.IV.Length);
 
                 byte[] cryptedBytes = Convert.FromBase64String(inStr);
                 MemoryStream ms = new MemoryStream(cryptedBytes);
@@ -457,7 +457,7 @@ namespace POSStandard
             }
 
 
-            long retNone = inAmount;
+            long rest = inAmount;
             for (int i = 0; i < cashoutDenomiList.Count; i++)
             {
                 if (inCc != cashoutDenomiList[i].Cc)
@@ -474,7 +474,7 @@ namespace POSStandard
                         && cashoutDenomiList[i].Devid == denominationList[j].Devid
                         && cashoutDenomiList[i].Revision == denominationList[j].Revision)
                     {
-                        result = (long)Math.DivRem(retNone, denominationList[j].Fv, out remained);
+                        result = Math.DivRem(rest, denominationList[j].Fv, out remained);
                         if (result > 0 && result <= denominationList[j].Piece)
                         {
                             cashoutDenomiList[i].Piece = (int)result;
@@ -495,22 +495,22 @@ namespace POSStandard
 
                 if (remained > 0)
                 {
-                    retNone = remained;
+                    rest = remained;
                 }
                 else
                 {
-                    retNone = 0;
+                    rest = 0;
                     break;
                 }
             }
-            long lcvResult = retNone;
+            long lcvResult = rest;
             if (lcvResult > 0)
             {
                 int index = 0;
                 long rem = inAmount;
                 int prefindex = denominationList.Count - 1;
                 int[] coin = new int[denominationList.Count];
-                int[] stock = new int[denominationList.Count];
+                int[] substituteCnt = new int[denominationList.Count];
                 int[] result = new int[denominationList.Count];
                 int[] nom = new int[denominationList.Count];
                 long tmpres;
@@ -521,11 +521,11 @@ namespace POSStandard
                     nom[i] = denominationList[i].Fv;
                 }
 
-                CalcLCV.getSubstituteCnt(nom, out stock);
+                CalcLCV.getSubstituteCnt(nom, out substituteCnt);
 
-                for (int j = 0; j < stock.Length; j++)
+                for (int j = 0; j < substituteCnt.Length; j++)
                 {
-                    result[j] = stock[j];
+                    result[j] = substituteCnt[j];
                 }
 
                 bool over = true;
@@ -542,7 +542,7 @@ namespace POSStandard
 
                     if (0 == rem)
                     {
-                        retNone = rem;
+                        rest = rem;
                         break;
                     }
 
@@ -608,7 +608,7 @@ namespace POSStandard
                         }
                         if (true == over)
                         {
-                            retNone = rem;
+                            rest = rem;
                             break;
                         }
 
@@ -648,7 +648,7 @@ namespace POSStandard
                                     result[j]--;
                                     for (int k = j + 1; k < denominationList.Count - 1; k++)
                                     {
-                                        result[k] = stock[k];
+                                        result[k] = substituteCnt[k];
                                     }
                                     rem += denominationList[j].Fv;
                                     index = j + 1;
@@ -684,10 +684,10 @@ namespace POSStandard
                 }
                 else
                 {
-                    retNone = lcvResult;
+                    rest = lcvResult;
                 }
             }
-            return retNone;
+            return rest;
         }
     }
     

@@ -25,7 +25,7 @@ namespace POSStandard
 		
 		
 		/// <summary>接続先IPアドレス</summary>
-		private string mIPAdress = string.Empty;
+		private string mIPAddress = string.Empty;
 		/// <summary>BBX接続ポート番号</summary>
 		private int mPortNo;
 		/// <summary>ハートビート応答タイムアウト監視用タイマ</summary>
@@ -90,9 +90,9 @@ namespace POSStandard
 			set { mFrmExchange = value; }
 		}
 		
-		public void threadStart(string inIPAdress, int inPort)
+		public void threadStart(string inIPAddress, int inPort)
 		{
-			mIPAdress = inIPAdress;
+			mIPAddress = inIPAddress;
 			mPortNo = inPort;
 
 			//socket待ち受け処理Thread起動
@@ -225,7 +225,7 @@ namespace POSStandard
 			{
 				if (string.Empty != receiveData)
 				{
-					List<string> requestList = devideElementString(receiveData, "BbxEventRequest");
+					List<string> requestList = divideElementString(receiveData, "BbxEventRequest");
 			
 					if (null != requestList && 0 < requestList.Count)
 					{
@@ -791,7 +791,7 @@ namespace POSStandard
 		/// <param name="strValue">受信文字列</param>
 		/// <param name="strSeparator">エレメント名</param>
 		/// <returns>エレメント文字列のリスト</returns>
-		private List<string> devideElementString(string strValue, string strSeparator)
+		private List<string> divideElementString(string strValue, string strSeparator)
 		{
 			List<string> elementList = null;
 			string startTag;

@@ -35,11 +35,11 @@ namespace POSStandard
                         // mIsRefill.
                         if (!mIsRefill)
                         {
-                            frmConfirm objConfrim = new frmConfirm();
-                            objConfrim.Message = Properties.Resources.REFILLMSG;
-                            objConfrim.ShowDialog();
+                            frmConfirm objConfirm = new frmConfirm();
+                            objConfirm.Message = Properties.Resources.REFILLMSG;
+                            objConfirm.ShowDialog();
 
-                            if (System.Windows.Forms.DialogResult.OK == objConfrim.DialogResult)
+                            if (System.Windows.Forms.DialogResult.OK == objConfirm.DialogResult)
                             {
                                 // 補充カセット設定
                                 MenuBtnManager.GetUniqueInstance().refill();

@@ -174,7 +174,7 @@ namespace POSStandard
         public static System.Drawing.Image getBBXStatusImage(string inStatus)
         {
             // Null is returned unless a case assigns an image.
-            System.Drawing.Image bbxStatus = null;
+            System.Drawing.Image statusImage = null;
 
             // The cases match the exact texts returned by getStrStatus, so a text changed there
             // must be changed here too; every case, and any other input, leaves the image null.
@@ -205,7 +205,7 @@ namespace POSStandard
             }
 
 
-            return (bbxStatus);
+            return (statusImage);
         }
     }
 }

@@ -15,7 +15,7 @@ namespace POSStandard
         LantaFenService clsWebService_Inventory = new LantaFenService();
         LantaFenService clsWebService_GetStatus = new LantaFenService();
 
-        private EventListener clsEventListenr = new EventListener();
+        private EventListener clsEventListener = new EventListener();
 
         public WebService()
         {

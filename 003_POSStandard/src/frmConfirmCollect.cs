@@ -10,7 +10,7 @@ namespace POSStandard
         /// Transport destination code: 0 sends coins to COFB, 1 to the exit. It is seeded from the
         /// designer default so it is valid even if OK is never pressed.
         /// </summary>
-        private int mTranportDestination;
+        private int mTransportDestination;
         /// <summary>
         /// 1 when bills go to the exit, 0 for the collection cassette; it is set only when OK is
         /// pressed.
@@ -33,11 +33,11 @@ namespace POSStandard
             InitializeComponent();
             if (rbnCOFB.Checked == true)
             {
-                mTranportDestination = 0;
+                mTransportDestination = 0;
             }
             else
             {
-                mTranportDestination = 1;
+                mTransportDestination = 1;
             }
         }
 
@@ -48,7 +48,7 @@ namespace POSStandard
 
         public int getTransportDestination()
         {
-            return mTranportDestination;
+            return mTransportDestination;
         }
 
         /// <summary>
@@ -79,11 +79,11 @@ namespace POSStandard
             {
                 if (rbnCOFB.Checked == true)
                 {
-                    mTranportDestination = 0;
+                    mTransportDestination = 0;
                 }
                 else
                 {
-                    mTranportDestination = 1;
+                    mTransportDestination = 1;
                 }
             }
             DialogResult = DialogResult.OK;
@@ -114,7 +114,7 @@ namespace POSStandard
                 lblCoin.Visible = false;
                 rbnCOFB.Visible = false;
                 rbnExit.Visible = false;
-                mTranportDestination = 1;
+                mTransportDestination = 1;
             }
         }
     }

@@ -153,16 +153,15 @@ namespace POSStandard
                 {
                     // The text after '*' must be an integer. An empty count, as in "Y500*", makes
                     // int.Parse throw, so a trailing '*' is not read as one piece.
-                    String mPieceFlg = inDenoCalc[i].Substring(lPiecePos + 1);
-                    mCash.Piece = int.Parse(mPieceFlg);
-                    String mFvFlag = inDenoCalc[i].Substring(0, lPiecePos);
+                    mCash.Piece = int.Parse(inDenoCalc[i].Substring(lPiecePos + 1));
+                    String strFv = inDenoCalc[i].Substring(0, lPiecePos);
                     // Substring(1) drops exactly one prefix character before the face value. A
                     // prefix of any other length, or a non-numeric part, makes int.Parse throw.
-                    mCash.Fv = int.Parse(mFvFlag.Substring(1));
+                    mCash.Fv = int.Parse(strFv.Substring(1));
 
                     // Any 'C' in the face-value part marks a coin (Devid 2); anything else is a
                     // note (Devid 1).
-                    if (0 <= mFvFlag.IndexOf('C'))
+                    if (0 <= strFv.IndexOf('C'))
                     {
                         // 硬貨
                         mCash.Devid = 2;

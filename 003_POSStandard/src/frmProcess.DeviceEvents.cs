@@ -68,28 +68,28 @@ namespace POSStandard
                     tbJournal.Text = "";
                     for (int i = 0; i < ((WebService)sender).clsCollectResInfo.response.Cash.Length; i++)
                     {
-                        glory.lantafen.CashType objCach = ((WebService)sender).clsCollectResInfo.response.Cash[i];
+                        glory.lantafen.CashType objCash = ((WebService)sender).clsCollectResInfo.response.Cash[i];
                         // Only entries that are not null and have Denomination are written to the
                         // operation log. Every entry is still passed to the journal builder.
-                        if (null != objCach)
+                        if (null != objCash)
                         {
                             string strCash = string.Empty;
-                            strCash = "Cash Type:" + objCach.type + "\r\n";
-                            if (null != objCach.Denomination)
+                            strCash = "Cash Type:" + objCash.type + "\r\n";
+                            if (null != objCash.Denomination)
                             {
-                                for (int j = 0; j < objCach.Denomination.Length; j++)
+                                for (int j = 0; j < objCash.Denomination.Length; j++)
                                 {
-                                    strCash += "Denomi cc:" + objCach.Denomination[j].cc +
-                                        " fv:" + objCach.Denomination[j].fv +
-                                        " rev:" + objCach.Denomination[j].rev +
-                                        " piece:" + objCach.Denomination[j].Piece + "\r\n";
+                                    strCash += "Denomi cc:" + objCash.Denomination[j].cc +
+                                        " fv:" + objCash.Denomination[j].fv +
+                                        " rev:" + objCash.Denomination[j].rev +
+                                        " piece:" + objCash.Denomination[j].Piece + "\r\n";
                                 }
 
                                 LogWriter.writeOperationLog(strCash);
                             }
                         }
 
-                        strIfJournal += Journal.getCollectJournal(objCach);
+                        strIfJournal += Journal.getCollectJournal(objCash);
                     }
 
                     tbJournal.Text += Journal.writeCollectJournal(strIfJournal);
@@ -376,15 +376,15 @@ namespace POSStandard
                 MenuBtnManager.GetUniqueInstance().changeMenuTitle(MenuBtnManager.MenuState.Admin);
                 // Every menu except 4 is disabled, leaving only menu 4 usable while a refill is in
                 // progress.
-                List<int> lstEnableMenuID = new List<int>();
-                lstEnableMenuID.Add(1);
-                lstEnableMenuID.Add(2);
-                lstEnableMenuID.Add(3);
-                lstEnableMenuID.Add(5);
-                lstEnableMenuID.Add(6);
-                lstEnableMenuID.Add(7);
-                lstEnableMenuID.Add(8);
-                enableMenuControls(lstEnableMenuID, false);
+                List<int> lstDisableMenuID = new List<int>();
+                lstDisableMenuID.Add(1);
+                lstDisableMenuID.Add(2);
+                lstDisableMenuID.Add(3);
+                lstDisableMenuID.Add(5);
+                lstDisableMenuID.Add(6);
+                lstDisableMenuID.Add(7);
+                lstDisableMenuID.Add(8);
+                enableMenuControls(lstDisableMenuID, false);
             }
             catch (Exception ex)
             {
@@ -626,15 +626,15 @@ namespace POSStandard
                     MenuBtnManager.GetUniqueInstance().changeMenuTitle(MenuBtnManager.MenuState.Admin);
                     // Every menu except 6 is disabled while the exit cover is open. IsExitOpen is
                     // cleared only when CloseExitCover completes.
-                    List<int> lstEnableMenuID = new List<int>();
-                    lstEnableMenuID.Add(1);
-                    lstEnableMenuID.Add(2);
-                    lstEnableMenuID.Add(3);
-                    lstEnableMenuID.Add(4);
-                    lstEnableMenuID.Add(5);
-                    lstEnableMenuID.Add(7);
-                    lstEnableMenuID.Add(8);
-                    enableMenuControls(lstEnableMenuID, false);
+                    List<int> lstDisableMenuID = new List<int>();
+                    lstDisableMenuID.Add(1);
+                    lstDisableMenuID.Add(2);
+                    lstDisableMenuID.Add(3);
+                    lstDisableMenuID.Add(4);
+                    lstDisableMenuID.Add(5);
+                    lstDisableMenuID.Add(7);
+                    lstDisableMenuID.Add(8);
+                    enableMenuControls(lstDisableMenuID, false);
                 }
             }
             catch (Exception ex)

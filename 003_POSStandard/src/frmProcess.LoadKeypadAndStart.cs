@@ -198,12 +198,12 @@ namespace POSStandard
             }
             catch (Exception ex)
             {
-                string strField = Properties.Resources.ERROR_LOADED;
+                string strMessage = Properties.Resources.ERROR_LOADED;
                 frmMessage dlg = new frmMessage();
-                dlg.Message = strField;
+                dlg.Message = strMessage;
                 dlg.ShowDialog();
 
-                LogWriter.writeDebugLog(strField + "\r\n" + ex.ToString());
+                LogWriter.writeDebugLog(strMessage + "\r\n" + ex.ToString());
                 this.Close();
             }
         }
@@ -313,11 +313,11 @@ namespace POSStandard
                     // 登録エラーの場合
                     else
                     {
-                        string strField = Properties.Resources.ERROR_REGISTEREVENT
+                        string strMessage = Properties.Resources.ERROR_REGISTEREVENT
                             + "(" + res.result + ")\r\n\r\n" + CommonUtility.getResultText(replyResult);
 
                         frmMessage dlg = new frmMessage();
-                        dlg.Message = strField;
+                        dlg.Message = strMessage;
                         dlg.ShowDialog();
 
                         LogWriter.writeDebugLog(Properties.Resources.ERROR_REGISTEREVENT + "(" + replyResult + ")");
@@ -328,9 +328,9 @@ namespace POSStandard
             }
             catch (Exception ex)
             {
-                string strField = Properties.Resources.ERROR_REGISTEREVENT;
+                string strMessage = Properties.Resources.ERROR_REGISTEREVENT;
                 frmMessage dlg = new frmMessage();
-                dlg.Message = strField;
+                dlg.Message = strMessage;
                 dlg.ShowDialog();
 
                 LogWriter.writeDebugLog(Properties.Resources.ERROR_REGISTEREVENT + "\r\n" + ex.ToString());
@@ -655,12 +655,12 @@ namespace POSStandard
             }
             else
             {
-                string strField = Properties.Resources.ERROR_DURING_HEARTBEAT_LOST;
+                string strMessage = Properties.Resources.ERROR_DURING_HEARTBEAT_LOST;
                 frmMessage dlg = new frmMessage();
-                dlg.Message = strField;
+                dlg.Message = strMessage;
                 dlg.ShowDialog();
 
-                LogWriter.writeDebugLog(strField);
+                LogWriter.writeDebugLog(strMessage);
             }
         }
 
@@ -927,11 +927,11 @@ namespace POSStandard
             // list empty.
             if (xn != null && xn.Name.Equals("ArrayOfItemsClass") && xn.HasChildNodes)
             {
-                for (XmlNode xnTemp = xn.FirstChild; xnTemp != null; xnTemp = xnTemp.NextSibling)
+                for (XmlNode xnItem = xn.FirstChild; xnItem != null; xnItem = xnItem.NextSibling)
                 {
-                    if (xnTemp.Name.Equals("ItemsClass") && xnTemp.HasChildNodes)
+                    if (xnItem.Name.Equals("ItemsClass") && xnItem.HasChildNodes)
                     {
-                        XmlNode xnItemClass = xnTemp.FirstChild;
+                        XmlNode xnItemClass = xnItem.FirstChild;
                         ItemsData itemData = new ItemsData();
 
                         while (xnItemClass != null)

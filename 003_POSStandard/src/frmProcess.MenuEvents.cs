@@ -626,9 +626,9 @@ namespace POSStandard
             // Slot 1 is enabled here only when the manual cash-in button is configured as visible.
             if (POSStandard.Properties.Settings.Default.ButtonManualcashinVisible)
             {
-                List<int> inDisableIndexs = new List<int>();
-                inDisableIndexs.Add(1);
-                this.enableMenuControls(inDisableIndexs, true);
+                List<int> inEnableIndexs = new List<int>();
+                inEnableIndexs.Add(1);
+                this.enableMenuControls(inEnableIndexs, true);
             }
 
             // MANUAL_INPUT puts the subtotal key and keypad into manual amount entry, with the
@@ -813,7 +813,7 @@ namespace POSStandard
             {
                 // The sender is a boxed int collect flag. A different type would throw on this
                 // cast.
-                int varFlag = (int)sender;
+                int collectFlag = (int)sender;
                 List<int> inDisableIndexs = new List<int>();
                 inDisableIndexs.Add(1);
                 inDisableIndexs.Add(2);
@@ -822,7 +822,7 @@ namespace POSStandard
                 inDisableIndexs.Add(8);
                 this.enableMenuControls(inDisableIndexs, false);
 
-                this.doCollect(varFlag);
+                this.doCollect(collectFlag);
             }
             else
             {
@@ -918,7 +918,7 @@ namespace POSStandard
             {
                 // The sender is a boxed int that selects the unit. It is passed to the service as
                 // text.
-                int varFlag = (int)sender;
+                int unitType = (int)sender;
 
                 // メニューボタン制御（操作中不活性）
                 List<int> inDisableIndexs = new List<int>();
@@ -935,7 +935,7 @@ namespace POSStandard
                 this.changeImage(true);
                 this.timerInit();
                 this.startTimer();
-                WebService.Instance.UnLockUnitOperation(varFlag.ToString());
+                WebService.Instance.UnLockUnitOperation(unitType.ToString());
             }
             else
             {
@@ -956,7 +956,7 @@ namespace POSStandard
         {
             if (this.mIsHeartBeatReceived)
             {
-                int varFlag = (int)sender;
+                int unitType = (int)sender;
                 // メニューボタン制御（操作中不活性）
                 List<int> inDisableIndexs = new List<int>();
                 inDisableIndexs.Add(1);
@@ -972,7 +972,7 @@ namespace POSStandard
                 this.changeImage(true);
                 this.timerInit();
                 this.startTimer();
-                WebService.Instance.LockUnitOperation(varFlag.ToString());
+                WebService.Instance.LockUnitOperation(unitType.ToString());
             }
             else
             {
@@ -1104,7 +1104,7 @@ namespace POSStandard
             if (this.mIsHeartBeatReceived)
             {
                 // The sender is a boxed int power flag, passed to the service as text.
-                int varFlag = (int)sender;
+                int powerControlFlag = (int)sender;
                 // メニューボタン制御（操作中不活性）
                 List<int> inDisableIndexs = new List<int>();
                 inDisableIndexs.Add(1);
@@ -1117,7 +1117,7 @@ namespace POSStandard
                 this.startTimer();
 
                 this.changeImage(true);
-                WebService.Instance.PowerControlOperation(varFlag.ToString());
+                WebService.Instance.PowerControlOperation(powerControlFlag.ToString());
             }
             else
             {

@@ -118,7 +118,7 @@ namespace POSStandard
             {
                 // Controls stay disabled while the report is built or printed, so a second click
                 // cannot start another run.
-                enableContorls(false);
+                enableControls(false);
 
                 string tmpReportDir = CommonUtility.getReportDir();
 
@@ -180,7 +180,7 @@ namespace POSStandard
                 LogWriter.writeDebugLog(logMessage + "\r\n" + ex.ToString());
 
                 //各ボタン有効化
-                enableContorls(true);
+                enableControls(true);
                 return;
             }
             finally
@@ -220,7 +220,7 @@ namespace POSStandard
                 LogWriter.writeDebugLog(msg + "\r\n" + ex.ToString());
 
                 //各ボタン有効化
-                enableContorls(true);
+                enableControls(true);
                 return false;
             }
 
@@ -231,7 +231,7 @@ namespace POSStandard
         /// コントロールの有効・無効状態に更新
         /// </summary>
         /// <param name="inEnable"></param>
-        private void enableContorls(bool inEnable)
+        private void enableControls(bool inEnable)
         {
             btnCancel.Enabled = inEnable;
             btnOK.Enabled = inEnable;
@@ -273,26 +273,26 @@ namespace POSStandard
                             {
                                 //【引出し検知】
                                 //棒金カセット番号を取得
-                                int tmpCassetteNo = int.Parse(response.CashUnits[i].CashUnit[j].unitno);
+                                int unitNo = int.Parse(response.CashUnits[i].CashUnit[j].unitno);
                                 int setIndex = -1;
                                 if ("1" == devId)
                                 {
-                                    setIndex = getRBWCassetteNo(tmpCassetteNo);
+                                    setIndex = getRBWCassetteNo(unitNo);
                                 }
                                 else if ("2" == devId)
                                 {
-                                    setIndex = getRCWCassetteNo(tmpCassetteNo);
+                                    setIndex = getRCWCassetteNo(unitNo);
                                 }
 
                                 if (-1 != setIndex)
                                 {
-                                    int counter = int.Parse(response.CashUnits[i].CashUnit[j].st);
+                                    int status = int.Parse(response.CashUnits[i].CashUnit[j].st);
 
                                     if (response.CashUnits[i].CashUnit[j].Denomination != null)
                                     {
                                         CashUnit cashUnit = new CashUnit();
                                         cashUnit.initialize(response.CashUnits[i].CashUnit[j].Denomination.Length);
-                                        cashUnit.putData(setIndex, counter, response.CashUnits[i].CashUnit[j].Denomination);
+                                        cashUnit.putData(setIndex, status, response.CashUnits[i].CashUnit[j].Denomination);
 
 
                                         if ("1" == devId)
@@ -347,11 +347,11 @@ namespace POSStandard
         /// <param name="refCashList">棒金情報リスト</param>
         private void addList(CashUnit inAddCashUnit, ref List<CashUnit> refCashList)
         {
-            // isNew becomes true when an entry with the same UnitNo already exists. The incoming
+            // isMerged becomes true when an entry with the same UnitNo already exists. The incoming
             // unit is then folded into it and never added. Piece counts add per matching Fv, e.g.
             // existing Fv 100 x5 plus new Fv 100 x3 gives 8. Face values the existing entry lacks
             // are dropped.
-            bool isNew = false;
+            bool isMerged = false;
             if (refCashList.Count > 0)
             {
                 for (int i = 0; i < refCashList.Count; i++)
@@ -369,12 +369,12 @@ namespace POSStandard
                                 }
                             }
                         }
-                        isNew = true;
+                        isMerged = true;
                     }
                 }
             }
 
-            if (!isNew)
+            if (!isMerged)
             {
                 refCashList.Add(inAddCashUnit);
             }
