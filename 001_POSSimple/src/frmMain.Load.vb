@@ -291,12 +291,7 @@ Partial Public Class frmMain
     ''' which makes the string longer.
     ''' </summary>
     Private Function GetSequenceNumber() As String
-        Dim dt As DateTime = Now()
-        Dim seq As String
-
-        seq = Format(dt, "yyyyMMdd") & Format(seqNumber, "0000")
-
-        Return seq
+        Return Format(Now(), "yyyyMMdd") & Format(seqNumber, "0000")
     End Function
 
     ''' <summary>

@@ -282,7 +282,6 @@ Friend Class Form1
     ''' ---------------------------------------------------------------------------------------------
     Private Function GetPrintData(ByVal strFileName As String, ByRef strPrintData() As String) As Integer
 
-        Dim strNextLine As String
         Dim FILE_READER As StreamReader
         Dim intRetCode As Integer
 
@@ -293,10 +292,8 @@ Friend Class Form1
             'ファイルストリームの読み込み
             FILE_READER = New StreamReader(strFileName, System.Text.Encoding.GetEncoding("Shift_JIS"))
 
-            strNextLine = FILE_READER.ReadToEnd()
-
             ' Each array element is passed to PrintNormal as one print line.
-            strPrintData = strNextLine.ToString.Split({vbCrLf}, 0)
+            strPrintData = FILE_READER.ReadToEnd().Split({vbCrLf}, 0)
 
             'ファイルストリームのクローズ
             FILE_READER.Close()
@@ -610,9 +607,7 @@ Friend Class Form1
         ' close are ignored.
         If POSPrinter1.PowerNotify() = 1 Then
             mintOposPrnErrorCode = 0
-            Dim i As Integer
-            i = eventArgs.resultCode
-            If i = 114 Then
+            If eventArgs.resultCode = 114 Then
                 mintOposPrnErrorCode = eventArgs.resultCodeExtended
             Else
                 mintOposPrnErrorCode = eventArgs.resultCode
