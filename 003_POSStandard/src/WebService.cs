@@ -354,7 +354,6 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]GetStatusOperation Start");
 
             StatusRequestType req = new StatusRequestType();
-            new StatusResponseType();
 
             //リクエスト部のセット
             try {
@@ -1958,8 +1957,6 @@ namespace POSStandard
 
             StartReplenishmentFromCassetteRequestType req =
                 new StartReplenishmentFromCassetteRequestType();
-            StartReplenishmentFromCassetteResponseType res =
-                new StartReplenishmentFromCassetteResponseType();
             req.Id = UserInformation.ID;
             req.SeqNo = UserInformation.SequenceNumber.ToString();
             req.SessionID = UserInformation.SessionID;

@@ -48,7 +48,7 @@ namespace POSStandard
                 // Greedy split: each face value takes as many pieces as the amount holds, capped
                 // by the stock in Piece. Example: 1,660 with 1000 and 500 in stock, 100 and 10
                 // plentiful, gives 1000x1, 500x1, 100x1, 10x6.
-                lQuotient = Math.DivRem((long)lAmount, (long)mDenomination[i].Fv, out lRemainder);
+                lQuotient = Math.DivRem(lAmount, mDenomination[i].Fv, out lRemainder);
 
                 // A face value whose quotient is zero is left out of the list, so only pieces
                 // actually needed are added.

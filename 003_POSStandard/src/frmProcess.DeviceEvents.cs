@@ -501,8 +501,7 @@ namespace POSStandard
                 {
                     // ID 1 marks the bill unit unlocked and ID 2 the coin unit. Any other ID
                     // changes nothing. The flags are set only after a "0" result.
-                    int id = LockUnlockEventQue.getInt();
-                    switch (id)
+                    switch (LockUnlockEventQue.getInt())
                     {
                         case 1:
                             LockUnlockUnitStatus.IsUnlockBill = true;
@@ -571,8 +570,7 @@ namespace POSStandard
                 // The unit ID is read in finally, so the unit's unlock flag is cleared whether the
                 // lock call succeeded, failed or threw. IDs other than 1 and 2 leave both flags as
                 // they are.
-                int id = LockUnlockEventQue.getInt();
-                switch (id)
+                switch (LockUnlockEventQue.getInt())
                 {
                     case 1:
                         LockUnlockUnitStatus.IsUnlockBill = false;
@@ -799,9 +797,9 @@ namespace POSStandard
 
         public void changeDepositText()
         {
-            // Amount is cast to double before dividing, so the minor units keep their fraction:
-            // 12345 becomes 123.45 and shows as "123.45" with N2 in the resource culture.
-            mDeposit = (double)StatusChangeEvent.Amount / 100;
+            // Amount is a double in minor units, so dividing keeps the fraction: 12345 becomes
+            // 123.45 and shows as "123.45" with N2 in the resource culture.
+            mDeposit = StatusChangeEvent.Amount / 100;
             tbDeposit.Text = string.Format(CultureResources.Culture, "{0:N2}", mDeposit);
 
             if (MenuBtnManager.MenuState.Charge == MenuBtnManager.NowMenuState)

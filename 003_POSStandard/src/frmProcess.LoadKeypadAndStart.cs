@@ -274,8 +274,7 @@ namespace POSStandard
             {
                 // Image.FromFile keeps the file open while the image is in use. A missing file
                 // leaves the logo as it was.
-                Image img = Image.FromFile(logoPath);
-                pbLogo.Image = img;
+                pbLogo.Image = Image.FromFile(logoPath);
             }
         }
 
@@ -703,8 +702,7 @@ namespace POSStandard
                 // still starts.
                 if (File.Exists("./res/ItemBackcolorWhite.bmp"))
                 {
-                    Image img = Image.FromFile("./res/ItemBackcolorWhite.bmp");
-                    pbItemImage.Image = img;
+                    pbItemImage.Image = Image.FromFile("./res/ItemBackcolorWhite.bmp");
                 }
 
                 dispItemList(true);
@@ -781,8 +779,7 @@ namespace POSStandard
             {
                 if (File.Exists("./res/ItemBackcolorWhite.bmp"))
                 {
-                    Image img = Image.FromFile("./res/ItemBackcolorWhite.bmp");
-                    pbItemImage.Image = img;
+                    pbItemImage.Image = Image.FromFile("./res/ItemBackcolorWhite.bmp");
                 }
 
                 dispItemList(true);

@@ -498,7 +498,7 @@ namespace POSStandard
                 {
                     // Fv is in minor units, so 500 is shown as 5.00 using the culture from
                     // CultureResources.
-                    coinLabels[i].Text = String.Format(CultureResources.Culture, "{0:N2}", (double)coinTypeList[i].Fv / 100d).Trim();
+                    coinLabels[i].Text = String.Format(CultureResources.Culture, "{0:N2}", coinTypeList[i].Fv / 100d).Trim();
                     coinTextBoxs[i].Text = string.Format("{0}", coinTypeList[i].Piece);
                     coinTextBoxs[i].BackColor = this.inventoryBackColor[coinTypeList[i].Status];
                     coinLabels[i].Visible = true;
@@ -1137,8 +1137,7 @@ namespace POSStandard
         private void clsMenuBtnManager_ProcessImgChangeEvent(object sender, EventArgs e)
         {
             // The sender is a boxed bool. True shows the processing image and false clears it.
-            bool isProcessing = (bool)sender;
-            this.changeImage(isProcessing);
+            this.changeImage((bool)sender);
         }
 
         /// <summary> 回収処理. </summary>

@@ -94,15 +94,13 @@ namespace POSStandard
                 if (File.Exists(itemImage))
                 {
                     //If image check
-                    Image Img = Image.FromFile(itemImage);
-                    pbItemImage.Image = Img;
+                    pbItemImage.Image = Image.FromFile(itemImage);
                 }
                 else
                 {
                     if (File.Exists("./res/ItemBackcolorWhite.bmp"))
                     {
-                        Image defaultImg = Image.FromFile("./res/ItemBackcolorWhite.bmp");
-                        pbItemImage.Image = defaultImg;
+                        pbItemImage.Image = Image.FromFile("./res/ItemBackcolorWhite.bmp");
                     }
                 }
             }
@@ -1021,8 +1019,7 @@ namespace POSStandard
         {
             // The event passes the new menu state as the sender, not the control that raised it. A
             // sender that is not a MenuState throws an InvalidCastException here.
-            MenuBtnManager.MenuState menu = (MenuBtnManager.MenuState)sender;
-            switch (menu)
+            switch ((MenuBtnManager.MenuState)sender)
             {
                 case MenuBtnManager.MenuState.Process:
                     enableChangeControls(false);
