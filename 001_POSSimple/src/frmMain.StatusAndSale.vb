@@ -259,7 +259,7 @@ Partial Public Class frmMain
             .SeqNo = GetSequenceNumber()
             .Url = strIPAddr
             ' This port is sent to the service as the destination for event notifications.
-            .Port = CStr(55561)
+            .Port = CStr(EventHandleClass.EVENT_PORT)
         End With
 
         Try

@@ -48,7 +48,7 @@ Friend Class Form1
     ''' ClosePrinter reads this state to undo only the steps that succeeded, so every step in
     ''' OpenPrinter and SendDataToPrinter must set it only after that step has succeeded.
     ''' </summary>
-    Dim mintOposPrnSetting As Integer = 0   'プリンタの設定無し＝０、オープン済み=1、クレーム済み=2、デバイス使用可能=3、USB転送モード設定=4
+    Dim mintOposPrnSetting As Integer = OPOSPRN_STATUS_NONE   'プリンタの設定無し＝０、オープン済み=1、クレーム済み=2、デバイス使用可能=3、USB転送モード設定=4
 #Region "文字コード変換"
     Dim mintCharacterSet As Integer               '変換前文字コード保持
     Dim REC_CHARACTER_SET As Integer     '変換対象文字コード
@@ -131,13 +131,13 @@ Friend Class Form1
                 '起動パラメータの数が１つ（プリンタに送信するデータソースのフルパスでないとき）、
                 '又は起動パラメータの数が３以上の場合
                 If (intCnt < 2 Or 3 <= intCnt) Then
-                    intRetCode = 100
+                    intRetCode = OPOSPRN_ERR_ARGS_CNT_NG
                     Exit Try
                 End If
 
                 'プリンタに送信するデータソースの正当性チェック
                 If Not IO.File.Exists(strArgs(1)) Then
-                    intRetCode = 101
+                    intRetCode = OPOSPRN_ERR_ARGS_FILE_NOEXIST
                     Exit Try
                 End If
 
@@ -145,7 +145,7 @@ Friend Class Form1
                 strFileName = strArgs(1)
             Catch
                 '例外発生時の終了コード設定
-                intRetCode = 102
+                intRetCode = OPOSPRN_ERR_ARGS_EXCEPTION
             End Try
         End If
 
@@ -240,7 +240,7 @@ Friend Class Form1
                 ' 200 means the key could not be opened, 201 means no subkey could be read, and
                 ' 202 means an exception was raised.
                 If rv <> ERROR_SUCCESS Then
-                    intRetCode = 200
+                    intRetCode = OPOSPRN_ERR_REG_OPEN_NG
                     Exit Try
                 End If
 
@@ -250,7 +250,7 @@ Friend Class Form1
                 RegCloseKey(HKey)
 
                 If rv <> ERROR_SUCCESS Then
-                    intRetCode = 201
+                    intRetCode = OPOSPRN_ERR_REG_READ_NG
                     Exit Try
                 End If
 
@@ -264,7 +264,7 @@ Friend Class Form1
                 End If
                 strPrinterName = ""
                 '例外発生時の終了コード設定
-                intRetCode = 202
+                intRetCode = OPOSPRN_ERR_REG_EXCEPTION
             End Try
         End If
 
@@ -332,12 +332,12 @@ Friend Class Form1
                 If (intError = 114) Then
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
-                intRetCode = intError + 10000
+                intRetCode = intError + OPOSPRN_RESULT_OFFSET
                 Exit Try
             End If
 
             'プリンタオープン済み設定
-            mintOposPrnSetting = 1
+            mintOposPrnSetting = OPOSPRN_STATUS_OPEN
 
             'プリンタ着信を行う
             intError = POSPrinter1.ClaimDevice(0)
@@ -345,12 +345,12 @@ Friend Class Form1
                 If (intError = 114) Then
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
-                intRetCode = intError + 10000
+                intRetCode = intError + OPOSPRN_RESULT_OFFSET
                 Exit Try
             End If
 
             'プリンタクレーム済み設定
-            mintOposPrnSetting = 2
+            mintOposPrnSetting = OPOSPRN_STATUS_CLAIM
 
             'プリンタ使用可能状態設定
             POSPrinter1.PowerNotify = 1             'プリンタ電源通知を受信する
@@ -364,16 +364,16 @@ Friend Class Form1
                 If (intError = 114) Then
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
-                intRetCode = intError + 10000
+                intRetCode = intError + OPOSPRN_RESULT_OFFSET
                 Exit Try
             End If
 
             'プリンタ使用可能済み設定
-            mintOposPrnSetting = 3
+            mintOposPrnSetting = OPOSPRN_STATUS_ENABLED
 
             'カバーセンサーと用紙切れセンサーを備えているか
             If (POSPrinter1.CapCoverSensor) = False Or (POSPrinter1.CapRecEmptySensor) = False Then
-                intRetCode = 300
+                intRetCode = OPOSPRN_ERR_PRN_SENSE_NG
                 Exit Try
             End If
 
@@ -385,7 +385,7 @@ Friend Class Form1
 
         Catch
             ' Any exception while opening returns 301, the same code SendDataToPrinter uses.
-            intRetCode = 301
+            intRetCode = OPOSPRN_ERR_PRN_EXCEPTION
         End Try
         Return intRetCode
     End Function
@@ -412,11 +412,11 @@ Friend Class Form1
             POSPrinter1.AsyncMode = False
 
             'プリンタの状態が印刷状態(直接印刷)
-            mintOposPrnSetting = 4
+            mintOposPrnSetting = OPOSPRN_STATUS_SENDDATA
 
             'プリンタ正常かどうかを判定する
             If (POSPrinter1.CtlState) <> 2 Then
-                intRetCode = 400
+                intRetCode = OPOSPRN_ERR_PRN_STATUS_NG
                 Exit Try
             End If
 
@@ -429,7 +429,7 @@ Friend Class Form1
                 If (intError = 114) Then
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
-                intRetCode = intError + 10000
+                intRetCode = intError + OPOSPRN_RESULT_OFFSET
                 Exit Try
             End If
 
@@ -439,7 +439,7 @@ Friend Class Form1
                 If (intError = 114) Then
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
-                intRetCode = intError + 10000
+                intRetCode = intError + OPOSPRN_RESULT_OFFSET
                 Exit Try
             End If
 
@@ -453,7 +453,7 @@ Friend Class Form1
                     If (intError = 114) Then
                         intError = POSPrinter1.ResultCodeExtended()
                     End If
-                    intRetCode = intError + 10000
+                    intRetCode = intError + OPOSPRN_RESULT_OFFSET
                     Exit Try
                 End If
             Next intRow
@@ -467,18 +467,18 @@ Friend Class Form1
                     If (intError = 114) Then
                         intError = POSPrinter1.ResultCodeExtended()
                     End If
-                    intRetCode = intError + 10000
+                    intRetCode = intError + OPOSPRN_RESULT_OFFSET
                     Exit Try
                 End If
             Next intLine
 
             '用紙カットの指定
-            intError = POSPrinter1.PrintNormal(intStation, Chr(27) & "|P")
+            intError = POSPrinter1.PrintNormal(intStation, PRN_PAPER_CUT)
             If (intError <> 0) Then
                 If (intError = 114) Then
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
-                intRetCode = intError + 10000
+                intRetCode = intError + OPOSPRN_RESULT_OFFSET
                 Exit Try
             End If
             ' This marks the job as sent just before the transaction ends. The StatusUpdate
@@ -492,12 +492,12 @@ Friend Class Form1
                 If (intError = 114) Then
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
-                intRetCode = intError + 10000
+                intRetCode = intError + OPOSPRN_RESULT_OFFSET
                 Exit Try
             End If
 
         Catch
-            intRetCode = 301
+            intRetCode = OPOSPRN_ERR_PRN_EXCEPTION
         End Try
 
         ' This runs after both success and failure, so the device is always left in asynchronous
@@ -520,17 +520,17 @@ Friend Class Form1
         Dim intError As Integer
         Dim intError_org As Integer = 0
         '印刷モードか確認
-        If (mintOposPrnSetting = 4) Then
+        If (mintOposPrnSetting = OPOSPRN_STATUS_SENDDATA) Then
             '通常モードに戻す
             POSPrinter1.BinaryConversion = 0
             POSPrinter1.AsyncMode = True
             POSPrinter1.FlagWhenIdle = True
-            mintOposPrnSetting = 3
+            mintOposPrnSetting = OPOSPRN_STATUS_ENABLED
         End If
 
 
         '使用可能状態か確認
-        If (mintOposPrnSetting = 3) Then
+        If (mintOposPrnSetting = OPOSPRN_STATUS_ENABLED) Then
             '使用不可能に設定する
             POSPrinter1.PowerNotify = 0
             POSPrinter1.DeviceEnabled = False
@@ -540,33 +540,33 @@ Friend Class Form1
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
                 ' A later failure does not overwrite an earlier code.
-                intError_org = intError + 10000
+                intError_org = intError + OPOSPRN_RESULT_OFFSET
             End If
-            mintOposPrnSetting = 2
+            mintOposPrnSetting = OPOSPRN_STATUS_CLAIM
         End If
 
         'クレーム済みか確認
-        If (mintOposPrnSetting = 2) Then
+        If (mintOposPrnSetting = OPOSPRN_STATUS_CLAIM) Then
             'クレームを解除する
             intError = POSPrinter1.ReleaseDevice()
             If (intError <> 0 AndAlso intError_org = 0) Then
                 If (intError = 114) Then
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
-                intError_org = intError + 10000
+                intError_org = intError + OPOSPRN_RESULT_OFFSET
             End If
-            mintOposPrnSetting = 1
+            mintOposPrnSetting = OPOSPRN_STATUS_OPEN
         End If
 
         'オープン済みか確認
-        If (mintOposPrnSetting = 1) Then
+        If (mintOposPrnSetting = OPOSPRN_STATUS_OPEN) Then
             'プリンタのクローズを行う
             intError = POSPrinter1.Close()
             If (intError <> 0 AndAlso intError_org = 0) Then
                 If (intError = 114) Then
                     intError = POSPrinter1.ResultCodeExtended()
                 End If
-                intError_org = intError + 10000
+                intError_org = intError + OPOSPRN_RESULT_OFFSET
             End If
         End If
     End Function
@@ -615,7 +615,7 @@ Friend Class Form1
             ' Closes the device and exits the process directly from the event with 10000 plus the
             ' code, without waiting for the worker's result.
             ClosePrinter()
-            System.Environment.Exit(10000 + mintOposPrnErrorCode)
+            System.Environment.Exit(OPOSPRN_RESULT_OFFSET + mintOposPrnErrorCode)
         End If
 
     End Sub
@@ -701,7 +701,7 @@ Friend Class Form1
         If mintStatus = 1001 Then
             mintRetCodeByTimer = 0
         Else
-            mintRetCodeByTimer = 10000 + mintStatus
+            mintRetCodeByTimer = OPOSPRN_RESULT_OFFSET + mintStatus
         End If
         ' Clears the flag that the polling loop in DoWork waits for, after stopping the timer so
         ' the result is set only once.
@@ -776,7 +776,7 @@ Friend Class Form1
         If mblnTimerProcEnd = True Then
             intRetCode = mintRetCodeByTimer
         Else
-            intRetCode = 400
+            intRetCode = OPOSPRN_ERR_PRN_STATUS_NG
         End If
         ClosePrinter()
 
