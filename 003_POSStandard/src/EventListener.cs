@@ -182,11 +182,11 @@ namespace POSStandard
 				catch (SocketException e)
 				{
 					connectingErrorCounter++;
-					if (10 > connectingErrorCounter)
+					if (Const.Socket.SOCKET_LOGWRITE_COUNT_MAX > connectingErrorCounter)
 					{
 						LogWriter.writeDebugLog(string.Format("SocketException: {0}", e));
 					}
-					else if (10 == connectingErrorCounter)
+					else if (Const.Socket.SOCKET_LOGWRITE_COUNT_MAX == connectingErrorCounter)
 					{
 						LogWriter.writeDebugLog(string.Format("SocketException: LogWriteCounterOver"));
 					}
@@ -194,11 +194,11 @@ namespace POSStandard
 				catch (Exception e)
 				{
 					connectingErrorCounter++;
-					if (10 > connectingErrorCounter)
+					if (Const.Socket.SOCKET_LOGWRITE_COUNT_MAX > connectingErrorCounter)
 					{
 						LogWriter.writeDebugLog(string.Format("Exception: {0}", e));
 					}
-					else if (10 == connectingErrorCounter)
+					else if (Const.Socket.SOCKET_LOGWRITE_COUNT_MAX == connectingErrorCounter)
 					{
 						LogWriter.writeDebugLog(string.Format("Exception: LogWriteCounterOver"));
 					}

@@ -283,7 +283,7 @@ namespace POSStandard
             string s = inName;
             // The name and quantity share 23 columns. For example, "Coffee" (6) and 12 (2) get 15
             // spaces between them.
-            int length = 23 - inName.Length - inNumber.ToString().Length;
+            int length = Const.Journal.NAME_NUMBER_MAX_LENGTH - inName.Length - inNumber.ToString().Length;
             if (length > 0)
             {
                 for (int i = 0; i < length; i++)

@@ -193,7 +193,7 @@ namespace POSStandard
 
                     // OPOSライブラリからのエラーキャッチ
                     // 戻り値が0でない場合はエラー
-                    if (0L != (exitCode))
+                    if (Const.Receipt.OPOSPRN_SUCCESS != exitCode)
                     {
                         ReceiptManager.ReceiptResult = false;
                         OnRecieptPrintError(new System.EventArgs(), exitCode);

@@ -952,14 +952,14 @@ namespace POSStandard
                         {
                             switch (Int32.Parse(e.Result.Cash[i].type))
                             {
-                                case 3:
+                                case (int)EventListener.CashType.INVENTORY_RESULT_TYPE_DEPOSIT:
                                     InventoryInformation.ClsCashType3.initialize(
                                         e.Result.Cash[i].Denomination.Length);
                                     InventoryInformation.ClsCashType3.putData(
                                         e.Result.Cash[i].Denomination);
                                     break;
 
-                                case 4:
+                                case (int)EventListener.CashType.INVENTORY_RESULT_TYPE_COLLECT:
                                     InventoryInformation.ClsCashType4.initialize(
                                         e.Result.Cash[i].Denomination.Length);
                                     InventoryInformation.ClsCashType4.putData(

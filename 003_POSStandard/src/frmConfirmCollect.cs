@@ -33,11 +33,11 @@ namespace POSStandard
             InitializeComponent();
             if (rbnCOFB.Checked == true)
             {
-                mTransportDestination = 0;
+                mTransportDestination = Const.TransportDestination.COFB;
             }
             else
             {
-                mTransportDestination = 1;
+                mTransportDestination = Const.TransportDestination.EXIT;
             }
         }
 
@@ -79,11 +79,11 @@ namespace POSStandard
             {
                 if (rbnCOFB.Checked == true)
                 {
-                    mTransportDestination = 0;
+                    mTransportDestination = Const.TransportDestination.COFB;
                 }
                 else
                 {
-                    mTransportDestination = 1;
+                    mTransportDestination = Const.TransportDestination.EXIT;
                 }
             }
             DialogResult = DialogResult.OK;
@@ -114,7 +114,7 @@ namespace POSStandard
                 lblCoin.Visible = false;
                 rbnCOFB.Visible = false;
                 rbnExit.Visible = false;
-                mTransportDestination = 1;
+                mTransportDestination = Const.TransportDestination.EXIT;
             }
         }
     }
