@@ -8,7 +8,9 @@ dotnet build POS.slnx -c Release -nologo -v q
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)
 dlls=$(ls tests/*/bin/Release/net48/*Tests.dll)
 set +e
-run=(xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner/xunit.console.exe" $dlls -noshadow -parallel none -xml results.xml)
+# A test that hangs ends the run after half an hour (the whole run takes about five minutes);
+# xunit names a test still running after two minutes.
+run=(timeout 1800 xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner/xunit.console.exe" $dlls -noshadow -parallel none -xml results.xml)
 # In a network namespace of its own where allowed: POSSimple's fixed event port 55561 then clashes
 # with no program running on the machine.
 if unshare -n ip link set lo up 2>/dev/null; then run=(unshare -n sh -c 'ip link set lo up && exec "$@"' sh "${run[@]}"); fi

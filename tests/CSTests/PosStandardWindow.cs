@@ -24,8 +24,18 @@ namespace CSTests
 
         public frmProcess Form { get; private set; }
 
-        /// <summary>Every message text a frmMessage showed while Answer ran, in order.</summary>
+        /// <summary>Every message text a frmMessage showed while the window was open, in order.</summary>
         public readonly List<string> Messages = new List<string>();
+
+        /// <summary>The frmMessages already read into Messages and closed.</summary>
+        private readonly HashSet<Form> mRead = new HashSet<Form>();
+
+        /// <summary>
+        /// Reads and closes a frmMessage that shows up outside Answer too (say from a completion
+        /// that lands later), so it ends up in Messages instead of holding the run in its modal
+        /// loop for good.
+        /// </summary>
+        private Timer mMessageReader;
 
         /// <summary>The program's settings (internal, so through reflection).</summary>
         public static ApplicationSettingsBase Settings
@@ -69,6 +79,9 @@ namespace CSTests
             Answer(() => ((Button)login.Controls.Find("btnOK", true)[0]).PerformClick());
             login.Close();
             Form = new frmProcess { POS_IP_Address = "127.0.0.1", UserID = UserInformation.ID };
+            mMessageReader = new Timer { Interval = 100 };
+            mMessageReader.Tick += (s, e) => Application.OpenForms.OfType<frmMessage>().Where(m => m.Visible).ToList().ForEach(m => Read(m));
+            mMessageReader.Start();
             Form.Show();
             if (!WaitUntil(() => Find("btnStart").Enabled))
             {
@@ -129,12 +142,7 @@ namespace CSTests
                     {
                         if (seen.Contains(form) || !form.Visible) continue;
                         seen.Add(form);
-                        if (form is frmMessage)
-                        {
-                            Messages.Add(Find(form, "lblMessage").Text);
-                            form.Close();
-                        }
-                        else if (answer != null)
+                        if (!Read(form) && answer != null)
                         {
                             answer(form);
                         }
@@ -145,8 +153,21 @@ namespace CSTests
             }
         }
 
+        /// <summary>True for a frmMessage: its text is read into Messages (once) and it is closed.</summary>
+        private bool Read(Form form)
+        {
+            if (!(form is frmMessage)) return false;
+            if (mRead.Add(form))
+            {
+                Messages.Add(Find(form, "lblMessage").Text);
+                form.Close();
+            }
+            return true;
+        }
+
         public void Dispose()
         {
+            if (mMessageReader != null) mMessageReader.Dispose();
             if (Form != null && !Form.IsDisposed)
             {
                 // Calls still on their way land before the window goes.

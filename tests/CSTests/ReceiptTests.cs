@@ -43,7 +43,7 @@ namespace CSTests
             SellAndFinish();
 
             Assert.True(PosStandardWindow.WaitUntil(() => File.Exists(mPrinted) && File.ReadAllText(mPrinted).Contains("[paper cut]"), 60000),
-                "nothing was printed");
+                "nothing was printed: " + string.Join(" | ", mProgram.Messages));
             // The print thread has seen OPOSPrinter exit with 0.
             Assert.True(PosStandardWindow.WaitUntil(() => (bool)ReceiptResult.GetValue(null, null), 30000));
             string[] receipt = Lines(File.ReadAllText(mPrinted));
