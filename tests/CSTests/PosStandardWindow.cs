@@ -32,10 +32,13 @@ namespace CSTests
 
         /// <summary>
         /// Reads and closes a frmMessage that shows up outside Answer too (say from a completion
-        /// that lands later), so it ends up in Messages instead of holding the run in its modal
-        /// loop for good.
+        /// that lands later), and any other dialog opened outside Answer, so each ends up in
+        /// Messages (a dialog by its type name) instead of holding the run in its modal loop for good.
         /// </summary>
         private Timer mMessageReader;
+
+        /// <summary>How many Answer calls are running.</summary>
+        private int mAnswering;
 
         /// <summary>The program's settings (internal, so through reflection).</summary>
         public static ApplicationSettingsBase Settings
@@ -80,7 +83,8 @@ namespace CSTests
             login.Close();
             Form = new frmProcess { POS_IP_Address = "127.0.0.1", UserID = UserInformation.ID };
             mMessageReader = new Timer { Interval = 100 };
-            mMessageReader.Tick += (s, e) => Application.OpenForms.OfType<frmMessage>().Where(m => m.Visible).ToList().ForEach(m => Read(m));
+            mMessageReader.Tick += (s, e) => Application.OpenForms.Cast<Form>()
+                .Where(f => f.Visible && (f is frmMessage || f.Modal && 0 == mAnswering)).ToList().ForEach(f => Read(f, true));
             mMessageReader.Start();
             Form.Show();
             if (!WaitUntil(() => Find("btnStart").Enabled))
@@ -149,17 +153,28 @@ namespace CSTests
                     }
                 };
                 timer.Start();
-                action();
+                mAnswering++;
+                try
+                {
+                    action();
+                }
+                finally
+                {
+                    mAnswering--;
+                }
             }
         }
 
-        /// <summary>True for a frmMessage: its text is read into Messages (once) and it is closed.</summary>
-        private bool Read(Form form)
+        /// <summary>
+        /// True for a frmMessage, or any form when stray: its text (a dialog's type name) is read
+        /// into Messages (once) and it is closed.
+        /// </summary>
+        private bool Read(Form form, bool stray = false)
         {
-            if (!(form is frmMessage)) return false;
+            if (!(form is frmMessage || stray)) return false;
             if (mRead.Add(form))
             {
-                Messages.Add(Find(form, "lblMessage").Text);
+                Messages.Add(form is frmMessage ? Find(form, "lblMessage").Text : form.GetType().Name);
                 form.Close();
             }
             return true;

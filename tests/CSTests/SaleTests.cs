@@ -136,6 +136,8 @@ namespace CSTests
             Keys("7.5");
             Click("btnSubTotal");
             Assert.True(PosStandardWindow.WaitUntil(() => Find("btnFinal").Enabled));
+            // FINAL only once SUBTOTAL's RefreshSalesTotal has been answered (see ReportTests).
+            Assert.True(PosStandardWindow.WaitUntil(() => WebService.Instance.clsRefreshSalesTotalResInfo.response != null));
             string[] before = JournalFiles("Change");
             Mark();
 
