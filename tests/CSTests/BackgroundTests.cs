@@ -39,7 +39,7 @@ namespace CSTests
             int starts = Count("CALL StartCashinRequest");
             // The heartbeat timer starts with this window's first heartbeat: turn it off only after that.
             string ownHeartbeat = ":" + PosStandardWindow.Settings["RegisterEventPort"] + " <BbxEventRequest><HeartBeatEvent/>";
-            Assert.True(PosStandardWindow.WaitUntil(() => mStub.Output.Contains(ownHeartbeat), 30000));
+            Assert.True(mStub.WaitForOutput(ownHeartbeat, 30000));
 
             mStub.Send("heartbeat off");
             // EventListener gives up after 60 one-second ticks with no heartbeat.
