@@ -11,6 +11,7 @@ Public Class frmItemList
     End Sub
 
     Private Sub dgItemList_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgItemList.CellDoubleClick
+        If e.RowIndex < 0 Then Return
         ' The column indexes must follow the designer order: 0 number, 1 name, 2 amount.
         frmMain.txtNumber.Text = dgItemList.Item(0, e.RowIndex).Value
         frmMain.lblName.Text = dgItemList.Item(1, e.RowIndex).Value
