@@ -123,27 +123,30 @@ Partial Public Class frmMain
         ' The relative path is resolved against the process's current directory, not the
         ' executable's folder.
         Dim fs As New FileStream("ItemList.xml", FileMode.Open)
-        Dim serial As New Xml.Serialization.XmlSerializer(GetType(ItemsClass()))
-        Dim itms() As ItemsClass = serial.Deserialize(fs)
+        Try
+            Dim serial As New Xml.Serialization.XmlSerializer(GetType(ItemsClass()))
+            Dim itms() As ItemsClass = serial.Deserialize(fs)
 
-        Dim iCount As Integer = 0
-        Dim itm As ItemsClass
-        ' RowCount is set first so that every Item(column, row) cell written in the loop already
-        ' exists. An empty list leaves the grid with no rows.
-        frmItemList.dgItemList.RowCount = itms.GetLength(0)
-        For Each itm In itms
-            frmItemList.dgItemList.Item(0, iCount).Value = itm.itemNum
-            frmItemList.dgItemList.Item(0, iCount).Style.Alignment =
-                                               DataGridViewContentAlignment.MiddleCenter
-            frmItemList.dgItemList.Item(1, iCount).Value = itm.itemName
-            frmItemList.dgItemList.Item(1, iCount).Style.Alignment =
-                                                          DataGridViewContentAlignment.MiddleLeft
-            ' itemAmount holds hundredths. For example, 1250 becomes 12.5 and is shown as "12.50".
-            frmItemList.dgItemList.Item(2, iCount).Value = Format(CInt(itm.itemAmount) / 100, "##0.00")
-            iCount += 1
-        Next itm
+            Dim iCount As Integer = 0
+            Dim itm As ItemsClass
+            ' RowCount is set first so that every Item(column, row) cell written in the loop already
+            ' exists. An empty list leaves the grid with no rows.
+            frmItemList.dgItemList.RowCount = itms.GetLength(0)
+            For Each itm In itms
+                frmItemList.dgItemList.Item(0, iCount).Value = itm.itemNum
+                frmItemList.dgItemList.Item(0, iCount).Style.Alignment =
+                                                   DataGridViewContentAlignment.MiddleCenter
+                frmItemList.dgItemList.Item(1, iCount).Value = itm.itemName
+                frmItemList.dgItemList.Item(1, iCount).Style.Alignment =
+                                                              DataGridViewContentAlignment.MiddleLeft
+                ' itemAmount holds hundredths. For example, 1250 becomes 12.5 and is shown as "12.50".
+                frmItemList.dgItemList.Item(2, iCount).Value = Format(CInt(itm.itemAmount) / 100, "##0.00")
+                iCount += 1
+            Next itm
 
-        fs.Close()
+        Finally
+            fs.Close()
+        End Try
         ' Show followed by Hide creates the window handles without leaving the form visible.
         ' Without a handle, InvokeRequired on WebBrowser1 reports False from a worker thread, and
         ' Navigate would then run on the wrong thread.
