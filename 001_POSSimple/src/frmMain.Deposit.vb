@@ -30,6 +30,16 @@ Partial Public Class frmMain
     Private Sub clsLantaFenService_StartCashinOperationCompleted(ByVal sender As Object, ByVal e As WebReference1.StartCashinOperationCompletedEventArgs) Handles clsLantaFenService.StartCashinOperationCompleted
         'It end the cashin.
         appTrace1.TraceEvent(TraceEventType.Information, 1, "Cashin-End")
+        If Not IsNothing(e.Error) Then
+            MsgBox("Communication Error. " + e.Error.Message)
+            ClearInput()
+            Exit Sub
+        End If
+        If e.Result.result <> FCC_SUCCESS Then
+            MsgBox("Start Cashin failed. " + e.Result.result)
+            ClearInput()
+            Exit Sub
+        End If
         ' Clearing the manual total and details at cash-in start keeps the previous sale's manual
         ' tenders out of this one.
         currentManualAmount = 0                     'Integrate a manual input.
@@ -93,7 +103,8 @@ Partial Public Class frmMain
         appTrace1.TraceEvent(TraceEventType.Information, 1, "Change-End")
 
         If Not IsNothing(e.Error) Then
-            Console.WriteLine("Communication Error. " + e.Error.ToString)
+            MsgBox("Communication Error. " + e.Error.Message)
+            btnReturnDeposit.Enabled = True
         ElseIf e.Result.result = FCC_SUCCESS Then
             'change complete
             printer.PrintFooter(True, 0)
@@ -284,6 +295,17 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Manual Input"
+    Private manualRollbackAmount As Long
+    Private manualRollbackCount As Integer
+
+    Private Sub RollbackManualInput()
+        If currencyManualDetailList.Count > manualRollbackCount Then
+            currentManualAmount -= manualRollbackAmount
+            currencyManualDetailList.RemoveRange(manualRollbackCount, currencyManualDetailList.Count - manualRollbackCount)
+        End If
+        manualRollbackAmount = 0
+    End Sub
+
     Private Sub btnManualSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnManualSet.Click
         Dim clsUpdateManualDepositTotalRequestType As New UpdateManualDepositTotalRequestType         'Definition of authentication phase argument
         Dim wkAmount As Long
@@ -316,6 +338,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        manualRollbackCount = currencyManualDetailList.Count
         'Change Input to Data Corresponds to the note
         For IX = 0 To txtMNoteLabelObjArray.GetLength(0) - 1
             If txtMNoteValueObjArray(IX).Text <> 0 Then
@@ -387,6 +410,7 @@ Partial Public Class frmMain
             ' Neither the total nor the detail list is cleared between presses, so each request
             ' carries the running total and every entry made since the deposit began.
             currentManualAmount += wkAmount
+            manualRollbackAmount = wkAmount
             clsUpdateManualDepositTotalRequestType.Amount = currentManualAmount
             clsUpdateManualDepositTotalRequestType.DepositCurrency = currencyManualDetailList.ToArray(GetType(CurrencyType))
 
@@ -396,6 +420,7 @@ Partial Public Class frmMain
                 ' The manual area stays disabled until the update completes successfully.
                 operateManualInputArea(False, False)
             Catch ex As Exception
+                RollbackManualInput()
                 MsgBox(ex.Message)
             End Try
         End If
@@ -405,11 +430,13 @@ Partial Public Class frmMain
         appTrace2.TraceEvent(TraceEventType.Information, 1, "UpdateManualDepositTotalRequest-End")
 
         If Not IsNothing(e.Error) Then
+            RollbackManualInput()
             Console.WriteLine("Communication Error. " + e.Error.ToString)
             Exit Sub
         End If
 
         If e.Result.result <> FCC_SUCCESS Then
+            RollbackManualInput()
             MsgBox("Manual Cashin failed. " + e.Result.result)
             Exit Sub
         End If

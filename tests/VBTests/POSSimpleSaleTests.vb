@@ -242,6 +242,35 @@ Public Class POSSimpleSaleTests
     End Sub
 
     <Fact>
+    Public Sub ADepositTheBusyMachineRefusesIsNotOpened()
+        Start()
+        ' Another client of the service holds the machine with a cash-in of its own.
+        Service().StartCashinOperation(New POSSimple.WebReference1.StartCashinRequestType With {.Id = "other", .SeqNo = "1"})
+
+        Click("btnBeginDeposit")
+        Assert.True(window.WaitUntil(Function() window.Messages.Count > 0))
+        Assert.Equal({"Start Cashin failed. 11"}, window.Messages)
+        Assert.False(window.Find("btnFixSales").Enabled)
+        Assert.True(window.Find("btnBeginDeposit").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub AChangeTheServiceStopsAnsweringIsReported()
+        Start()
+        BeginDeposit()
+        AddItem("5", "1")
+        standIn.Send("insert 1000x1")
+        WaitText("txtDeposit", "10.00")
+        Click("btnFixSales")
+        Assert.NotNull(standIn.WaitForLine("change: waiting"))
+
+        standIn.Send("quit")
+        Assert.True(window.WaitUntil(Function() window.Messages.Count > 0))
+        Assert.StartsWith("Communication Error. ", window.Messages.Single())
+        Assert.True(window.Find("btnReturnDeposit").Enabled)
+    End Sub
+
+    <Fact>
     Public Sub ChangeTheMachineCannotPayIsOwedOnTheReceipt()
         Start()
         BeginDeposit()
