@@ -194,9 +194,15 @@ Partial Public Class frmMain
 
         'read CollectClass from XML file.
         objStream = New FileStream(COLLECT_LISTFILE_NAME, FileMode.Open)
-        x = New System.Xml.Serialization.XmlSerializer(GetType(CollectClass()))
-        collectClasses = CType(x.Deserialize(objStream), CollectClass())
-        objStream.Close()
+        Try
+            x = New System.Xml.Serialization.XmlSerializer(GetType(CollectClass()))
+            collectClasses = CType(x.Deserialize(objStream), CollectClass())
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Return
+        Finally
+            objStream.Close()
+        End Try
 
         For i = 0 To fv.GetLength(0) - 1
             denom = New WebReference1.DenominationType
