@@ -511,9 +511,9 @@ namespace POSStandard
                 int prefindex = denominationList.Count - 1;
                 int[] coin = new int[denominationList.Count];
                 int[] substituteCnt = new int[denominationList.Count];
-                int[] result = new int[denominationList.Count];
+                int[] remainingSubstituteCnt = new int[denominationList.Count];
                 int[] nom = new int[denominationList.Count];
-                long tmpres;
+                long smallerStockValue;
                 int i;
 
                 for (i = 0; i < denominationList.Count; ++i)
@@ -525,7 +525,7 @@ namespace POSStandard
 
                 for (int j = 0; j < substituteCnt.Length; j++)
                 {
-                    result[j] = substituteCnt[j];
+                    remainingSubstituteCnt[j] = substituteCnt[j];
                 }
 
                 bool over = true;
@@ -569,16 +569,16 @@ namespace POSStandard
                                 break;
                             }
 
-                            tmpres = 0;
+                            smallerStockValue = 0;
                             for (int j = index + 1; j < denominationList.Count; j++)
                             {
                                 if (inCc == denominationList[j].Cc)
                                 {
-                                    tmpres += denominationList[j].Fv * denominationList[j].Piece;
+                                    smallerStockValue += denominationList[j].Fv * denominationList[j].Piece;
                                 }
                             }
 
-                            if (index + 1 < denominationList.Count && tmpres < rem)
+                            if (index + 1 < denominationList.Count && smallerStockValue < rem)
                             {
                                 coin[index]--;
                                 rem += denominationList[index].Fv;
@@ -615,7 +615,7 @@ namespace POSStandard
 
                         for (int j = denominationList.Count - 1; j >= 0; j--)
                         {
-                            if (0 >= result[j])
+                            if (0 >= remainingSubstituteCnt[j])
                             {
                                 if (j == 0)
                                 {
@@ -645,10 +645,10 @@ namespace POSStandard
                                 if (0 < coin[j])
                                 {
                                     coin[j]--;
-                                    result[j]--;
+                                    remainingSubstituteCnt[j]--;
                                     for (int k = j + 1; k < denominationList.Count - 1; k++)
                                     {
-                                        result[k] = substituteCnt[k];
+                                        remainingSubstituteCnt[k] = substituteCnt[k];
                                     }
                                     rem += denominationList[j].Fv;
                                     index = j + 1;

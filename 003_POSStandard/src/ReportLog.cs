@@ -506,16 +506,16 @@ namespace POSStandard
         double cash = 0;
         String fv = "";
         String num = "";
-        String type = "";
+        String devid = "";
         int index = -1;
         String[] temps;
         // There must be at least three ':' parts, or indexing throws.
         temps = denomi.Split(':');
         fv = temps[0];
         num = temps[1];
-        type = temps[2];
+        devid = temps[2];
 
-        if ("2" == type)
+        if ("2" == devid)
         {
             List<Denomination> denomInfo = InventoryInformation.getInventoryType4CoinDenomi(Properties.Settings.Default.MainCurrency);
             denomInfo.Sort(new MultiKeyComp<Denomination>(
@@ -542,7 +542,7 @@ namespace POSStandard
                 }
             }
         }
-        else if ("1" == type)
+        else if ("1" == devid)
         {
             List<Denomination> denomInfo = InventoryInformation.getInventoryType4NoteDenomi(Properties.Settings.Default.MainCurrency);
             denomInfo.Sort(new MultiKeyComp<Denomination>(
@@ -590,17 +590,17 @@ namespace POSStandard
         // Row numbering starts at 5, so template rows 1 to 4 come before the generated block.
         // Explicit ss:Index values must stay in step with every row written, including rows
         // without an index, which count as the next row.
-        int strRows = 5;
+        int rowIndex = 5;
 
         int denom_unitNo=0;
         int denom_quantity = 0;
         double denom_value=0;
-        double total_value = 0;
-        double total_Count = 0;
-        double total_billCount=0;
-        double total_noteCount = 0;
-        double total_noteCollectCount = 0;
-        double total_billValueSum=0;
+        double lineAmount = 0;
+        double coinCassetteTotal = 0;
+        double coinCollectionTotal=0;
+        double noteCassetteTotal = 0;
+        double noteCollectionTotal = 0;
+        double overallTotal=0;
 
         try
         {
@@ -634,34 +634,34 @@ namespace POSStandard
                             denom_value = inRCWList[i].Denom[0].Fv / 100D;
                             denom_quantity = inRCWList[i].Denom[0].Piece;
 
-                            total_value = denom_value * denom_quantity;
-                            total_Count += total_value;
+                            lineAmount = denom_value * denom_quantity;
+                            coinCassetteTotal += lineAmount;
 
                             //Write into a report file.
                             writer.WriteLine("<Row ss:AutoFitHeight=\"0\">");
                             writer.WriteLine(String.Format("<Cell ss:Index=\"3\" ss:MergeAcross=\"3\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0}</Data></Cell>", denom_unitNo));
                             writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", denom_value));
                             writer.WriteLine(String.Format("<Cell ss:MergeAcross=\"2\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0}</Data></Cell>", denom_quantity));
-                            writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_value));
+                            writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", lineAmount));
                             writer.WriteLine("</Row>");
-                            strRows++;
+                            rowIndex++;
                         }
 
                         // The row index is set explicitly here and in the summary rows below. This
-                        // is why strRows must be increased for each detail row.
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        // is why rowIndex must be increased for each detail row.
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:StyleID=\"Default\"><Data ss:Type=\"String\">The amount of cash in cassettes</Data></Cell>");
-                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_Count));
+                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", coinCassetteTotal));
                         writer.WriteLine("</Row>");
                         // Adding 2 leaves one blank row before the next heading.
-                        strRows += 2;
+                        rowIndex += 2;
                        
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:StyleID=\"Default\"><Data ss:Type=\"String\">CollectionCassette</Data></Cell>");
                         writer.WriteLine("</Row>");
 
-                        strRows += 1;
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        rowIndex += 1;
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"7\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Value</Data></Cell>");
                         writer.WriteLine("<Cell ss:MergeAcross=\"2\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Number</Data></Cell>");
                         writer.WriteLine("<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Sum</Data></Cell>");
@@ -669,52 +669,52 @@ namespace POSStandard
                         //collect cassette end
 
                         //collect cassette denom start
-                        strRows += 1;
+                        rowIndex += 1;
                         // The collection cassette can hold several denominations. Each
                         // denomination gets its own row without a cassette number.
                         for (int j = 0; j < inRCWList[inRCWList.Count-1].Denom.Length; j++)
                         {
                             denom_value = inRCWList[inRCWList.Count - 1].Denom[j].Fv / 100D;
                             denom_quantity = inRCWList[inRCWList.Count - 1].Denom[j].Piece;
-                            total_value =denom_value * denom_quantity;
-                            total_billCount = total_billCount + total_value;
+                            lineAmount =denom_value * denom_quantity;
+                            coinCollectionTotal = coinCollectionTotal + lineAmount;
                             writer.WriteLine("<Row ss:AutoFitHeight=\"0\">");
                             writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"7\" ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", denom_value));
                             writer.WriteLine(String.Format("<Cell ss:MergeAcross=\"2\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0}</Data></Cell>", denom_quantity));
-                            writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_value));
+                            writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", lineAmount));
                             writer.WriteLine("</Row>");
-                            strRows++;
+                            rowIndex++;
                         }
 
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:StyleID=\"Default\"><Data ss:Type=\"String\">The amount of cash in the Collection</Data></Cell>");
-                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_billCount));
+                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", coinCollectionTotal));
                         writer.WriteLine("</Row>");
-                        strRows += 2;
+                        rowIndex += 2;
                         //collect cassette denom end
-                        total_billValueSum = total_Count + total_billCount;
+                        overallTotal = coinCassetteTotal + coinCollectionTotal;
                         
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:StyleID=\"Default\"><Data ss:Type=\"String\">Overall condition cash</Data></Cell>");
-                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_billValueSum));
+                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", overallTotal));
                         writer.WriteLine("</Row>");
                         // Adding 3 leaves two blank rows before the notes section.
-                        strRows += 3;
+                        rowIndex += 3;
 
 
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"2\" ss:StyleID=\"styleTitle2\"><Data ss:Type=\"String\">" + Properties.Resources.NOTES + "</Data></Cell>");
                         writer.WriteLine("</Row>");
 
                         //Reserve cassette start
-                        strRows += 1;
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        rowIndex += 1;
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:MergeAcross=\"3\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Cassette No</Data></Cell>");
                         writer.WriteLine("<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Value</Data></Cell>");
                         writer.WriteLine("<Cell ss:MergeAcross=\"2\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Number</Data></Cell>");
                         writer.WriteLine("<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Sum</Data></Cell>");
                         writer.WriteLine("</Row>");
-                        strRows += 1;
+                        rowIndex += 1;
                         
 
                         // Unlike the coin list, every entry including the last is iterated here,
@@ -727,38 +727,38 @@ namespace POSStandard
                                 denom_unitNo = inRBWList[i].UnitNo;
                                 denom_value = inRBWList[i].Denom[0].Fv / 100D;
                                 denom_quantity = inRBWList[i].Denom[0].Piece;
-                                total_value = denom_value * denom_quantity;
-                                total_noteCount += total_value;
+                                lineAmount = denom_value * denom_quantity;
+                                noteCassetteTotal += lineAmount;
 
                                 writer.WriteLine("<Row ss:AutoFitHeight=\"0\">");
                                 writer.WriteLine(String.Format("<Cell ss:Index=\"3\" ss:MergeAcross=\"3\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0}</Data></Cell>", denom_unitNo));
                                 writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", denom_value));
                                 writer.WriteLine(String.Format("<Cell ss:MergeAcross=\"2\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0}</Data></Cell>", denom_quantity));
-                                writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_value));
+                                writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", lineAmount));
                                 writer.WriteLine("</Row>");
-                                strRows++;
+                                rowIndex++;
                             }
                         }
 
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:StyleID=\"Default\"><Data ss:Type=\"String\">The amount of cash in cassettes</Data></Cell>");
-                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_noteCount));
+                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", noteCassetteTotal));
                         writer.WriteLine("</Row>");
-                        strRows += 2;
+                        rowIndex += 2;
                         //Reserve Cassette end
 
                         //Collect cassette start
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:StyleID=\"Default\"><Data ss:Type=\"String\">CollectionCassette</Data></Cell>");
                         writer.WriteLine("</Row>");
 
-                        strRows += 1;
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        rowIndex += 1;
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"7\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Value</Data></Cell>");
                         writer.WriteLine("<Cell ss:MergeAcross=\"2\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Number</Data></Cell>");
                         writer.WriteLine("<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">Sum</Data></Cell>");
                         writer.WriteLine("</Row>");
-                        strRows += 1;
+                        rowIndex += 1;
 
                         // The last note entry is also listed by denomination as the collection
                         // cassette.
@@ -766,45 +766,45 @@ namespace POSStandard
                         {
                             denom_value = inRBWList[inRBWList.Count - 1].Denom[j].Fv / 100D;
                             denom_quantity = inRBWList[inRBWList.Count - 1].Denom[j].Piece;
-                            total_value = denom_value * denom_quantity;
-                            total_noteCollectCount += total_value;
+                            lineAmount = denom_value * denom_quantity;
+                            noteCollectionTotal += lineAmount;
                             writer.WriteLine("<Row ss:AutoFitHeight=\"0\">");
                             writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"7\" ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", denom_value));
                             writer.WriteLine(String.Format("<Cell ss:MergeAcross=\"2\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0}</Data></Cell>", denom_quantity));
-                            writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_value));
+                            writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"5\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", lineAmount));
                             writer.WriteLine("</Row>");
-                            strRows++;
+                            rowIndex++;
                         }
 
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:StyleID=\"Default\"><Data ss:Type=\"String\">The amount of cash in the Collection</Data></Cell>");
-                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_noteCollectCount));
+                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", noteCollectionTotal));
                         writer.WriteLine("</Row>");
-                        strRows += 2;
+                        rowIndex += 2;
                         //collect cassette end
 
-                        total_billValueSum = total_noteCollectCount + total_noteCount;
+                        overallTotal = noteCollectionTotal + noteCassetteTotal;
 
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:StyleID=\"Default\"><Data ss:Type=\"String\">Overall condition cash</Data></Cell>");
-                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_billValueSum));
+                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", overallTotal));
                         writer.WriteLine("</Row>");
 
-                        strRows += 3;
+                        rowIndex += 3;
 
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"2\" ss:StyleID=\"styleTitle2\"><Data ss:Type=\"String\">TOTAL</Data></Cell>");
                         writer.WriteLine("</Row>");
 
-                        strRows ++;
+                        rowIndex ++;
                         // The grand total is the sum of the four section totals. For example,
                         // 70.00 + 12.50 + 200.00 + 50.00 = 332.50.
-                        total_billValueSum = total_noteCollectCount + total_noteCount + total_billCount + total_Count;
-                        writer.WriteLine("<Row ss:Index=\"" + strRows + "\" ss:AutoFitHeight=\"0\">");
+                        overallTotal = noteCollectionTotal + noteCassetteTotal + coinCollectionTotal + coinCassetteTotal;
+                        writer.WriteLine("<Row ss:Index=\"" + rowIndex + "\" ss:AutoFitHeight=\"0\">");
                         writer.WriteLine("<Cell ss:Index=\"3\" ss:StyleID=\"Default\"><Data ss:Type=\"String\">Overall condition cash</Data></Cell>");
-                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", total_billValueSum));
+                        writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:Index=\"16\" ss:MergeAcross=\"5\" ss:StyleID=\"boxTitle\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", overallTotal));
                         writer.WriteLine("</Row>");
-                        strRows += 2;
+                        rowIndex += 2;
 
 
                     }
