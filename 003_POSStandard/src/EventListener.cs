@@ -135,15 +135,15 @@ namespace POSStandard
 					connectingErrorCounter = 0;
 					do 
 					{
-						int i;
+						int bytesRead;
 						
 						byte[] received = new byte[client.ReceiveBufferSize];
 
 						// Loop to receive all the data sent by the client.
 						if (stream.CanRead)
 						{
-							i = stream.Read(received, 0, client.ReceiveBufferSize);
-							if (0 == i) break;
+							bytesRead = stream.Read(received, 0, client.ReceiveBufferSize);
+							if (0 == bytesRead) break;
 						}
 						else
 						{
@@ -153,7 +153,7 @@ namespace POSStandard
 
 
 						// Translate data bytes to a ASCII string.
-						data = System.Text.Encoding.ASCII.GetString(received, 0, i);
+						data = System.Text.Encoding.ASCII.GetString(received, 0, bytesRead);
 						
 						msg += data;
 
@@ -248,11 +248,11 @@ namespace POSStandard
 			}
 		}
 
-		private void analysisEventXml(string inOperation)
+		private void analysisEventXml(string inEventXml)
 		{
 		    XmlDocument xml = new XmlDocument();
     
-		    xml.LoadXml(inOperation);
+		    xml.LoadXml(inEventXml);
 		    
 		    // "BbxEventRequest"のエレメント
 		    XmlNode requestElem = xml["BbxEventRequest"];
@@ -521,34 +521,34 @@ namespace POSStandard
 				{
 					//イベント通信での棚卸情報通知
 					InventoryInformation.ClsCashUnitsList.Clear();
-					bool upDataFlag = false;
+					bool isInventoryUpdated = false;
 					if (elem.HasChildNodes)
 					{
-						XmlNode statusChangeElem = elem.FirstChild;
-						for (; null != statusChangeElem; statusChangeElem = statusChangeElem.NextSibling)
+						XmlNode inventoryElem = elem.FirstChild;
+						for (; null != inventoryElem; inventoryElem = inventoryElem.NextSibling)
 						{
-							if (statusChangeElem.Name.Equals("Id"))
+							if (inventoryElem.Name.Equals("Id"))
 							{
 								continue;
 							}
 
-							if (statusChangeElem.Name.Equals("SeqNo"))
+							if (inventoryElem.Name.Equals("SeqNo"))
 							{
 								continue;
 							}
 
-							if (statusChangeElem.Name.Equals("User"))
+							if (inventoryElem.Name.Equals("User"))
 							{
 								continue;
 							}
 
-							if (statusChangeElem.Name.Equals("CashUnits"))
+							if (inventoryElem.Name.Equals("CashUnits"))
 							{
 								CashUnits clsCashUnits = new CashUnits();
-								if (statusChangeElem.HasChildNodes)
+								if (inventoryElem.HasChildNodes)
 								{
 									int cashUnitsSize = 0;
-									XmlNode child_node = statusChangeElem.FirstChild;
+									XmlNode child_node = inventoryElem.FirstChild;
 									while(null != child_node)
 									{
 										child_node = child_node.NextSibling;
@@ -556,9 +556,9 @@ namespace POSStandard
 									}
 									
 									clsCashUnits.initialize(cashUnitsSize);
-									clsCashUnits.Devid = int.Parse(statusChangeElem.Attributes.GetNamedItem("devid").Value);
+									clsCashUnits.Devid = int.Parse(inventoryElem.Attributes.GetNamedItem("devid").Value);
 
-									child_node = statusChangeElem.FirstChild;
+									child_node = inventoryElem.FirstChild;
 									int count = 0;
 									while( null != child_node )
 									{
@@ -627,41 +627,41 @@ namespace POSStandard
 								}
 								InventoryInformation.ClsCashUnitsList.Add(clsCashUnits);
 							}
-							else if (statusChangeElem.Name.Equals("Cash"))
+							else if (inventoryElem.Name.Equals("Cash"))
 							{
 								//金種情報の取得
-								if( statusChangeElem.HasChildNodes)
+								if( inventoryElem.HasChildNodes)
 								{
 									int childSize = 0;
-									XmlNode child_node =  statusChangeElem.FirstChild;
+									XmlNode child_node =  inventoryElem.FirstChild;
 									while( null != child_node )
 									{
 										child_node = child_node.NextSibling;
 										childSize ++;
 									}
 									
-									POSStandard.glory.lantafen.DenominationType[] DenoTmp = new POSStandard.glory.lantafen.DenominationType[childSize];
+									POSStandard.glory.lantafen.DenominationType[] denominations = new POSStandard.glory.lantafen.DenominationType[childSize];
 									
-									child_node = statusChangeElem.FirstChild;
+									child_node = inventoryElem.FirstChild;
 									int count = 0;
 									while(null != child_node)
 									{
-										DenoTmp[count] = new POSStandard.glory.lantafen.DenominationType();
-										DenoTmp[count].cc = child_node.Attributes.GetNamedItem("cc").Value;
-										DenoTmp[count].fv = child_node.Attributes.GetNamedItem("fv").Value;
-										DenoTmp[count].rev = child_node.Attributes.GetNamedItem("rev").Value;
-										DenoTmp[count].devid = child_node.Attributes.GetNamedItem("devid").Value;
+										denominations[count] = new POSStandard.glory.lantafen.DenominationType();
+										denominations[count].cc = child_node.Attributes.GetNamedItem("cc").Value;
+										denominations[count].fv = child_node.Attributes.GetNamedItem("fv").Value;
+										denominations[count].rev = child_node.Attributes.GetNamedItem("rev").Value;
+										denominations[count].devid = child_node.Attributes.GetNamedItem("devid").Value;
 										if (child_node.HasChildNodes)
 										{
 											for (XmlNode grandchild=child_node.FirstChild; null != grandchild; grandchild = grandchild.NextSibling)
 											{
 												if (grandchild.Name.Equals("Piece"))
 												{
-													DenoTmp[count].Piece = grandchild.InnerText;
+													denominations[count].Piece = grandchild.InnerText;
 												}
 												else if (grandchild.Name.Equals("Status"))
 												{
-													DenoTmp[count].Status = grandchild.InnerText;
+													denominations[count].Status = grandchild.InnerText;
 												}
 											}
 										}
@@ -670,18 +670,18 @@ namespace POSStandard
 									}
 
 
-									if (statusChangeElem.Attributes.GetNamedItem("type").Value != null)
+									if (inventoryElem.Attributes.GetNamedItem("type").Value != null)
 									{
-										switch (int.Parse(statusChangeElem.Attributes.GetNamedItem("type").Value))
+										switch (int.Parse(inventoryElem.Attributes.GetNamedItem("type").Value))
 										{
 										case (int)CashType.INVENTORY_RESULT_TYPE_DEPOSIT:
-											InventoryInformation.ClsCashType3.initialize(DenoTmp.Length);
-											InventoryInformation.ClsCashType3.putData(DenoTmp);
+											InventoryInformation.ClsCashType3.initialize(denominations.Length);
+											InventoryInformation.ClsCashType3.putData(denominations);
 											break;
 										case (int)CashType.INVENTORY_RESULT_TYPE_COLLECT:
-											InventoryInformation.ClsCashType4.initialize(DenoTmp.Length);
-											InventoryInformation.ClsCashType4.putData(DenoTmp);
-											upDataFlag = true;
+											InventoryInformation.ClsCashType4.initialize(denominations.Length);
+											InventoryInformation.ClsCashType4.putData(denominations);
+											isInventoryUpdated = true;
 											break;
 										default:
 											break;
@@ -691,7 +691,7 @@ namespace POSStandard
 							}
 						}
 						
-						if (upDataFlag)
+						if (isInventoryUpdated)
 						{
 							//金種情報設定処理
 							mFrmProcess.setInventory();
@@ -789,9 +789,9 @@ namespace POSStandard
 		/// 受信文字列を指定エレメント単位に分割する
 		/// </summary>
 		/// <param name="strValue">受信文字列</param>
-		/// <param name="strSeparator">エレメント名</param>
+		/// <param name="strElementName">エレメント名</param>
 		/// <returns>エレメント文字列のリスト</returns>
-		private List<string> divideElementString(string strValue, string strSeparator)
+		private List<string> divideElementString(string strValue, string strElementName)
 		{
 			List<string> elementList = null;
 			string startTag;
@@ -805,9 +805,9 @@ namespace POSStandard
 			
 			elementList = new List<string>();
 			startTag = "";
-			startTag = startTag + "<" + strSeparator + ">";
+			startTag = startTag + "<" + strElementName + ">";
 			endTag = "";
-			endTag = endTag + "</" + strSeparator + ">";
+			endTag = endTag + "</" + strElementName + ">";
 			elementList.Clear();
 			
 			int startPos = work.IndexOf(startTag, 0);

@@ -570,7 +570,7 @@ namespace POSStandard
                 //受信したレスポンスを保存
                 clsEndCashinResInfo.response = e.Result;
 
-                OnCompleteEndCashint(new EventArgs());
+                OnCompleteEndCashin(new EventArgs());
             } catch (Exception re) {
                 LogWriter.writeDebugLog(re.ToString());
             }
@@ -579,7 +579,7 @@ namespace POSStandard
         }
 
         public event EventHandler CompleteEndCashin;
-        protected virtual void OnCompleteEndCashint(EventArgs e)
+        protected virtual void OnCompleteEndCashin(EventArgs e)
         {
             if (CompleteEndCashin != null)
                 CompleteEndCashin(this, e);

@@ -403,7 +403,7 @@ namespace POSStandard
             // 現金モード中
             if (mChangeMode == NORMAL)
             {
-                double temp = CommonUtility.getDoubleTextValue(tbChange.Text);
+                double previousValue = CommonUtility.getDoubleTextValue(tbChange.Text);
 
                 // The selected text is removed before the digit is appended. A field fully
                 // selected after Clear or a mode change is therefore replaced by the key, not
@@ -413,10 +413,10 @@ namespace POSStandard
 
                 // Amounts are capped at 10,000,000. A digit that pushes past the cap restores the
                 // previous value, so 10000000 is still accepted but one more digit is rejected.
-                // temp.ToString() writes the restored value without the N2 grouping.
+                // previousValue.ToString() writes the restored value without the N2 grouping.
                 if (CommonUtility.getDoubleTextValue(tbChange.Text) > 10000000d)
                 {
-                    tbChange.Text = temp.ToString();
+                    tbChange.Text = previousValue.ToString();
                 }
                 mChange = CommonUtility.getDoubleTextValue(tbChange.Text);
             }
@@ -448,7 +448,7 @@ namespace POSStandard
             // 手打ち入力モード中
             else if (mChangeMode == MANUAL_INPUT)
             {
-                double temp = CommonUtility.getDoubleTextValue(tbChange.Text);
+                double previousValue = CommonUtility.getDoubleTextValue(tbChange.Text);
 
                 tbChange.Text = tbChange.Text.Remove(tbChange.SelectionStart, tbChange.SelectionLength);
                 tbChange.Text += inKeyNo;
@@ -457,7 +457,7 @@ namespace POSStandard
                 // own value in mManualCashin.
                 if (CommonUtility.getDoubleTextValue(tbChange.Text) > 10000000d)
                 {
-                    tbChange.Text = temp.ToString();
+                    tbChange.Text = previousValue.ToString();
                 }
             }
         }
@@ -928,32 +928,32 @@ namespace POSStandard
                 {
                     if (xnItem.Name.Equals("ItemsClass") && xnItem.HasChildNodes)
                     {
-                        XmlNode xnItemClass = xnItem.FirstChild;
+                        XmlNode xnField = xnItem.FirstChild;
                         ItemsData itemData = new ItemsData();
 
-                        while (xnItemClass != null)
+                        while (xnField != null)
                         {
-                            if (xnItemClass.Name.Equals("itemNum"))
+                            if (xnField.Name.Equals("itemNum"))
                             {
-                                itemData.ItemNum = xnItemClass.InnerText;
+                                itemData.ItemNum = xnField.InnerText;
                             }
-                            else if (xnItemClass.Name.Equals("itemName"))
+                            else if (xnField.Name.Equals("itemName"))
                             {
-                                itemData.ItemName = xnItemClass.InnerText;
+                                itemData.ItemName = xnField.InnerText;
                             }
-                            else if (xnItemClass.Name.Equals("itemAmount"))
+                            else if (xnField.Name.Equals("itemAmount"))
                             {
                                 // The file holds amounts in minor units, so 1250 becomes "12.50".
                                 // A non-numeric value makes double.Parse throw, and
                                 // frmProcess_Load then shows the load error and closes the form.
                                 // This uses the current culture, not CultureResources.Culture.
-                                itemData.ItemAmount = string.Format("{0:N2}", double.Parse(xnItemClass.InnerText) / 100d);
+                                itemData.ItemAmount = string.Format("{0:N2}", double.Parse(xnField.InnerText) / 100d);
                             }
-                            else if (xnItemClass.Name.Equals("itemImage"))
+                            else if (xnField.Name.Equals("itemImage"))
                             {
-                                itemData.ItemImage = xnItemClass.InnerText;
+                                itemData.ItemImage = xnField.InnerText;
                             }
-                            xnItemClass = xnItemClass.NextSibling;
+                            xnField = xnField.NextSibling;
                         }
                         // An entry is added even when some fields are missing, as long as the
                         // entry has at least one child.
