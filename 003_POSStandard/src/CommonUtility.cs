@@ -118,8 +118,7 @@ namespace POSStandard
             int minor = myFileVersionInfo.FileMinorPart;
             int build = myFileVersionInfo.FileBuildPart;
 
-            string retStr = "ver " + major.ToString() + "." + minor.ToString() + "." + build.ToString();
-            return retStr;
+            return "ver " + major.ToString() + "." + minor.ToString() + "." + build.ToString();
         }
 
 

@@ -522,7 +522,7 @@ namespace POSStandard {
                                 // Returns from the first cassette with UnitNo 4058 that matches; a
                                 // missing cassette or denomination gives 0, which looks the same
                                 // as an empty count.
-                                return retNum = msClsCashUnits.ClsCashUnit[i].Denom[j].Piece;
+                                return msClsCashUnits.ClsCashUnit[i].Denom[j].Piece;
                             }
                         }
                     }
@@ -550,7 +550,7 @@ namespace POSStandard {
                         {
                             if (inCc == msClsCashUnits.ClsCashUnit[i].Denom[j].Cc && inFv == msClsCashUnits.ClsCashUnit[i].Denom[j].Fv)
                             {
-                                return retNum = msClsCashUnits.ClsCashUnit[i].Denom[j].Piece;
+                                return msClsCashUnits.ClsCashUnit[i].Denom[j].Piece;
                             }
                         }
                     }
@@ -578,7 +578,7 @@ namespace POSStandard {
                         {
                             if (inCc == msClsCashUnits.ClsCashUnit[i].Denom[j].Cc && inFv == msClsCashUnits.ClsCashUnit[i].Denom[j].Fv)
                             {
-                                return retNum = msClsCashUnits.ClsCashUnit[i].Denom[j].Piece;
+                                return msClsCashUnits.ClsCashUnit[i].Denom[j].Piece;
                             }
                         }
                     }
@@ -601,7 +601,7 @@ namespace POSStandard {
                     {
                         // Reads only the first denomination of the 4056 cassette, not a sum over
                         // all of them.
-                        return retNum = msClsCashUnits.ClsCashUnit[i].Denom[0].Piece;
+                        return msClsCashUnits.ClsCashUnit[i].Denom[0].Piece;
                     }
                 }
             }

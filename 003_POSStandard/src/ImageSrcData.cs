@@ -76,12 +76,10 @@ namespace POSStandard
             // handle "".
             string ret = string.Empty;
 
-            string key = inTitle;
-
             // A null inTitle makes ContainsKey throw ArgumentNullException.
-            if (mHashImageSrcData.ContainsKey(key))
+            if (mHashImageSrcData.ContainsKey(inTitle))
             {
-                ret = mHashImageSrcData[key].ToString();
+                ret = mHashImageSrcData[inTitle].ToString();
             }
 
             return ret;

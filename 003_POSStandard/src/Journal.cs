@@ -157,7 +157,6 @@ namespace POSStandard
         /// <returns>取引ジャーナルファイルパス</returns>
         private static string getTransactionJournalFilePath(string inOperation)
         {
-            string journalFilePath = string.Empty;
             string dir = CommonUtility.getJournalLogDir();
             string s = "Journal";
             // Files go into one folder per day, so the sequence numbers start again each day.
@@ -170,9 +169,7 @@ namespace POSStandard
             }
             // The sequence number is padded to four digits, for example 7 becomes
             // "0007_Change.txt".
-            journalFilePath = path + "\\" + String.Format("{0:d4}", mSeqNo) + "_" + inOperation + ".txt";
-
-            return journalFilePath;
+            return path + "\\" + String.Format("{0:d4}", mSeqNo) + "_" + inOperation + ".txt";
         }
 
         /// <summary>
@@ -245,14 +242,11 @@ namespace POSStandard
         /// <returns>取引ジャーナルファイルパス</returns>
         private static string getJournalFilePath()
         {
-            string journalFilePath = string.Empty;
             string strFileName = Path.GetFileNameWithoutExtension(Properties.Settings.Default.JournalFileBaseName);
             strFileName = strFileName + System.DateTime.Now.ToString("yyyyMMdd") + Path.GetExtension(Properties.Settings.Default.JournalFileBaseName);
             // The combined file goes in the same dated folder as the per-transaction files. The
             // date is added to the configured base name before its extension.
-            journalFilePath = CommonUtility.getJournalLogDir() + "Journal" + System.DateTime.Now.ToString("yyyyMMdd") + "\\" + strFileName;
-
-            return journalFilePath;
+            return CommonUtility.getJournalLogDir() + "Journal" + System.DateTime.Now.ToString("yyyyMMdd") + "\\" + strFileName;
         }
 
         #region 両替取引ジャーナル

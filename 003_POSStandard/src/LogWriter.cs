@@ -189,8 +189,7 @@ namespace POSStandard
 
         private static bool isLogPath(string inLogPath)
         {
-            bool bRet = Directory.Exists (inLogPath);
-            if (!bRet)
+            if (!Directory.Exists (inLogPath))
             {
                 mInitErrLog.Append ("Log folder does not exist:" + inLogPath);
                 return false;
@@ -200,11 +199,9 @@ namespace POSStandard
 
         private static string createNowDateString(string inDateTime)
         {
-            string returnValue;
             // The time uses colons throughout, with milliseconds last, for example "[2024/01/05
             // 13:04:09:123] ".
-            returnValue = "[" + inDateTime + " " + DateTime.Now.ToString ("HH:mm:ss:fff") + "] ";
-            return returnValue;
+            return "[" + inDateTime + " " + DateTime.Now.ToString ("HH:mm:ss:fff") + "] ";
         }
 
         private static string getDebugLogFileName(string inDateTime)
@@ -212,15 +209,13 @@ namespace POSStandard
             // For example, with a base name of "Dbg", a date of "2024/01/05" gives
             // "Debug\\Dbg_20240105.log".
             string dateString = inDateTime.Replace ("/", "");
-            string filename = mLogPath + "Debug\\" + mBaseDebugLogFileName + "_" + dateString + ".log";
-            return filename;
+            return mLogPath + "Debug\\" + mBaseDebugLogFileName + "_" + dateString + ".log";
         }
 
         private static string getOperationLogFileName(string inDateTime)
         {
             string dateString = inDateTime.Replace ("/", "");
-            string filename = mLogPath + "Operation\\" + mBaseOperationLogFileName + "_" + dateString + ".log";
-            return filename;
+            return mLogPath + "Operation\\" + mBaseOperationLogFileName + "_" + dateString + ".log";
         }
 
         #endregion

@@ -167,11 +167,8 @@ namespace POSStandard
         {
             try
             {
-                // ファイルチェック
-                bool isExistFile = File.Exists(filePath);
-
-                // 帳票印刷
-                if (isExistFile)
+                // ファイルがあれば帳票印刷
+                if (File.Exists(filePath))
                 {
                     Process proc = new Process();
 

@@ -20,7 +20,6 @@ namespace POSStandard
         /// <param name="inOperation"></param>
         public static void writeTranLog(String inUser, double inTotal, double inDeposit, double inDispense, String inOperation)
         {
-            String tmpLogFile = String.Empty;
             // Each transaction line has seven comma-separated fields: user, date, time, operation,
             // total, deposit, dispense. createTransactionReport reads them back by position (0 to
             // 6), so the order here must not change.
@@ -45,8 +44,6 @@ namespace POSStandard
         /// <param name="inCashType"></param>
         public static void writeCollectChargeLog(String inUser, String inType, POSStandard.glory.lantafen.CashType inCashType)
         {
-            String tmpLogFile = String.Empty;
-            String tmpOper = inType;
             String tmpDenomi = String.Empty;
 
             // Each denomination is appended as ",value:pieces:devid". The value is the face value
@@ -72,7 +69,7 @@ namespace POSStandard
                                     inUser,
                                     DateTime.Now.ToString("yyyy/MM/dd"),    //yyyy/MM/dd
                                     DateTime.Now.ToString("HH:mm:ss"),      //hh:mm:ss
-                                    tmpOper,
+                                    inType,
                                     tmpDenomi
                                     );
             //Write into the Collect/Charge log.
@@ -207,8 +204,6 @@ namespace POSStandard
         {
             //Get the template file.
             String tmpTemplateFile = CommonUtility.getCurrentDir() + "Template_TransactionLog.xml";
-            // strRows counts the rows written. It is not used to position anything in this report.
-            int strRows = 0;
             try
             {
                 //The outputted file exists, so delete it.
@@ -257,7 +252,6 @@ namespace POSStandard
                                     writer.WriteLine(String.Format(CultureResources.Culture, "<Cell ss:MergeAcross=\"3\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">{0:N2}</Data></Cell>", tmpDispense));
                                     writer.WriteLine("<Cell ss:MergeAcross=\"3\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">" + logData[0] + "</Data></Cell>");
                                     writer.WriteLine("</Row>");
-                                    strRows++;
                                 }
                             }
                             else if (inputLine.Contains("__Title__"))
@@ -300,7 +294,6 @@ namespace POSStandard
         {
         //Get the template file.
         String tmpTemplateFile = CommonUtility.getCurrentDir() + "Template_CollectReplenishLog.xml";
-        int strRows = 0;
         // tmpTargetIndex is shared by both parsing loops below and is reset on each field.
         int tmpTargetIndex = 0;
         try
@@ -465,7 +458,6 @@ namespace POSStandard
                                 writer.WriteLine("<Cell ss:MergeAcross=\"3\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">" + logData[15] + "</Data></Cell>");
                                 writer.WriteLine("<Cell ss:MergeAcross=\"3\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">" + logData[0] + "</Data></Cell>");
                                 writer.WriteLine("</Row>");
-                                strRows++;
                             }
                         }
                         else if (inputLine.Contains("__Title__"))

@@ -64,11 +64,8 @@ namespace POSStandard
                     //Webクラスの破棄
                     tWC.Dispose();
 
-                    //ファイルを読み込んでImageクラスを作成
-                    Image tImage = Image.FromFile(tFileName);
-
-                    //Picture表示
-                    pbRecovery.Image = tImage;
+                    //ファイルを読み込んでImageクラスを作成し、Picture表示
+                    pbRecovery.Image = Image.FromFile(tFileName);
                 }
             }
             catch(Exception ex)

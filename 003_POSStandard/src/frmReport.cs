@@ -120,7 +120,7 @@ namespace POSStandard
                 // cannot start another run.
                 enableControls(false);
 
-                string tmpReportDir = CommonUtility.getReportDir();
+                CommonUtility.getReportDir();
 
                 //各種帳票
                 if (mReportFileName == "TransactionReport")//入出金明細帳票
@@ -138,8 +138,7 @@ namespace POSStandard
 
                     // getInventory has already shown and logged its own error. Returning still
                     // runs the finally block, so the form closes without a report.
-                    bool ret = getInventory(ref RBWList, ref RCWList);
-                    if (!ret)
+                    if (!getInventory(ref RBWList, ref RCWList))
                     {
                         return;
                     }
