@@ -142,23 +142,23 @@ Public Class PrintClass
     End Sub
 
     Function GetDenominationTotal(ByVal denomination() As WebReference1.DenominationType) As Integer
-        Dim piece As WebReference1.DenominationType
+        Dim denom As WebReference1.DenominationType
         Dim total As Integer
-        Dim sPiece As String
+        Dim sAmount As String
         Dim sValue As String
         Dim idx As Integer
         total = 0
 
         If Not IsNothing(denomination) Then
             For idx = 0 To denomination.Length - 1
-                piece = denomination(idx)
+                denom = denomination(idx)
                 ' fv is in cents and Piece is text: fv 500 with Piece "3" prints "5.00" and
                 ' "15.00" and adds 1500 to the total.
-                sPiece = Format(piece.Piece * (piece.fv / 100), "#,##0.#0")
-                sValue = Format(piece.fv / 100, "#,##0.#0")
-                total += piece.Piece * CInt(piece.fv)
+                sAmount = Format(denom.Piece * (denom.fv / 100), "#,##0.#0")
+                sValue = Format(denom.fv / 100, "#,##0.#0")
+                total += denom.Piece * CInt(denom.fv)
                 ' Column widths 15 + 8 + 12 give the 35-character line.
-                PrintJournal(sValue & Space(15 - sValue.Length) & Space(8 - piece.Piece.Length) & piece.Piece & Space(12 - sPiece.Length) & sPiece)
+                PrintJournal(sValue & Space(15 - sValue.Length) & Space(8 - denom.Piece.Length) & denom.Piece & Space(12 - sAmount.Length) & sAmount)
             Next
         Else
             PrintJournal(Center("Nothing"))

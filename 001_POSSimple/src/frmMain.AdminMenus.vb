@@ -179,7 +179,7 @@ Partial Public Class frmMain
         Dim denom As WebReference1.DenominationType
         Dim i As Integer
         Dim j As Integer
-        Dim x As System.Xml.Serialization.XmlSerializer
+        Dim serializer As System.Xml.Serialization.XmlSerializer
 
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
@@ -195,8 +195,8 @@ Partial Public Class frmMain
         'read CollectClass from XML file.
         objStream = New FileStream(COLLECT_LISTFILE_NAME, FileMode.Open)
         Try
-            x = New System.Xml.Serialization.XmlSerializer(GetType(CollectClass()))
-            collectClasses = CType(x.Deserialize(objStream), CollectClass())
+            serializer = New System.Xml.Serialization.XmlSerializer(GetType(CollectClass()))
+            collectClasses = CType(serializer.Deserialize(objStream), CollectClass())
         Catch ex As Exception
             MsgBox(ex.Message)
             Return
@@ -347,7 +347,7 @@ Partial Public Class frmMain
         PowerControlOperation(1, "Reboot")
     End Sub
 
-    Private Sub PowerControlOperation(ByVal type As Integer, ByVal message As String)
+    Private Sub PowerControlOperation(ByVal type As Integer, ByVal operationName As String)
         Dim eReq As New WebReference1.PowerControlRequestType
         Dim eRes As New WebReference1.PowerControlResponseType
         eReq.Id = 1
@@ -355,20 +355,20 @@ Partial Public Class frmMain
         eReq.Option = New WebReference1.PowerControlOptionType()
         eReq.Option.type = type
 
-        appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, message) 'LOGGING
+        appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, operationName) 'LOGGING
         Try
             eRes = Me.clsLantaFenService.PowerControlOperation(eReq)
 
-            appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, message & "-End") 'LOGGING
+            appTrace1.TraceEvent(Diagnostics.TraceEventType.Information, 1, operationName & "-End") 'LOGGING
             If eRes.result = FCC_SUCCESS Then
                 ' After a turn-off, the message also asks the operator to turn off the POS.
                 If type = 0 Then
-                    MsgBox(message & " succeeded. " & vbNewLine & "Please " & message & " POS.")
+                    MsgBox(operationName & " succeeded. " & vbNewLine & "Please " & operationName & " POS.")
                 Else
-                    MsgBox(message & " succeeded.")
+                    MsgBox(operationName & " succeeded.")
                 End If
             Else
-                MsgBox(message & " could not be achieved. " & eRes.result)
+                MsgBox(operationName & " could not be achieved. " & eRes.result)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -450,14 +450,14 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Public Sub SetStatus(ByVal i As Integer, ByVal text As String)
+    Public Sub SetStatus(ByVal devid As Integer, ByVal text As String)
         ' txtDeposit serves as the UI-thread check for all the status boxes.
         If txtDeposit.InvokeRequired Then
             Dim d As New SetStatusCallback(AddressOf SetStatus)
-            Me.Invoke(d, New Object() {(i), (text)})
+            Me.Invoke(d, New Object() {(devid), (text)})
         Else
-            ' i is 1-based: i = 1 writes txtStatus(0).
-            txtStatus(i - 1).Text = text
+            ' devid is 1-based: devid = 1 writes txtStatus(0).
+            txtStatus(devid - 1).Text = text
         End If
     End Sub
 

@@ -117,7 +117,7 @@ Partial Public Class frmMain
                e.Result.result = FCC_MACHINE_ERROR Then
             'change complete
             Dim wkDispVal As String = ""
-            Dim wkRetVal As Integer
+            Dim wkUnpaidChange As Integer
             Dim wkInPayValue As Integer
             Dim wkDispPayStr As String
             Dim wkPayValue As Integer
@@ -139,18 +139,18 @@ Partial Public Class frmMain
             ' Change still owed, in cents, is everything inserted (cash plus manual) minus the
             ' sale amount minus what was paid out. For example 5000 inserted, 3250 sale and 1000
             ' dispensed gives 750, and a positive value triggers the desk-change message.
-            wkRetVal = ((wkInPayValue) - (e.Result.Amount)) - wkPayValue
+            wkUnpaidChange = ((wkInPayValue) - (e.Result.Amount)) - wkPayValue
 
 
-            If wkRetVal > 0 Then
+            If wkUnpaidChange > 0 Then
                 'change Shortage/Inventory Error/Machine Error
                 MsgBox("Cash Changer could not pay changes because of insufficient inventory." & vbCrLf & _
                                "Inserted Amount is " & wkDispVal & vbCrLf & _
                                "Dispensed Amount is " & wkDispPayStr & vbCrLf & _
-                               "Take change " & VB.Format(wkRetVal / 100, "##0.#0") & " at the customer desk.")
+                               "Take change " & VB.Format(wkUnpaidChange / 100, "##0.#0") & " at the customer desk.")
             End If
 
-            printer.PrintFooter(False, wkRetVal)
+            printer.PrintFooter(False, wkUnpaidChange)
             ClearInput()
         Else
             ' For any other result only the cancel button is re-enabled, and the sale input is
@@ -172,7 +172,7 @@ Partial Public Class frmMain
 
     Private Function getDetailDenom(ByRef dnm As DenominationType(), ByRef amount As Integer, ByVal manual As String) As String
 
-        Dim wkPay As String = ""
+        Dim wkDetail As String = ""
         Dim wkIdx As Integer
 
         ' manual must be a numeric string, and Or does not short-circuit, so it is parsed even
@@ -184,7 +184,7 @@ Partial Public Class frmMain
                     ' fv is in cents, so a face value of 2000 with 3 pieces adds 6000.
                     amount += dnm(wkIdx).fv * dnm(wkIdx).Piece
 
-                    wkPay += vbCrLf & _
+                    wkDetail += vbCrLf & _
                              "  " & VB.Format(dnm(wkIdx).fv / 100, "##0.#0") & "Euro " & _
                              dnm(wkIdx).Piece & " Pieces, "
                 Next
@@ -193,16 +193,16 @@ Partial Public Class frmMain
             If Integer.Parse(manual) > 0 Then
                 amount += Integer.Parse(manual)
 
-                wkPay += vbCrLf & _
+                wkDetail += vbCrLf & _
                             "  Manual Input " & VB.Format(manual / 100, "##0.#0") & "Euro, "
             End If
         Else
             ' With no denominations and no manual value, amount is left unchanged and the text
             ' reads "Nothing".
-            wkPay = "Nothing"
+            wkDetail = "Nothing"
         End If
 
-        getDetailDenom = wkPay
+        getDetailDenom = wkDetail
 
     End Function
 
@@ -265,9 +265,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub CancelChangeOperation()
-        Dim CIn As New ChangeCancelRequestType      'Define Authentication Args
-        Dim CInget As New ChangeCancelResponseType  'Define Authentication Args
-        With CIn
+        Dim changeCancelReq As New ChangeCancelRequestType      'Define Authentication Args
+        Dim changeCancelRes As New ChangeCancelResponseType  'Define Authentication Args
+        With changeCancelReq
             .Id = 1                                 'Id
             .SeqNo = GetSequenceNumber()            'SeqNo
         End With
@@ -275,15 +275,15 @@ Partial Public Class frmMain
             appTrace1.TraceEvent(TraceEventType.Information, 1, "ChangeCancel-Start")
             ' This call is synchronous while the change is still running. The change's own
             ' completion event then reports the outcome through the cancelled flag.
-            CInget = clsLantaFenService.ChangeCancelOperation(CIn)
+            changeCancelRes = clsLantaFenService.ChangeCancelOperation(changeCancelReq)
             appTrace1.TraceEvent(TraceEventType.Information, 1, "ChangeCancel-End")
 
-            If CInget.result = FCC_SUCCESS Then
+            If changeCancelRes.result = FCC_SUCCESS Then
                 ' The flag is set only when the cancel succeeds. Otherwise the pending change
                 ' completes with its normal result.
                 cancelled = True
             Else
-                MsgBox("Change Cancel could not be achieved. " + CInget.result)
+                MsgBox("Change Cancel could not be achieved. " + changeCancelRes.result)
             End If
 
         Catch ex As Exception
@@ -309,7 +309,7 @@ Partial Public Class frmMain
     Private Sub btnManualSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnManualSet.Click
         Dim clsUpdateManualDepositTotalRequestType As New UpdateManualDepositTotalRequestType         'Definition of authentication phase argument
         Dim wkAmount As Long
-        Dim IntAmount As Integer
+        Dim pieceCount As Integer
         Dim otherAmount As Double
         Dim IX As Integer
 
@@ -320,7 +320,7 @@ Partial Public Class frmMain
         ' stops at the first field that does not parse, and an empty field fails too.
         For IX = 0 To txtManual.Length - 1
             If IX <= 14 Then
-                If Not Integer.TryParse(txtManual(IX).Text, IntAmount) Then
+                If Not Integer.TryParse(txtManual(IX).Text, pieceCount) Then
                     Exit For
                 End If
             Else

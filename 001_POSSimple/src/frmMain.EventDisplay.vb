@@ -13,7 +13,7 @@ Partial Public Class frmMain
     Public Delegate Sub SetDepositCallback(ByVal text As String)
     Public Delegate Sub SetEventInventoryCallback(ByVal node As XmlNode)
     Public Delegate Sub SetGuidanceCallback(ByVal text As String)
-    Public Delegate Sub SetStatusCallback(ByVal i As Integer, ByVal text As String)
+    Public Delegate Sub SetStatusCallback(ByVal devid As Integer, ByVal text As String)
     Public Delegate Sub SetWarningLabelCallback(ByVal flg As Integer, ByVal devid As String, ByVal fv As String)
     Public Delegate Sub ShowRecoveryScreenCallback(ByVal errorCode As String, ByVal recoveryUrl As String)
     Public Delegate Sub StartReplenishmentFromCassetteCallback()

@@ -444,17 +444,17 @@ Partial Public Class frmMain
 
     Private Sub txtNumber_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNumber.KeyUp
         If e.KeyCode = Keys.Enter Then
-            Dim items As New ItemsClass
+            Dim item As New ItemsClass
             If IsNumeric(txtNumber.Text) = True Then
-                items = frmItemList.getItemsClass(CInt(txtNumber.Text))
+                item = frmItemList.getItemsClass(CInt(txtNumber.Text))
                 ' itemNum -1 is treated as an unknown item. The price is then entered by hand, so
                 ' focus goes to the amount box instead of the count box.
-                If items.itemNum = -1 Then
+                If item.itemNum = -1 Then
                     lblName.Text = "Undefined"
                     txtAmount.Focus()
                 Else
-                    lblName.Text = items.itemName
-                    txtAmount.Text = Format(items.itemAmount, "#,##0.00")
+                    lblName.Text = item.itemName
+                    txtAmount.Text = Format(item.itemAmount, "#,##0.00")
                     txtCount.Focus()
                 End If
             End If
