@@ -804,11 +804,8 @@ namespace POSStandard
 			}
 			
 			elementList = new List<string>();
-			startTag = "";
-			startTag = startTag + "<" + strElementName + ">";
-			endTag = "";
-			endTag = endTag + "</" + strElementName + ">";
-			elementList.Clear();
+			startTag = "<" + strElementName + ">";
+			endTag = "</" + strElementName + ">";
 			
 			int startPos = work.IndexOf(startTag, 0);
 			while (-1 != startPos)

@@ -188,7 +188,7 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]OpenOperation Start");
 
             OpenRequestType req = new OpenRequestType();
-            OpenResponseType res = new OpenResponseType();
+            OpenResponseType res;
 
             //リクエスト部のセット
             req.Id = UserInformation.ID;
@@ -213,7 +213,7 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]CloseOperation Start");
 
             CloseRequestType req = new CloseRequestType();
-            CloseResponseType res = new CloseResponseType();
+            CloseResponseType res;
 
             //---------------------
             // リクエスト部のセット
@@ -237,7 +237,7 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]OccupyOperation Start");
 
             OccupyRequestType req = new OccupyRequestType();
-            OccupyResponseType res = new OccupyResponseType();
+            OccupyResponseType res;
 
             //---------------------
             // リクエスト部のセット
@@ -261,7 +261,7 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]ReleaseOperation Start");
 
             ReleaseRequestType req = new ReleaseRequestType();
-            ReleaseResponseType res = new ReleaseResponseType();
+            ReleaseResponseType res;
 
             //---------------------
             // リクエスト部のセット
@@ -1141,7 +1141,7 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]ChangeCancelOperationCompleted Start");
 
             ChangeCancelRequestType req = new ChangeCancelRequestType();
-            ChangeCancelResponseType res = new ChangeCancelResponseType();
+            ChangeCancelResponseType res;
 
             try {
                 //リクエスト部のセット
@@ -1313,7 +1313,7 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]RegisterEventOperation Start");
 
             RegisterEventRequestType req = new RegisterEventRequestType();
-            RegisterEventResponseType res = new RegisterEventResponseType();
+            RegisterEventResponseType res;
 
             //リクエスト部のセット
             req.Id = UserInformation.ID;
@@ -1337,7 +1337,7 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]UnRegisterEventOperation Start");
 
             UnRegisterEventRequestType req = new UnRegisterEventRequestType();
-            UnRegisterEventResponseType res = new UnRegisterEventResponseType();
+            UnRegisterEventResponseType res;
 
             //リクエスト部のセット
             req.Id = UserInformation.ID;
@@ -1361,7 +1361,7 @@ namespace POSStandard
             LogWriter.writeDebugLog("[WebService]RomVersionOperation Start");
 
             RomVersionRequestType req = new RomVersionRequestType();
-            RomVersionResponseType res = new RomVersionResponseType();
+            RomVersionResponseType res;
 
             //リクエスト部のセット
             req.Id = UserInformation.ID;
@@ -1499,7 +1499,7 @@ namespace POSStandard
 
             UpdateManualDepositTotalRequestType req = new UpdateManualDepositTotalRequestType();
 
-            UpdateManualDepositTotalResponseType res = new UpdateManualDepositTotalResponseType();
+            UpdateManualDepositTotalResponseType res;
 
             //リクエスト部のセット
             req.Id = UserInformation.ID;

@@ -27,8 +27,6 @@ namespace POSStandard
                 (delegate(Denomination x, Denomination y) { return x.Cc.CompareTo(y.Cc); },
                  delegate(Denomination x, Denomination y) { return y.Fv.CompareTo(x.Fv); }));
 
-            //小数点以下切り捨て
-            Math.Floor(inAmount);
             // The amount is cut to whole units, and the fraction is dropped. The cast goes through
             // int, so an amount above int range does not fit.
             long lAmount = (int)Math.Floor(inAmount);

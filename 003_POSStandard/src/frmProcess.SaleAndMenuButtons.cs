@@ -259,9 +259,7 @@ namespace POSStandard
             // The machine takes whole minor units, so the total is scaled by 100 and rounded. For
             // example, 12.345 × 100 = 1234.5, which rounds to 1234 under .NET's default banker's
             // rounding.
-            double cashinTotal = Math.Round(mTotal * 100.0);
-
-            WebService.Instance.RefreshSalesTotalOperation(cashinTotal);
+            WebService.Instance.RefreshSalesTotalOperation(Math.Round(mTotal * 100.0));
         }
 
         /// <summary>
@@ -370,9 +368,7 @@ namespace POSStandard
         {
             // The amount is sent in minor units, so 5.50 becomes 550. A non-zero result is only
             // shown to the user, and mDeposit has already been updated by the caller either way.
-            double Amount = Math.Round(mManualCashin * 100.0);
-
-            UpdateManualDepositTotalResponseType response = WebService.Instance.UpdateManualDepositTotalCashinOperation(Amount);
+            UpdateManualDepositTotalResponseType response = WebService.Instance.UpdateManualDepositTotalCashinOperation(Math.Round(mManualCashin * 100.0));
 
             if (null != response)
             {
@@ -462,8 +458,7 @@ namespace POSStandard
 
                         // The change request carries only the sale total in minor units, and the
                         // machine is left to work out change from what was deposited.
-                        double cashinTotal = Math.Round(mTotal * 100.0);
-                        changeRequestInformation.Amount = cashinTotal;
+                        changeRequestInformation.Amount = Math.Round(mTotal * 100.0);
                         WebService.Instance.ChangeOperation(changeRequestInformation);
 
                         // Setting the inventory flag marks the machine stock as possibly changed,
@@ -557,8 +552,7 @@ namespace POSStandard
 
                         WebService.ChangeRequestInformation changeRequestInformation = new WebService.ChangeRequestInformation();
 
-                        double cashinTotal = Math.Round(mTotal * 100.0);
-                        changeRequestInformation.Amount = cashinTotal;
+                        changeRequestInformation.Amount = Math.Round(mTotal * 100.0);
                         WebService.Instance.ChangeOperation(changeRequestInformation);
 
                         MenuBtnManager.IsInventory = true;
