@@ -624,7 +624,7 @@ namespace POSStandard {
                     }
                     for (int i = 0; i < msClsCashUnitsList[ctr].ClsCashUnit.Length; i++) {
                         int unitNo = msClsCashUnitsList[ctr].ClsCashUnit[i].UnitNo;
-                        if (4084 == unitNo) { //COF:カセットB(紙幣)A
+                        if (Const.RCW100UnitNo.OVERCST == unitNo) { //COF:カセットB(紙幣)A
                             for (int j = 0; j < msClsCashUnitsList[ctr].ClsCashUnit[i].DenomiNum; j++) {
                                 // Adds up the pieces of every denomination in the 4084 cassette,
                                 // ignoring currency. For example, 10 and 5 give 15.
@@ -654,7 +654,7 @@ namespace POSStandard {
                         int unitNo = msClsCashUnitsList[ctr].ClsCashUnit[i].UnitNo;
                         // This is the same search as getInventoryCOFB, but it adds up cassette
                         // 4165.
-                        if (4165 == unitNo) { //混合庫
+                        if (Const.RCW100UnitNo.MIX == unitNo) { //混合庫
                             for (int j = 0; j < msClsCashUnitsList[ctr].ClsCashUnit[i].DenomiNum; j++) {
                                 retNum += msClsCashUnitsList[ctr].ClsCashUnit[i].Denom[j].Piece;
                             }
@@ -746,8 +746,8 @@ namespace POSStandard {
             msOptionType = 0;
             // After initialize, partial collection is on (1) by default while the other options
             // are 0.
-            msPartialType = 1;
-            msMixType = 0;
+            msPartialType = Const.Collect.PARTIAL_TYPE_CASH;
+            msMixType = Const.Collect.MIX_TYPE_OFF;
         }
     }
 

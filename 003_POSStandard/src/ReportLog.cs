@@ -331,7 +331,7 @@ namespace POSStandard
                                     ));
                                 // There are always exactly 8 coin heading cells. Unused ones get
                                 // "-", so the column count matches report slots 4 to 11.
-                                for (int i = 0; i < 8; i++)
+                                for (int i = 0; i < Const.Report.NUMBER_OF_COIN_MAX; i++)
                                 {
                                     if (denomiCoin.Count > i)
                                     {
@@ -354,7 +354,7 @@ namespace POSStandard
                                     ));
                                 // There are always exactly 3 note heading cells, matching report
                                 // slots 12 to 14.
-                                for (int i = 0; i < 3; i++)
+                                for (int i = 0; i < Const.Report.NUMBER_OF_BILL_MAX; i++)
                                 {
                                     if (denomiNote.Count > i)
                                     {
@@ -381,7 +381,7 @@ namespace POSStandard
                                 String tmpLogData= inLogDatas[j];
                                 // A denomination with no matching log entry shows "0" instead of
                                 // being left empty.
-                                for (int k = 4; k < logData.Length; k++)
+                                for (int k = Const.Report.FIRST_COLUMN_OF_DENOMI; k < logData.Length; k++)
                                 {
                                     logData[k] = "0";
                                 }
@@ -411,7 +411,7 @@ namespace POSStandard
                                 double tmpCash = 0;
                                 // At most 11 denomination entries are read, one for each count
                                 // slot. Any further entries on the line are ignored.
-                                for (int k = 4; k < 15; k++)
+                                for (int k = Const.Report.FIRST_COLUMN_OF_DENOMI; k < 15; k++)
                                 {
                                     if (tmpLogData.IndexOf(",") < 0)
                                     {
@@ -451,7 +451,7 @@ namespace POSStandard
                                 writer.WriteLine("<Cell ss:MergeAcross=\"3\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">" + logData[3] + "</Data></Cell>");
                                 // This writes 11 count cells, 8 for coins and 3 for notes, in the
                                 // same order as the heading cells.
-                                for (int l = 4; l < 15; l++)
+                                for (int l = Const.Report.FIRST_COLUMN_OF_DENOMI; l < 15; l++)
                                 {
                                     writer.WriteLine("<Cell ss:MergeAcross=\"2\" ss:StyleID=\"boxDetails1\"><Data ss:Type=\"String\">" + logData[l] + "</Data></Cell>");
                                 }
@@ -518,7 +518,7 @@ namespace POSStandard
                         ));
             // The slot is the position in the same reversed sorted order used for the headings.
             // For example, the smallest coin goes to slot 4.
-            for (int i = 0; i < 8; i++)
+            for (int i = 0; i < Const.Report.NUMBER_OF_COIN_MAX; i++)
             {
                 if (denomInfo.Count <= i)
                 {
@@ -529,7 +529,7 @@ namespace POSStandard
                 // text to equal this culture's formatting of Fv/100 exactly.
                 if (denomInfo.Count > i && String.Format("{0:N2}", fv) == str)
                 {
-                    index = 4 + i;
+                    index = Const.Report.FIRST_COLUMN_OF_DENOMI + i;
                     break;
                 }
             }
@@ -543,7 +543,7 @@ namespace POSStandard
                         delegate(Denomination x, Denomination y)
                         { return y.Fv.CompareTo(x.Fv); }
                         ));
-            for (int i = 0; i < 3; i++)
+            for (int i = 0; i < Const.Report.NUMBER_OF_BILL_MAX; i++)
             {
                 if (denomInfo.Count <= i)
                 {

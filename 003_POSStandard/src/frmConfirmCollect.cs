@@ -67,11 +67,11 @@ namespace POSStandard
         {
             if (rbnCollectToExit.Checked == true)
             {
-                mIFCassetteCollect = 1;
+                mIFCassetteCollect = Const.CollectIFCassette.COLLECT;
             }
             else
             {
-                mIFCassetteCollect = 0;
+                mIFCassetteCollect = Const.CollectIFCassette.NOT_COLLECT;
             }
             // The coin choice is read only while its controls are shown; when hidden, the value
             // forced by setCOFBVisible(false) stays.

@@ -400,26 +400,26 @@ namespace POSStandard
             int result = -1;
             switch (inUnitNo)
             {
-                case 4043:
+                case Const.RBW100UnitNo.STCK1:
                     result = 1;
                     break;
 
-                case 4044:
+                case Const.RBW100UnitNo.STCK2:
                     result = 2;
                     break;
 
-                case 4045:
+                case Const.RBW100UnitNo.STCK3:
                     result = 3;
                     break;
 
-                case 4057:
-                case 4058:
-                case 4059:
-                case 4060:
-                case 4061:
-                case 4062:
-                case 4063:
-                case 4069:
+                case Const.RBW100UnitNo.CBOXC2:
+                case Const.RBW100UnitNo.CBOXC3:
+                case Const.RBW100UnitNo.CBOXC4A:
+                case Const.RBW100UnitNo.CBOXC4B:
+                case Const.RBW100UnitNo.STCK1C3C4B:
+                case Const.RBW100UnitNo.STCK2C3C4B:
+                case Const.RBW100UnitNo.STCK3C3C4B:
+                case Const.RBW100UnitNo.CBIN:
                     result = 4;
                     break;
 
@@ -446,39 +446,39 @@ namespace POSStandard
             int result = -1;
             switch (inUnitNo)
             {
-                case 4043:
+                case Const.RCW100UnitNo.STCK1:
                     result = 1;
                     break;
 
-                case 4044:
+                case Const.RCW100UnitNo.STCK2:
                     result = 2;
                     break;
 
-                case 4045:
+                case Const.RCW100UnitNo.STCK3:
                     result = 3;
                     break;
 
-                case 4046:
+                case Const.RCW100UnitNo.STCK4:
                     result = 4;
                     break;
 
-                case 4047:
+                case Const.RCW100UnitNo.STCK5:
                     result = 5;
                     break;
 
-                case 4048:
+                case Const.RCW100UnitNo.STCK6:
                     result = 6;
                     break;
 
-                case 4054:
+                case Const.RCW100UnitNo.STCK7:
                     result = 7;
                     break;
 
-                case 4055:
+                case Const.RCW100UnitNo.STCK8:
                     result = 8;
                     break;
 
-                case 4084:
+                case Const.RCW100UnitNo.OVERCST:
                     result = 9;
                     break;
 
