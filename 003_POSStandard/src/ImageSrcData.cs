@@ -52,7 +52,7 @@ namespace POSStandard
             // so both need entries here.
             mHashImageSrcData.Add(Properties.Resources.LOCK_SAFEDOOR, "./Images/Icon/Login.png");
             mHashImageSrcData.Add(Properties.Resources.LOCK_UNLOCK_SAFEDOOR, "./Images/Icon/Login.png");
-            // Exit画面の開放アイコン、閉鎖アイコン追加
+            // Exit画面の開放ボタン、閉鎖ボタンのアイコン
             mHashImageSrcData.Add(Properties.Resources.OPEN_EXIT, "./Images/Icon/Reset.png");
             mHashImageSrcData.Add(Properties.Resources.CLOSE_EXIT, "./Images/Icon/EndFinish.png");
 

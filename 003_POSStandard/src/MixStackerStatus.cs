@@ -1,7 +1,7 @@
 namespace POSStandard
 {
     /// <summary>
-    /// ミックス仕様追加 ミックススタッカーのステータスを管理するクラス
+    /// ミックス仕様向け：ミックススタッカーのステータス（使用有無）を管理するクラス
     /// </summary>
     public class MixStackerStatus
     {

@@ -166,7 +166,7 @@ namespace POSStandard
         }
 
         /// <summary>
-        /// ミックス仕様追加
+        /// ミックス仕様向け：
         /// ステータスに対応する画像を取得
         /// </summary>
         /// <param name="inStatus">ステータス</param>
