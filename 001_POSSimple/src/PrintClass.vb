@@ -39,14 +39,14 @@ Public Class PrintClass
         ReDim JH_Line(CInt(maxLine))
 
         For idx = 1 To CInt(maxLine)
-            JH_Line(idx) = GetIni("JournalHeader", "LINE" & CStr(idx), "", path & "\POSSimple.ini")
+            JH_Line(idx) = GetIni("JournalHeader", "LINE" & idx, "", path & "\POSSimple.ini")
         Next
 
         maxLine = GetIni("JournalFooter", "MAXLINE", "2", path & "\POSSimple.ini")
         ReDim JF_Line(CInt(maxLine))
 
         For idx = 1 To CInt(maxLine)
-            JF_Line(idx) = GetIni("JournalFooter", "LINE" & CStr(idx), "", path & "\POSSimple.ini")
+            JF_Line(idx) = GetIni("JournalFooter", "LINE" & idx, "", path & "\POSSimple.ini")
         Next
     End Sub
 

@@ -5,7 +5,7 @@ Partial Public Class frmMain
     'for Replenishment from cash unit
     Private Sub IFREndToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IFREndToolStripMenuItem.Click
         Dim eRepleCashReq As New WebReference1.EndReplenishmentFromCassetteRequestType
-        Dim eRepleCashRes As New WebReference1.EndReplenishmentFromCassetteResponseType
+        Dim eRepleCashRes As WebReference1.EndReplenishmentFromCassetteResponseType
         Dim printText As String
         Dim cnt As Integer
         printText = ""
@@ -61,7 +61,6 @@ Partial Public Class frmMain
     'for Replenishment from cash unit
     Private Sub IFRCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IFRCancelToolStripMenuItem.Click
         Dim eReq As New WebReference1.LockUnitRequestType
-        Dim eRes As New WebReference1.LockUnitResponseType
 
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
@@ -285,7 +284,7 @@ Partial Public Class frmMain
     'for cancel IFR and cancel replenishment
     Private Sub ResetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripMenuItem.Click
         Dim eReset As New WebReference1.ResetRequestType
-        Dim eResReset As New WebReference1.ResetResponseType
+        Dim eResReset As WebReference1.ResetResponseType
 
         With eReset
             .Id = Now
@@ -349,7 +348,7 @@ Partial Public Class frmMain
 
     Private Sub PowerControlOperation(ByVal type As Integer, ByVal operationName As String)
         Dim eReq As New WebReference1.PowerControlRequestType
-        Dim eRes As New WebReference1.PowerControlResponseType
+        Dim eRes As WebReference1.PowerControlResponseType
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
         eReq.Option = New WebReference1.PowerControlOptionType()
@@ -387,7 +386,7 @@ Partial Public Class frmMain
 
     Private Sub UnlockUnit(ByVal device As Integer)
         Dim eReq As New WebReference1.UnLockUnitRequestType
-        Dim eRes As New WebReference1.UnLockUnitResponseType
+        Dim eRes As WebReference1.UnLockUnitResponseType
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
         eReq.Option = New WebReference1.UnLockUnitOptionType()
@@ -418,7 +417,7 @@ Partial Public Class frmMain
 
     Private Sub LockUnit(ByVal device As Integer)
         Dim eReq As New WebReference1.LockUnitRequestType
-        Dim eRes As New WebReference1.LockUnitResponseType
+        Dim eRes As WebReference1.LockUnitResponseType
         eReq.Id = 1
         eReq.SeqNo = GetSequenceNumber()
         eReq.Option = New WebReference1.LockUnitOptionType()
@@ -477,7 +476,7 @@ Partial Public Class frmMain
             Me.Invoke(d)
         Else
             Dim sReqRepleCash As New WebReference1.StartReplenishmentFromCassetteRequestType
-            Dim sResRepleCash As New WebReference1.StartReplenishmentFromCassetteResponseType
+            Dim sResRepleCash As WebReference1.StartReplenishmentFromCassetteResponseType
             Dim ExclusiveErrorCount As Integer = 0
 
             sReqRepleCash.Id = 1

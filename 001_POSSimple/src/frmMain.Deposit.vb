@@ -70,7 +70,6 @@ Partial Public Class frmMain
     Private Sub StartChangeAsync()
 
         Dim CG As New ChangeRequestType     'Define Authentication Args
-        Dim exce As Exception
         With CG
             .Id = Now                       'Id
             .SeqNo = GetSequenceNumber()    'SeqNo
@@ -93,7 +92,6 @@ Partial Public Class frmMain
             clsLantaFenService.ChangeOperationAsync(CG)             'It, the change is.
 
         Catch ex As Exception
-            exce = ex
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -155,7 +153,7 @@ Partial Public Class frmMain
         Else
             ' For any other result only the cancel button is re-enabled, and the sale input is
             ' kept.
-            MsgBox("Change Operation failed. " + e.Result.result.ToString())
+            MsgBox("Change Operation failed. " + e.Result.result)
             btnReturnDeposit.Enabled = True
         End If
 
@@ -266,7 +264,7 @@ Partial Public Class frmMain
 
     Private Sub CancelChangeOperation()
         Dim changeCancelReq As New ChangeCancelRequestType      'Define Authentication Args
-        Dim changeCancelRes As New ChangeCancelResponseType  'Define Authentication Args
+        Dim changeCancelRes As ChangeCancelResponseType  'Define Authentication Args
         With changeCancelReq
             .Id = 1                                 'Id
             .SeqNo = GetSequenceNumber()            'SeqNo
@@ -528,7 +526,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub StartToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartToolStripMenuItem.Click
         Dim clsStartReplenishmentFromEntranceRequest As New StartReplenishmentFromEntranceRequestType              'Definition of authentication phase argument
-        Dim clsStartReplenishmentFromEntranceResponse As New StartReplenishmentFromEntranceResponseType
+        Dim clsStartReplenishmentFromEntranceResponse As StartReplenishmentFromEntranceResponseType
 
         'Controll just when MODE is any Outflow/Inflow mode.
         If btnBeginDeposit.Enabled = False Then
@@ -568,7 +566,7 @@ Partial Public Class frmMain
     Private Sub EndToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EndToolStripMenuItem.Click
         Dim i As Integer
         Dim clsEndReplenishmentFromEntranceRequest As New EndReplenishmentFromEntranceRequestType              'Definition of authentication phase argument
-        Dim clsEndReplenishmentFromEntranceResponse As New EndReplenishmentFromEntranceResponseType
+        Dim clsEndReplenishmentFromEntranceResponse As EndReplenishmentFromEntranceResponseType
         Dim DenomInfo As String = ""
         clsEndReplenishmentFromEntranceRequest.Id = 1                                                           'Id
         clsEndReplenishmentFromEntranceRequest.SeqNo = GetSequenceNumber()                                      'SeqNo
@@ -615,7 +613,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub CancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelToolStripMenuItem.Click
         Dim clsReplenishmentFromEntranceCancelRequest As New ReplenishmentFromEntranceCancelRequestType             'Definition of authentication phase argument
-        Dim clsReplenishmentFromEntranceCancelResponse As New ReplenishmentFromEntranceCancelResponseType
+        Dim clsReplenishmentFromEntranceCancelResponse As ReplenishmentFromEntranceCancelResponseType
 
         clsReplenishmentFromEntranceCancelRequest.Id = 1                                                            'Id
         clsReplenishmentFromEntranceCancelRequest.SeqNo = GetSequenceNumber()

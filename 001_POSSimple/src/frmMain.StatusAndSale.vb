@@ -15,7 +15,7 @@ Partial Public Class frmMain
         reqGetStatus.Option = New StatusOptionType()
         reqGetStatus.Option.type = CStr(FCC_REQ_GETST_WITHOUT_CASH)
 
-        Dim ResStatus As New StatusResponseType()
+        Dim ResStatus As StatusResponseType
 
         Try
 
@@ -164,7 +164,6 @@ Partial Public Class frmMain
         Dim objDenomination As DenominationType()
         Dim strDevID As String
         Dim strVal As String
-        Dim strFV As String
         Dim objVerifyContainerInfos As RequireVerifyCollectionContainerType()
         Dim objMixContainerInfos As RequireVerifyMixStackerType()
         ' Each verification list is optional, and a list that is Nothing is skipped.
@@ -178,8 +177,7 @@ Partial Public Class frmMain
                     If Not IsNothing(objCash) Then
                         objDenomination = objCash.Denomination
                         For j = 0 To objDenomination.GetLength(0) - 1
-                            strFV = objDenomination(j).fv
-                            SetWarningLabel(1, strDevID, strFV)
+                            SetWarningLabel(1, strDevID, objDenomination(j).fv)
                         Next
                     End If
                 End If
@@ -379,7 +377,7 @@ Partial Public Class frmMain
         Dim Count As Double
 
         Dim reqRefreshSales As New RefreshSalesTotalRequestType
-        Dim resRefreshSales As New RefreshSalesTotalResponseType
+        Dim resRefreshSales As RefreshSalesTotalResponseType
         Dim strCount As String
 
         If IsNumeric(txtAmount.Text) = False Then
@@ -408,7 +406,7 @@ Partial Public Class frmMain
         CalcChange()
 
         With reqRefreshSales
-            .Id = CStr(1)
+            .Id = "1"
             .SeqNo = GetSequenceNumber()
             ' The service receives the total in minor units, so 7.50 is sent as 750.
             .Amount = CDbl(txtTotal.Text) * 100
