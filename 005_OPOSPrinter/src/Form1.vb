@@ -62,7 +62,6 @@ Friend Class Form1
     Dim mintRetCodeByTimer As Integer = 0
     Dim mblnTimerProcEnd As Boolean = False
     Dim CHARSET_PRINTER As System.Text.Encoding    'プリンタ+ID文字コード
-    Dim CHARSET_UNICODE As System.Text.Encoding    'Unicode文字コード
 #End Region
 
 #End Region
@@ -86,7 +85,6 @@ Friend Class Form1
         Timer1.Interval = mintResultRetTimerInterval
         '対象文字コードのエンコーディングを取得
         CHARSET_PRINTER = System.Text.Encoding.GetEncoding(REC_CHARACTER_SET)
-        CHARSET_UNICODE = System.Text.Encoding.Unicode
         mintOposPrnErrorCode = 0        'プリンタエラーコード
         mintOposPrnStatusCode = 0       'プリンタステ−タスコード
         InitValue = 0
@@ -187,10 +185,9 @@ Friend Class Form1
             System.Console.Write(node.Name)
             If XmlNodeType.Element = node.NodeType Then
                 Dim attrmap As XmlNamedNodeMap = node.Attributes
-                Dim attr As Object
-                For Each attr In attrmap
-                    System.Console.Write(" " & CType(attr, XmlNode).Name & _
-                    "<" & CType(attr, XmlNode).Value & "> ")
+                For Each attr As XmlNode In attrmap
+                    System.Console.Write(" " & attr.Name & _
+                    "<" & attr.Value & "> ")
                 Next
             End If
             System.Console.WriteLine()
@@ -622,7 +619,6 @@ Friend Class Form1
 
     Private Sub POSPrinter1_StatusUpdateEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxSMJOPOSPOSPrinterControlObjectLib._DPOSPrinterEvents_StatusUpdateEventEvent) Handles POSPrinter1.StatusUpdateEvent
 
-        Dim blnNoError As Boolean = False
         If POSPrinter1.PowerNotify() = 1 Then
             mintOposPrnStatusCode = eventArgs.status
             ' Any listed status except 1001 is kept when it is lower than the stored one or when
@@ -633,52 +629,42 @@ Friend Class Form1
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 Case 11
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 Case 2002 'ラインサーマルレバー開き
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 Case 2003 'ラインサーマルヘッド過熱（一時停止中）
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 Case 2004 'シリアルエラー
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 Case 62  '0x003E デバイス使っていない
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 Case 25
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 Case 45
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 Case 46
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 Case 47
                     If mintStatus > mintOposPrnStatusCode Or mintStatus = 1001 Then
                         mintStatus = mintOposPrnStatusCode
                     End If
-                    blnNoError = True
                 ' 1001 arms the result timer only once per job, because the first arrival replaces
                 ' Integer.MaxValue.
                 Case 1001
