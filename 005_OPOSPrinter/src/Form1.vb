@@ -59,7 +59,7 @@ Friend Class Form1
     ''' and otherwise the lowest listed status seen.
     ''' </summary>
     Dim mintStatus As Integer = 0
-    Dim mintRetCodeByTimer As Integer = 0
+    Dim mintRetCodeByTimer As Integer = OPOSPRN_SUCCESS
     Dim mblnTimerProcEnd As Boolean = False
     Dim CHARSET_PRINTER As System.Text.Encoding    'プリンタ+ID文字コード
 #End Region
@@ -87,7 +87,7 @@ Friend Class Form1
         CHARSET_PRINTER = System.Text.Encoding.GetEncoding(REC_CHARACTER_SET)
         mintOposPrnErrorCode = 0        'プリンタエラーコード
         mintOposPrnStatusCode = 0       'プリンタステ−タスコード
-        InitValue = 0
+        InitValue = OPOSPRN_SUCCESS
     End Function
 
     ''' ---------------------------------------------------------------------------------------------
@@ -111,7 +111,7 @@ Friend Class Form1
         Cmds = System.Environment.GetCommandLineArgs()
 
         intCnt = 0      '起動パラメータの数（初期化)
-        intRetCode = 0  '戻り値設定（初期化）
+        intRetCode = OPOSPRN_SUCCESS  '戻り値設定（初期化）
 
         '引数にファイル名が直接設定されている場合
         If Not String.IsNullOrEmpty(strFileName) Then
@@ -221,7 +221,7 @@ Friend Class Form1
 
         lpName = New String(vbNullChar, lpcbName)
         lpClass = New String(vbNullChar, lpcbClass)
-        intRetCode = 0
+        intRetCode = OPOSPRN_SUCCESS
         'HKEY_LOCAL_MACHINE (&H80000002)を読み込む
 
 
@@ -282,7 +282,7 @@ Friend Class Form1
         Dim FILE_READER As StreamReader
         Dim intRetCode As Integer
 
-        intRetCode = 0  '戻り値設定（初期化）
+        intRetCode = OPOSPRN_SUCCESS  '戻り値設定（初期化）
 
         'ファイル読み込みに失敗した場合の例外処理
         Try
@@ -317,7 +317,7 @@ Friend Class Form1
         Dim intError As Integer
         Dim intRetCode As Integer
 
-        intRetCode = 0  '戻り値設定（初期化）
+        intRetCode = OPOSPRN_SUCCESS  '戻り値設定（初期化）
 
         Try
             'プリンタオープンを行う。
@@ -402,7 +402,7 @@ Friend Class Form1
         Dim intError As Integer
         Dim intRetCode As Integer
 
-        intRetCode = 0  '戻り値設定（初期化）
+        intRetCode = OPOSPRN_SUCCESS  '戻り値設定（初期化）
 
         Try
             'デバイスステータスイベントと印刷完了イベントを応答する
@@ -572,9 +572,9 @@ Friend Class Form1
 
     Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
-        Dim intRetCode As Integer = 0         '戻り値
+        Dim intRetCode As Integer = OPOSPRN_SUCCESS         '戻り値
         intRetCode = InitValue()            '初期処理
-        If 0 <> intRetCode Then
+        If OPOSPRN_SUCCESS <> intRetCode Then
             System.Environment.Exit(intRetCode)
         End If
         ' The form only hosts the ActiveX control and stays hidden, while all printing runs in the
@@ -685,7 +685,7 @@ Friend Class Form1
         ' 1001 still stored after the timer interval means no listed status came after it, giving
         ' result 0. Anything else gives 10000 plus the status, for example 2002 gives 10002.
         If mintStatus = 1001 Then
-            mintRetCodeByTimer = 0
+            mintRetCodeByTimer = OPOSPRN_SUCCESS
         Else
             mintRetCodeByTimer = OPOSPRN_RESULT_OFFSET + mintStatus
         End If
@@ -697,7 +697,7 @@ Friend Class Form1
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        Dim intRetCode As Integer = 0         '戻り値
+        Dim intRetCode As Integer = OPOSPRN_SUCCESS         '戻り値
 
         Dim strPrintData() As String           '送信データ
         Dim strDataFile As String              '参照情報ファイル名
@@ -708,7 +708,7 @@ Friend Class Form1
         ' The file name starts empty so that GetArgsInfo reads it from the command line. A
         ' non-empty value would skip the check entirely.
         intRetCode = GetArgsInfo(strDataFile)
-        If 0 <> intRetCode Then
+        If OPOSPRN_SUCCESS <> intRetCode Then
             e.Result = intRetCode
             Exit Sub
         End If
@@ -716,21 +716,21 @@ Friend Class Form1
         'プリンタ名称取得
         strPrinterName = ""
         intRetCode = GetPrinterName(strPrinterName)
-        If 0 <> intRetCode Then
+        If OPOSPRN_SUCCESS <> intRetCode Then
             e.Result = intRetCode
             Exit Sub
         End If
 
         '印刷対象のデータを取得
         intRetCode = GetPrintData(strDataFile, strPrintData)
-        If 0 <> intRetCode Then
+        If OPOSPRN_SUCCESS <> intRetCode Then
             e.Result = intRetCode
             Exit Sub
         End If
 
         'OPOSプリンタオープン処理
         intRetCode = OpenPrinter(strPrinterName)
-        If 0 <> intRetCode Then
+        If OPOSPRN_SUCCESS <> intRetCode Then
             ClosePrinter()
             e.Result = intRetCode
             Exit Sub
@@ -738,7 +738,7 @@ Friend Class Form1
 
         '印刷処理
         intRetCode = SendDataToPrinter(strPrintData)
-        If (0 <> intRetCode) Then
+        If (OPOSPRN_SUCCESS <> intRetCode) Then
             ClosePrinter()
             e.Result = intRetCode
             Exit Sub
