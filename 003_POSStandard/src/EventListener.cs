@@ -499,14 +499,14 @@ namespace POSStandard
 									if ("DevicePositionId".Equals(lockEventNode.Name))
 									{
 										int devicepositionid = int.Parse(lockEventNode.InnerText);
-										// 1:入金庫
-										// 73:入金庫
-										if (1 == devicepositionid)
+										// COLLECTION_DOOR(1):入金庫
+										// COFB_DOOR(73):入金庫
+										if (Const.DeviceDoorId.COLLECTION_DOOR == devicepositionid)
 										{
 											EventLocked.DevID = devID;               
 											mFrmProcess.receiveLockDoorEvent();
 										}
-										else if (73 == devicepositionid)
+										else if (Const.DeviceDoorId.COFB_DOOR == devicepositionid)
 										{
 											EventLocked.DevID = devID;               
 											mFrmProcess.receiveLockDoorEvent();

@@ -252,9 +252,9 @@ namespace POSStandard
                     // The idle labels are shown and inventory is fetched only when the status code
                     // is 1 and both the RBW and RCW statuses are "1000". Any other combination
                     // shows the processing image and runs the reset handler.
-                    if ((1 == DeviceStatus.getStatusCode())
-                            && ("1000" == DeviceStatus.getRBWStatus())
-                            && ("1000" == DeviceStatus.getRCWStatus()))
+                    if ((Const.StatusCode.IDLE == DeviceStatus.getStatusCode())
+                            && (Const.DevStatus.IDLE == DeviceStatus.getRBWStatus())
+                            && (Const.DevStatus.IDLE == DeviceStatus.getRCWStatus()))
                     {
                         lblStatusFCC.Text = Properties.Resources.FCC + ":" + Properties.Resources.BBX_IDLE;
                         lblStatusNote.Text = Properties.Resources.NOTES + ":" + Properties.Resources.DEVICE_IDLE;
@@ -503,11 +503,11 @@ namespace POSStandard
                     // changes nothing. The flags are set only after a "0" result.
                     switch (LockUnlockEventQue.getInt())
                     {
-                        case 1:
+                        case (int)ConstantManager.LockUnlockType.BILLUNIT:
                             LockUnlockUnitStatus.IsUnlockBill = true;
                             break;
 
-                        case 2:
+                        case (int)ConstantManager.LockUnlockType.COINUNIT:
                             LockUnlockUnitStatus.IsUnlockCoin = true;
                             break;
                     }
@@ -572,11 +572,11 @@ namespace POSStandard
                 // they are.
                 switch (LockUnlockEventQue.getInt())
                 {
-                    case 1:
+                    case (int)ConstantManager.LockUnlockType.BILLUNIT:
                         LockUnlockUnitStatus.IsUnlockBill = false;
                         break;
 
-                    case 2:
+                    case (int)ConstantManager.LockUnlockType.COINUNIT:
                         LockUnlockUnitStatus.IsUnlockCoin = false;
                         break;
                 }
@@ -927,12 +927,12 @@ namespace POSStandard
             // reaches the calling thread. ID 1 is the bill unit, 2 the coin unit.
             switch (int.Parse(EventLocked.DevID))
             {
-                case 1:
+                case (int)ConstantManager.LockUnlockType.BILLUNIT:
                     LockUnlockUnitStatus.IsUnlockBill = false;
                     LockUnlockUnitStatus.IsEnabledLockUnlockBill = true;
                     break;
 
-                case 2:
+                case (int)ConstantManager.LockUnlockType.COINUNIT:
                     LockUnlockUnitStatus.IsUnlockCoin = false;
                     LockUnlockUnitStatus.IsEnabledLockUnlockCoin = true;
                     break;
@@ -961,10 +961,10 @@ namespace POSStandard
 
             switch (int.Parse(EventLocked.DevID))
             {
-                case 1:
+                case (int)ConstantManager.LockUnlockType.BILLUNIT:
                     break;
 
-                case 2:
+                case (int)ConstantManager.LockUnlockType.COINUNIT:
                     LockUnlockUnitStatus.IsEnabledLockUnlockCoin = false;
                     break;
             }
@@ -979,10 +979,10 @@ namespace POSStandard
         {
             MenuBtnManager.GetUniqueInstance().enableMenuBtnAll(false);
 
-            // Bill lock and unlock is disabled only for device 1 with door ID 1. All other opened
-            // events just disable the menu buttons.
-            if (1 == int.Parse(EventLocked.DevID)
-                && 1 == EventLocked.OpenDeviceDoorID)
+            // Bill lock and unlock is disabled only for the bill unit with the collection door.
+            // All other opened events just disable the menu buttons.
+            if ((int)ConstantManager.LockUnlockType.BILLUNIT == int.Parse(EventLocked.DevID)
+                && Const.DeviceDoorId.COLLECTION_DOOR == EventLocked.OpenDeviceDoorID)
             {
                 LockUnlockUnitStatus.IsEnabledLockUnlockBill = false;
             }

@@ -427,7 +427,7 @@ namespace POSStandard
 
                 // The quantity is kept to four digits, so it stays within 0 to 9999 and int.Parse
                 // cannot overflow.
-                if (tbNumber.Text.Length < 4)
+                if (tbNumber.Text.Length < Const.ChangeMax.ITEM_MAX_LENGTH)
                 {
                     tbNumber.Text += inKeyNo;
                     mNumber = int.Parse(tbNumber.Text);
@@ -440,7 +440,7 @@ namespace POSStandard
 
                 // Barcodes are kept as text of up to 15 digits and never parsed, because that
                 // length can exceed an int.
-                if (tbNumber.Text.Length < 15)
+                if (tbNumber.Text.Length < Const.ChangeMax.CODE_MAX_LENGTH)
                 {
                     tbNumber.Text += inKeyNo;
                 }

@@ -30,9 +30,9 @@ namespace POSStandard
                         // Each tab has exactly five buttons. Slots with no pattern behind them are
                         // disabled so that a stale button from an earlier pattern list cannot be
                         // pressed.
-                        bool[] isEnables = new bool[5];
-                        Color[] colors = new Color[5];
-                        for (int j = 0; j < 5; j++)
+                        bool[] isEnables = new bool[Const.ExchangeMax.EXCHANGE_BUTTON_MAX];
+                        Color[] colors = new Color[Const.ExchangeMax.EXCHANGE_BUTTON_MAX];
+                        for (int j = 0; j < Const.ExchangeMax.EXCHANGE_BUTTON_MAX; j++)
                         {
                             if (j < mExchangePatternDataList[i].ExchangePatternList.Count)
                             {
@@ -60,7 +60,7 @@ namespace POSStandard
                         // relies on this mapping as inTabIndex minus 1.
                         switch (i)
                         {
-                            case 0:
+                            case Const.ExchangeTab.TAB_ITEM_EXCHANGE1:
                                 this.tabPageExchange1.Enabled = true;
                                 this.btnExchange1_1.Enabled = isEnables[0];
                                 this.btnExchange1_2.Enabled = isEnables[1];
@@ -73,7 +73,7 @@ namespace POSStandard
                                 this.btnExchange1_4.BackColor = colors[3];
                                 this.btnExchange1_5.BackColor = colors[4];
                                 break;
-                            case 1:
+                            case Const.ExchangeTab.TAB_ITEM_EXCHANGE2:
                                 this.tabPageExchange2.Enabled = true;
                                 this.btnExchange2_1.Enabled = isEnables[0];
                                 this.btnExchange2_2.Enabled = isEnables[1];
@@ -86,7 +86,7 @@ namespace POSStandard
                                 this.btnExchange2_4.BackColor = colors[3];
                                 this.btnExchange2_5.BackColor = colors[4];
                                 break;
-                            case 2:
+                            case Const.ExchangeTab.TAB_ITEM_EXCHANGE3:
                                 this.tabPageExchange3.Enabled = true;
                                 this.btnExchange3_1.Enabled = isEnables[0];
                                 this.btnExchange3_2.Enabled = isEnables[1];

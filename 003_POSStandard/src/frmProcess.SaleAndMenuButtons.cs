@@ -140,7 +140,7 @@ namespace POSStandard
                 }
 
                 //The upper limit of the digit of the quantity text box
-                if (15 <= tbNumber.Text.Length)
+                if (Const.ChangeMax.CODE_MAX_LENGTH <= tbNumber.Text.Length)
                 {
                     e.Handled = true;
                 }
@@ -1268,21 +1268,21 @@ namespace POSStandard
         {
             switch (inTabIndex)
             {
-                case 0:
+                case Const.ExchangeTab.TAB_ITEM_EXCHANGE1:
                     refExchangeButton.Add(btnExchange1_1);
                     refExchangeButton.Add(btnExchange1_2);
                     refExchangeButton.Add(btnExchange1_3);
                     refExchangeButton.Add(btnExchange1_4);
                     refExchangeButton.Add(btnExchange1_5);
                     break;
-                case 1:
+                case Const.ExchangeTab.TAB_ITEM_EXCHANGE2:
                     refExchangeButton.Add(btnExchange2_1);
                     refExchangeButton.Add(btnExchange2_2);
                     refExchangeButton.Add(btnExchange2_3);
                     refExchangeButton.Add(btnExchange2_4);
                     refExchangeButton.Add(btnExchange2_5);
                     break;
-                case 2:
+                case Const.ExchangeTab.TAB_ITEM_EXCHANGE3:
                     refExchangeButton.Add(btnExchange3_1);
                     refExchangeButton.Add(btnExchange3_2);
                     refExchangeButton.Add(btnExchange3_3);
