@@ -442,7 +442,7 @@ Partial Public Class frmMain
 
     Private Sub txtNumber_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNumber.KeyUp
         If e.KeyCode = Keys.Enter Then
-            Dim item As New ItemsClass
+            Dim item As ItemsClass
             If IsNumeric(txtNumber.Text) = True Then
                 item = frmItemList.getItemsClass(CInt(txtNumber.Text))
                 ' itemNum -1 is treated as an unknown item. The price is then entered by hand, so
