@@ -61,14 +61,14 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The status loop has no retry limit. On a call error, a failed result, or any non-idle code,
-    ''' it waits one second and polls again. Thread.Sleep blocks whichever thread raised this event
-    ''' for that second.
+    ''' it waits one second and polls again. The wait is awaited, so the form's thread keeps
+    ''' handling its messages for that second.
     ''' </summary>
-    Private Sub clsLantaFenService_GetStatusCompleted(ByVal sender As Object, ByVal e As POSSimple.WebReference1.GetStatusCompletedEventArgs) Handles clsLantaFenService.GetStatusCompleted
+    Private Async Sub clsLantaFenService_GetStatusCompleted(ByVal sender As Object, ByVal e As POSSimple.WebReference1.GetStatusCompletedEventArgs) Handles clsLantaFenService.GetStatusCompleted
         appTrace1.TraceEvent(CType(SourceLevels.Information, TraceEventType), 1, "GetStatus-End")
         If Not IsNothing(e.Error) Then
             txtGuidance.Text = "Device controller cannot be reached. Retrying..."
-            System.Threading.Thread.Sleep(1000)
+            Await System.Threading.Tasks.Task.Delay(1000)
 
             GetStatusAsync()
             Exit Sub
@@ -105,7 +105,7 @@ Partial Public Class frmMain
                     End With
                     Try
                         ' If machine in just rebooting after verification mode
-                        System.Threading.Thread.Sleep(1000)
+                        Await System.Threading.Tasks.Task.Delay(1000)
 
                         appTrace2.TraceEvent(CType(SourceLevels.Information, TraceEventType), 1, "Reset-Start")
                         ' The reset goes through clsLantaFenService2, while status polling stays on
@@ -120,12 +120,12 @@ Partial Public Class frmMain
                         Exit Sub
                     End Try
                 Else
-                    System.Threading.Thread.Sleep(1000)
+                    Await System.Threading.Tasks.Task.Delay(1000)
                     GetStatusAsync()
                 End If
             End If
         Else
-            System.Threading.Thread.Sleep(1000)
+            Await System.Threading.Tasks.Task.Delay(1000)
             GetStatusAsync()
         End If
     End Sub
@@ -590,9 +590,11 @@ Partial Public Class frmMain
                             intUnitno = UNITNO_RBW_CTGY4A Or _
                             intUnitno = UNITNO_RBW_CTGY4B Then
                             objDenomination = objCashUnit(j).Denomination
-                            For intDenomIndex = 0 To objDenomination.GetLength(0) - 1
-                                intNotePiece = intNotePiece + objDenomination(intDenomIndex).Piece
-                            Next
+                            If Not IsNothing(objDenomination) Then
+                                For intDenomIndex = 0 To objDenomination.GetLength(0) - 1
+                                    intNotePiece = intNotePiece + objDenomination(intDenomIndex).Piece
+                                Next
+                            End If
                         End If
                     Next
                     ' This is written even when no unit matched, and then shows 0.

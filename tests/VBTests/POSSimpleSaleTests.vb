@@ -156,11 +156,32 @@ Public Class POSSimpleSaleTests
         nobody.Stop()
 
         window = New PosSimpleWindow(standIn, "http://127.0.0.1:" & port & "/")
-        ' The service comes up once the form says it keeps trying.
-        Dim guidance As Control = window.Find("txtGuidance")
-        AddHandler guidance.TextChanged, Sub(sender, e) If guidance.Text.EndsWith("Retrying...") Then window.Form.clsLantaFenService.Url = standIn.Url
+        ' While it keeps trying, the window goes on handling its messages: no pass of the message
+        ' loop waits out the second between two polls.
+        Dim longest As Double = 0
+        Dim retrying As Date = Date.Now.AddSeconds(3)
+        Do While Date.Now < retrying
+            Dim started As Date = Date.Now
+            Application.DoEvents()
+            longest = Math.Max(longest, (Date.Now - started).TotalMilliseconds)
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(longest < 500, "The message loop stood still for " & longest & " ms")
+        ' Then the service comes up.
+        window.Form.clsLantaFenService.Url = standIn.Url
         WaitReady()
         Assert.Equal({"Device controller cannot be reached. Retrying...", "Connected", "Ready"}, window.Guidance.Take(3))
+    End Sub
+
+    <Fact>
+    Public Sub ANoteUnitWithNoDenominationListAddsNothingToTheCollectionBox()
+        Start()
+        window.Form.SetInventory(New POSSimple.WebReference1.InventoryResponseType With {
+            .Cash = {},
+            .CashUnits = {New POSSimple.WebReference1.CashUnitsType With {.devid = "1", .CashUnit = {
+                New POSSimple.WebReference1.CashUnitType With {.unitno = "4058"},
+                New POSSimple.WebReference1.CashUnitType With {.unitno = "4056", .Denomination = {New POSSimple.WebReference1.DenominationType With {.fv = "500", .Piece = "3"}}}}}}})
+        Assert.Equal({"CST", "3"}, {Text("txtNoteLabel4"), Text("txtNoteValue4")})
     End Sub
 
     <Fact>
