@@ -55,7 +55,7 @@ namespace POSStandard
                 {
                     // When Denomination is null, no fields are appended and the line ends after
                     // the operation. The report then shows "0" in every denomination column.
-                    tmpDenomi += String.Format(",{0:N2}:{1}:{2}",
+                    tmpDenomi += String.Format(",{0:F2}:{1}:{2}",
                     CommonUtility.getDoubleTextValue(inCashType.Denomination[i].fv) / 100,
                     inCashType.Denomination[i].Piece,
                     inCashType.Denomination[i].devid);
@@ -524,7 +524,7 @@ namespace POSStandard
                 {
                     break;
                 }
-                string str = String.Format(CultureResources.Culture, "{0:N2}", (denomInfo[denomInfo.Count - 1 - i].Fv / 100D));
+                string str = String.Format(CultureResources.Culture, "{0:F2}", (denomInfo[denomInfo.Count - 1 - i].Fv / 100D));
                 // Formatting a string with N2 returns it unchanged. So a match needs the logged
                 // text to equal this culture's formatting of Fv/100 exactly.
                 if (denomInfo.Count > i && String.Format("{0:N2}", fv) == str)
@@ -551,7 +551,7 @@ namespace POSStandard
                 }
                 // This is the same text comparison as for coins, over at most three note
                 // denominations.
-                string str = String.Format(CultureResources.Culture, "{0:N2}", (denomInfo[denomInfo.Count - 1 - i].Fv / 100D));
+                string str = String.Format(CultureResources.Culture, "{0:F2}", (denomInfo[denomInfo.Count - 1 - i].Fv / 100D));
                 if (denomInfo.Count > i && String.Format("{0:N2}", fv) == str)
                 {
                     index = 12 + i;

@@ -141,6 +141,28 @@ namespace CSTests
         }
 
         [Fact]
+        public void ANoteOfAThousandOrMoreKeepsItsCountInTheCollectLogAndReport()
+        {
+            // A machine whose note unit takes a 1000.00 note, beside a 0.50 coin.
+            Cash stock = InventoryInformation.ClsCashType4;
+            InventoryInformation.ClsCashType4 = new Cash { Denom = new[] { new Denomination { Cc = "EUR", Fv = 50, Devid = 2 }, new Denomination { Cc = "EUR", Fv = 100000, Devid = 1 } } };
+            try
+            {
+                string report = TempFile();
+                ReportLog.writeCollectChargeLog("", "Collect", new CashType { type = "2", Denomination = new[] { Denomi("100000", "2", "1"), Denomi("50", "4", "2") } });
+                ReportLog.createCollectChargeReport(report, ReportLog.getLogFile("CollectChargeLog"));
+
+                // The coin columns (0.50 first), the note columns (1000.00 first), total, user.
+                Assert.Equal(new[] { "Collect", "4", "0", "0", "0", "0", "0", "0", "0", "2", "0", "0", string.Format(CultureInfo.CurrentCulture, "{0:N2}", 2002.0), "" },
+                    Rows(report).Last().Skip(2));
+            }
+            finally
+            {
+                InventoryInformation.ClsCashType4 = stock;
+            }
+        }
+
+        [Fact]
         public void TheInventoryReportListsCassettesThenTheCollectionCassetteOfEachUnit()
         {
             string report = TempFile();
