@@ -159,13 +159,12 @@ Public Class POSSimpleSaleTests
         ' While it keeps trying, the window goes on handling its messages: no pass of the message
         ' loop waits out the second between two polls.
         Dim longest As Double = 0
-        Dim retrying As Date = Date.Now.AddSeconds(3)
-        Do While Date.Now < retrying
-            Dim started As Date = Date.Now
-            Application.DoEvents()
-            longest = Math.Max(longest, (Date.Now - started).TotalMilliseconds)
-            Threading.Thread.Sleep(20)
-        Loop
+        Dim lastPass As Date = Date.Now
+        window.WaitUntil(Function()
+                             longest = Math.Max(longest, (Date.Now - lastPass).TotalMilliseconds)
+                             lastPass = Date.Now
+                             Return False
+                         End Function, 3000)
         Assert.True(longest < 500, "The message loop stood still for " & longest & " ms")
         ' Then the service comes up.
         window.Form.clsLantaFenService.Url = standIn.Url
