@@ -195,6 +195,9 @@ namespace CSTests
                 typeof(frmProcess).GetField("mIsStopListeningThread", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(Form, true);
                 Form.Close();
                 Form.Dispose();
+                // Else the stand-in keeps sending this window's events to its port, and a listener
+                // thread left from it hands them to the next window (say a deposit of 0 replayed).
+                End();
             }
             Directory.SetCurrentDirectory(mFolder);
         }

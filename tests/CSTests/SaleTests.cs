@@ -232,6 +232,8 @@ namespace CSTests
 
             mProgram.Answer(() => Click("btnMenu3"), exchange =>
             {
+                // The dialog opens while StartCashin is still on its way; cash put in before it opens the session is returned.
+                WaitFor("REPLY <n:StartCashinResponse");
                 mStub.Send("insert 1000x1");
                 Assert.True(PosStandardWindow.WaitUntil(() => PosStandardWindow.Find(exchange, "tbDeposit").Text == N2(10)));
                 var grid = (DataGridView)PosStandardWindow.Find(exchange, "dgvDenomi");
