@@ -232,8 +232,9 @@ namespace CSTests
 
             mProgram.Answer(() => Click("btnMenu3"), exchange =>
             {
-                // The dialog opens while StartCashin is still on its way; cash put in before it opens the session is returned.
-                WaitFor("REPLY <n:StartCashinResponse");
+                // The dialog opens before StartCashin is answered (cash put in before that is returned), and shows
+                // the last cash-in's amount until the first event of this one (0.00) lands.
+                Assert.True(PosStandardWindow.WaitUntil(() => Since().Contains("REPLY <n:StartCashinResponse") && PosStandardWindow.Find(exchange, "tbDeposit").Text == N2(0)));
                 mStub.Send("insert 1000x1");
                 Assert.True(PosStandardWindow.WaitUntil(() => PosStandardWindow.Find(exchange, "tbDeposit").Text == N2(10)));
                 var grid = (DataGridView)PosStandardWindow.Find(exchange, "dgvDenomi");
